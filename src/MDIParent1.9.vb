@@ -279,6 +279,7 @@ Partial Public Class MDIParent1
             newMiniForm.Tag = miniFormTag
             newMiniForm.ContextMenuStrip = Me.ContextMenuStrip3
             newMiniForm.MdiParent = Me
+            AttachMiniFormMouse(newMiniForm)
             newMiniForm.Visible = True
             CihazEkleToolStripMenuItem.DropDownItems.Item(newMiniForm.Name).Visible = False
             toolDeviceMiniFormDict(newMiniForm.Tag) = True
@@ -309,6 +310,7 @@ Partial Public Class MDIParent1
             newMiniForm.Tag = _menu.Tag
             newMiniForm.ContextMenuStrip = Me.ContextMenuStrip3
             newMiniForm.MdiParent = Me
+            AttachMiniFormMouse(newMiniForm)
             newMiniForm.Visible = True
             CihazEkleToolStripMenuItem.DropDownItems.Item(newMiniForm.Name).Visible = False
             toolDeviceMiniFormDict(newMiniForm.Tag) = True
@@ -318,6 +320,13 @@ Partial Public Class MDIParent1
                                 ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
+    End Sub
+
+    Private Sub AttachMiniFormMouse(ByVal tile As DisplayDKM409ProAT_MiniFrm)
+        AddHandler tile.MouseDown, AddressOf miniForm_MouseDown
+        AddHandler tile.MouseMove, AddressOf miniForm_MouseMove
+        AddHandler tile.MouseUp, AddressOf miniForm_MouseUp
+        AddHandler tile.MouseClick, AddressOf miniForm_Click
     End Sub
 
     Private Sub btnDevice_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -500,6 +509,29 @@ Partial Public Class MDIParent1
 
     End Sub
 
+    Private Sub CihazıBurayaTaşıToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Handles CihazıBurayaTaşıToolStripMenuItem.Click
+        ' The tile in move mode goes where ContextMenuStrip2 was opened, as a new tile does.
+        For Each childForm As Form In Me.MdiChildren
+            If TypeOf childForm Is DisplayDKM409ProAT_MiniFrm AndAlso toolMiniFormDragDict(childForm.Tag) Then
+                childForm.Location = New Point(ContextMenuStrip2.Left, ContextMenuStrip2.Top - 20)
+                childForm.BackColor = System.Drawing.Color.WhiteSmoke
+                toolMiniFormDragDict(childForm.Tag) = False
+            End If
+        Next
+    End Sub
+
+    Private Sub ShowAllValuesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
+    Handles ShowAllValuesToolStripMenuItem.Click
+        Dim miniFormSender As DisplayDKM409ProAT_MiniFrm = sender.Owner.SourceControl
+        For Each childForm As Form In Me.MdiChildren
+            If Not TypeOf childForm Is DisplayDKM409ProAT_MiniFrm AndAlso childForm.Tag = miniFormSender.Tag Then
+                childForm.Visible = True
+                childForm.Activate()
+            End If
+        Next
+    End Sub
+
     Private Sub ContextMenuStrip2_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) _
     Handles ContextMenuStrip2.Opening
         Dim enableOpen As Boolean
@@ -507,7 +539,7 @@ Partial Public Class MDIParent1
             ' The menu opens only if some device still lacks a tile or some tile is waiting to be
             ' moved. Otherwise opening is cancelled, as it also is when both dictionaries are
             ' empty.
-            For Each x In toolDeviceMiniFormDict
+            For Each x As KeyValuePair(Of Long, Boolean) In toolDeviceMiniFormDict
                 If x.Value = False Then
                     enableOpen = True
                     Exit For

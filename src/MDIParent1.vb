@@ -142,6 +142,34 @@ Partial Public Class MDIParent1
         InitializeComponent()
     End Sub
 
+    Private Sub ChangeComponentLanguage()
+        ' As in Form1, a missing key stops the relabelling at that item.
+        Try
+            ManageDevicesToolStripMenuItem.Text = languageDict("ManageDevices")
+            AddDeviceToolStripMenuItem1.Text = languageDict("AddDevice")
+            RemoveDeviceToolStripMenuItem.Text = languageDict("RemoveDevice")
+            ConfigToolStripMenuItem.Text = languageDict("Config")
+            SaveToolStripMenuItem1.Text = languageDict("SaveConfig")
+            LoadToolStripMenuItem1.Text = languageDict("LoadConfig")
+            ToolsToolStripMenuItem.Text = languageDict("Tools")
+            BackGroundToolStripMenuItem.Text = languageDict("Background")
+            ChangeToolStripMenuItem.Text = languageDict("Change")
+            ClearToolStripMenuItem.Text = languageDict("Clear")
+            RecordDeviceToolStripMenuItem.Text = languageDict("Record")
+            WindowsMenu.Text = languageDict("Windows")
+            CascadeToolStripMenuItem.Text = languageDict("Cascade")
+            TileVerticalToolStripMenuItem.Text = languageDict("TileVertical")
+            TileHorizontalToolStripMenuItem.Text = languageDict("TileHorizontal")
+            CloseAllToolStripMenuItem.Text = languageDict("CloseAll")
+            LanguageToolStripMenuItem.Text = languageDict("Language")
+            HelpToolStripMenuItem.Text = languageDict("Help")
+        Catch ex As Exception
+            If ExpMsgEnable = True Then
+                MessageBox.Show("MDIParent1/ChangeComponentLanguage()-->" & vbNewLine & ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End If
+        End Try
+    End Sub
+
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
