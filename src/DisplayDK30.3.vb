@@ -94,7 +94,7 @@ Partial Public Class DisplayDK30
             Dim MyForm As Form
             ' The compact window receives label texts rather than raw registers, so this step must
             ' stay after the labels are filled.
-            For Each MyForm In My.Forms.MDIParent1.MdiChildren
+            For Each MyForm In MDIParent1.MdiChildren
                 If TypeOf (MyForm) Is DisplayDKM409ProAT_MiniFrm Then
                     Dim myObj As DisplayDKM409ProAT_MiniFrm = TryCast(MyForm, DisplayDKM409ProAT_MiniFrm)
                     ' Only the compact window whose Tag equals this form's ident is updated. If

@@ -3,6 +3,20 @@ Partial Public Class DisplayDK30
 
 #Region "Public Functions"
 
+    ' Handlers of the device's entries under Remove Device, Tools -> Record and the edit list.
+    ' Closing runs DisplayDK30_FormClosing, which asks and removes the device everywhere.
+    Public Sub ToolDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Close()
+    End Sub
+
+    Public Sub ToolRecordDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        recordFunction()
+    End Sub
+
+    Public Sub ToolEditDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        editDeviceFunction()
+    End Sub
+
     Public Sub editDeviceFunction()
         Try
             MDIParent1.editDeviceFormControl = True

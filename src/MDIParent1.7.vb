@@ -362,9 +362,9 @@ Partial Public Class MDIParent1
             toolButtonDragDict.Add(.ident, False)
             toolDeviceMiniFormDict.Add(.ident, False)
             toolMiniFormDragDict.Add(.ident, False)
-            AddHandler toolDeviceList(m_ChildFormNumber).Click, AddressOf .SelectDevice_Click
-            AddHandler toolRecordDeviceList(m_ChildFormNumber).Click, AddressOf .RecordDevice_Click
-            AddHandler toolEditDeviceList(m_ChildFormNumber).Click, AddressOf .EditDevice_Click
+            AddHandler toolDeviceList(m_ChildFormNumber).Click, AddressOf .ToolDeviceClick
+            AddHandler toolRecordDeviceList(m_ChildFormNumber).Click, AddressOf .ToolRecordDeviceClick
+            AddHandler toolEditDeviceList(m_ChildFormNumber).Click, AddressOf .ToolEditDeviceClick
             TreeView1.Nodes.Add(totalDeviceName(m_ChildFormNumber))
             ' Tree node index and list slot must match, as in the other models.
             TreeView1.Nodes(m_ChildFormNumber).Tag = .ident

@@ -1461,7 +1461,7 @@ Public Class MDIParent1
             Tmr_Poll.Enabled = False
 
             addDeviceFormControl = False
-            tempSlcDevice = FindValue_SlcDevice(form1.ComboBox_SlcDevice.SelectedIndex, My.Settings.SoftOwner)
+            tempSlcDevice = FindValue_SlcDevice(form1.ComboBox_SlcDevice.SelectedIndex, Global.RAINBOW_MultiDev.My.Settings.SoftOwner)
             tempModBus = form1.NumericUpDown1.Value
             tempDeviceName = form1.TextBox_ConnName.Text
 
@@ -1835,7 +1835,7 @@ Public Class MDIParent1
                         ' not from MBRdByteBuf.
                         Dim zz As Byte() = Init_AllData()
 
-                        device409.Deger_Ata_409(Oku_DKG409(zz))
+                        device409.Deger_Ata_409(Oku_DKG409(zz), True)
                     Else
                         ' Once flagged, every further failure only repeats the warning and keeps
                         ' the counter at zero.
@@ -1854,7 +1854,7 @@ Public Class MDIParent1
                                 totalControlBoolean(currentDevCnt - 1) = True
                                 Dim zz As Byte() = Init_AllData()
 
-                                device409.Deger_Ata_409(Oku_DKG409(zz))
+                                device409.Deger_Ata_409(Oku_DKG409(zz), True)
 
                             End If
 
@@ -1878,7 +1878,7 @@ Public Class MDIParent1
                         End If
                         totalControlBoolean(currentDevCnt - 1) = False
 
-                        deviceDK40.Deger_Ata_DK40(OKU_DK40(MBRdByteBuf))
+                        deviceDK40.Deger_Ata_DK40(OKU_DK40(MBRdByteBuf), True)
                     Else
                         If (totalControlBoolean(currentDevCnt - 1)) Then
                             toolRecordDeviceList(currentDevCnt - 1).Enabled = False
@@ -1890,7 +1890,7 @@ Public Class MDIParent1
                             If totalControlCounter(currentDevCnt - 1) = 10 Then
                                 toolRecordDeviceList(currentDevCnt - 1).Enabled = False
                                 totalControlBoolean(currentDevCnt - 1) = True
-                                deviceDK40.Deger_Ata_DK40(OKU_DK40(MBRdByteBuf))
+                                deviceDK40.Deger_Ata_DK40(OKU_DK40(MBRdByteBuf), True)
                             End If
 
                         End If
@@ -1921,7 +1921,7 @@ Public Class MDIParent1
                         End If
                         totalControlBoolean(currentDevCnt - 1) = False
 
-                        device509.Deger_Ata_509(Oku_DKG509(buf))
+                        device509.Deger_Ata_509(Oku_DKG509(buf), True)
                     Else
                         If (totalControlBoolean(currentDevCnt - 1)) Then
                             toolRecordDeviceList(currentDevCnt - 1).Enabled = False
@@ -1933,7 +1933,7 @@ Public Class MDIParent1
                             If totalControlCounter(currentDevCnt - 1) = 10 Then
                                 toolRecordDeviceList(currentDevCnt - 1).Enabled = False
                                 totalControlBoolean(currentDevCnt - 1) = True
-                                device509.Deger_Ata_509(Oku_DKG509(buf))
+                                device509.Deger_Ata_509(Oku_DKG509(buf), True)
                             End If
 
                         End If
@@ -1958,7 +1958,7 @@ Public Class MDIParent1
                         End If
                         totalControlBoolean(currentDevCnt - 1) = False
 
-                        deviceDK30.UpdateValuesDK30(OKU_DK30(MBRdByteBuf))
+                        deviceDK30.UpdateValuesDK30(OKU_DK30(MBRdByteBuf), True)
 
                     Else
 
@@ -1972,7 +1972,7 @@ Public Class MDIParent1
                             If totalControlCounter(currentDevCnt - 1) = 10 Then
                                 toolRecordDeviceList(currentDevCnt - 1).Enabled = False
                                 totalControlBoolean(currentDevCnt - 1) = True
-                                deviceDK30.UpdateValuesDK30(OKU_DK30(MBRdByteBuf))
+                                deviceDK30.UpdateValuesDK30(OKU_DK30(MBRdByteBuf), True)
 
                             End If
 
