@@ -213,12 +213,12 @@ Partial Public Class MDIParent1
                         writeToRecordFileFlag = False
                     End If
                     Dim AllData As Byte() = New Byte(128) {}
-                    ' Nothing calls SetMBVars here, so these reads use the current Modbus
-                    ' settings, including the 16-word block chosen above for this type.
+                    ' Four 16-register blocks from addresses 0, 16, 32 and 48, 32 bytes each.
                     For i4 = 0 To 3
+                        SetMBVars(i4 * 16, 16, 1)
                         retVal = ReadHoldingRegister()
                         For i5 = 6 To 37
-                            AllData(i4 * 16 + (i5 - 6)) = MBRxBuf(i5)
+                            AllData(i4 * 32 + (i5 - 6)) = MBRxBuf(i5)
                         Next
                     Next i4
 

@@ -165,7 +165,7 @@ Partial Public Class MDIParent1
         recordDevControl()
     End Sub
 
-    Private Sub removeDevControl()
+    Friend Sub removeDevControl()
 
         ' With no devices left, the status labels and form1Counter are reset as well.
         If (Me.RemoveDeviceToolStripMenuItem.DropDownItems.Count = 0) Then
