@@ -8,6 +8,23 @@ Imports System.drawing
 Partial Public Class DisplayDKM411
     Inherits System.Windows.Forms.Form
 
+#Region "Tool menu handlers"
+
+    ' Remove Device entry: Close raises FormClosing, which asks and removes the device.
+    Public Sub ToolDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Close()
+    End Sub
+
+    Public Sub ToolRecordDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        recordFunction()
+    End Sub
+
+    Public Sub ToolEditDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        editDeviceFunction()
+    End Sub
+
+#End Region
+
 #Region "Private-Methods"
     Private Function StringToTimeSpan(ByVal str As String) As TimeSpan
         ' Text naming no known unit, including one in a different letter case, keeps this

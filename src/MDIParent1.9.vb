@@ -84,15 +84,12 @@ Partial Public Class MDIParent1
         toolDeviceMiniFormDict.Add(childform.ident, False)
         toolMiniFormDragDict.Add(childform.ident, False)
 
-        Dim childform_n As New DisplayDKM411_Comm
-        Dim childform_r As New DisplayDKM411_Records
         toolDeviceList.Item(m_ChildFormNumber - 1).Text = childform.Text
 
 
-        ' childform_n and childform_r are not shown here. These handlers are what keep them
-        ' referenced and reachable from the menus.
-        AddHandler toolDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf childform_n.addDevForm_Click
-        AddHandler toolRecordDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf childform_r.addDevForm_Click
+        AddHandler toolDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf childform.ToolDeviceClick
+        AddHandler toolRecordDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf childform.ToolRecordDeviceClick
+        AddHandler toolEditDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf childform.ToolEditDeviceClick
 
         TreeView1.Nodes.Add(totalDeviceName(m_ChildFormNumber - 1))
         TreeView1.Nodes(m_ChildFormNumber - 1).Tag = childform.ident
