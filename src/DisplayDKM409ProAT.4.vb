@@ -85,6 +85,87 @@ Partial Public Class DisplayDKM409ProAT
     End Sub
 
     '-----------------------------------------------------------------------------------------------------------------------------------
+    'Tools -> Remove Device entry: FormClosing asks and removes the device from every list.
+    Public Sub ToolDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        Me.Close()
+    End Sub
+
+    'Tools -> Record entry of this device.
+    Public Sub ToolRecordDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        recordFunction()
+    End Sub
+
+    'Edit list entry of this device.
+    Public Sub ToolEditDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        editDeviceFunction()
+    End Sub
+
+    'Called once the window and its menu entries exist; it only sets the Record menu's state.
+    Public Sub EnableDisableRecord()
+        recordDevControl()
+    End Sub
+
+    ''' <summary>
+    ''' Parses the RecordForm interval text, for example "10 sec", "5 min", "1 hour" or "1 day".
+    ''' Text with no known unit gives 10 minutes.
+    ''' </summary>
+    Private Function StringToTimeSpan(ByVal str As String) As TimeSpan
+        Dim myTime As New TimeSpan(0, 10, 0)
+        If str.Contains("day") Then
+            str = str.Substring(0, str.IndexOf("day")).Trim
+            myTime = New TimeSpan(Integer.Parse(str), 0, 0, 0)
+        ElseIf str.Contains("hour") Then
+            str = str.Substring(0, str.IndexOf("hour")).Trim
+            myTime = New TimeSpan(Integer.Parse(str), 0, 0)
+        ElseIf str.Contains("min") Then
+            str = str.Substring(0, str.IndexOf("min")).Trim
+            myTime = New TimeSpan(0, Integer.Parse(str), 0)
+        ElseIf str.Contains("sec") Then
+            str = str.Substring(0, str.IndexOf("sec")).Trim
+            myTime = New TimeSpan(0, 0, Integer.Parse(str))
+        End If
+        Return myTime
+    End Function
+
+    ''' <summary>
+    ''' An unchecked record entry opens RecordForm and starts recording; a checked one asks and
+    ''' stops it. The entry is found by this window's title.
+    ''' </summary>
+    Public Sub recordFunction()
+        Dim int As Integer = 0
+        While Not MDIParent1.toolRecordDeviceList(int).ToString = Me.Text
+            int = int + 1
+        End While
+
+        If Not MDIParent1.toolRecordDeviceList(int).Checked Then
+            Dim recForm As New RecordForm(int)
+            If recForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                recordInterval = StringToTimeSpan(recForm.recordInterval)
+                recordIntervalDKM409ProAT = StringToTimeSpan(recForm.recordInterval)
+                lastRecordTimeDKM409ProAT = DateTime.Now
+                recordFileName = recForm.recordFileName
+                recordFileNameTemp = recForm.recordFileNameTemp
+                Lbl_Info_Record_isRec_Val.Text = "YES"
+                Lbl_Info_Rec_RecInt_Val.Text = recForm.recordInterval
+                MDIParent1.toolRecordDeviceList(int).Checked = True
+                isBeingRecorded = True
+                isBeingRecordedDKM409ProAT = True
+            End If
+        Else
+            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording" & MDIParent1.totalDeviceName(int) & "?", _
+                                                                    "Stop Recording", _
+                                                                    MessageBoxButtons.YesNo, _
+                                                                    MessageBoxIcon.Question)
+            If res = Windows.Forms.DialogResult.Yes Then
+                Lbl_Info_Record_isRec_Val.Text = "NO"
+                Lbl_Info_Rec_RecInt_Val.Text = "---"
+                MDIParent1.toolRecordDeviceList(int).Checked = False
+                isBeingRecorded = False
+            End If
+        End If
+    End Sub
+
+    '-----------------------------------------------------------------------------------------------------------------------------------
 
     '------------------------------------------------------------------------------------------------------------------------------------
     Private Function IsWritingToFile(recordAllow As Boolean) As Boolean
