@@ -87,6 +87,9 @@ Partial Public Class DisplayDKM409ProAT
     '-----------------------------------------------------------------------------------------------------------------------------------
     'Tools -> Remove Device entry: FormClosing asks and removes the device from every list.
     Public Sub ToolDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        ' A window restored hidden from a saved layout has no handle yet; Close would then only
+        ' dispose it and FormClosing would never remove the device.
+        If Not IsHandleCreated Then CreateHandle()
         Me.Close()
     End Sub
 
