@@ -66,6 +66,8 @@ Partial Public Class Display509
 
     ' Handlers of the device's entries under Remove Device, Tools -> Record and the edit list.
     Public Sub SelectDevice_Click(ByVal sender As Object, ByVal e As EventArgs)
+        ' A window restored hidden has no handle: Close would only dispose it, without FormClosing.
+        If Not IsHandleCreated Then CreateHandle()
         Me.Close()
     End Sub
 

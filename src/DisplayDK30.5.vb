@@ -6,6 +6,8 @@ Partial Public Class DisplayDK30
     ' Handlers of the device's entries under Remove Device, Tools -> Record and the edit list.
     ' Closing runs DisplayDK30_FormClosing, which asks and removes the device everywhere.
     Public Sub ToolDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        ' A window restored hidden has no handle: Close would only dispose it, without FormClosing.
+        If Not IsHandleCreated Then CreateHandle()
         Me.Close()
     End Sub
 

@@ -12,6 +12,8 @@ Partial Public Class DisplayDKM411
 
     ' Remove Device entry: Close raises FormClosing, which asks and removes the device.
     Public Sub ToolDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
+        ' A window restored hidden has no handle: Close would only dispose it, without FormClosing.
+        If Not IsHandleCreated Then CreateHandle()
         Me.Close()
     End Sub
 
