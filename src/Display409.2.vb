@@ -14,6 +14,21 @@ Partial Public Class Display409
     Public recordInterval As TimeSpan
     Public ident As Long
 
+    Public Sub New()
+        InitializeComponent()
+        ' The clock's ticks at construction are the ident that pairs this window with its menu
+        ' entries, its tree node and its diagram tile.
+        ident = DateTime.Now.Ticks
+    End Sub
+
+    ''' <summary>
+    ''' Takes the ident saved with a configuration, so the window pairs with the tile saved with it.
+    ''' </summary>
+    Public Sub New(ident As Long)
+        InitializeComponent()
+        Me.ident = ident
+    End Sub
+
     ''' <summary>
     ''' Fills warnStr with the alarm texts, so the caller's array must have at least 68 slots.
     ''' Indexes 0-33 are the lower-limit texts and 34-67 are the upper-limit texts, in the same

@@ -178,8 +178,29 @@ Partial Public Class Display409
         End If
     End Sub
 
-    Public Sub EnableDisableRecord()
+    ''' <summary>
+    ''' The device's Tools -> Record entry: starts or stops the recording. Called with no sender
+    ''' right after the device is added, it only sets the Record menu's state.
+    ''' </summary>
+    Public Sub EnableDisableRecord(Optional ByVal sender As Object = Nothing, Optional ByVal e As EventArgs = Nothing)
+        If sender Is Nothing Then
+            recordDevControl()
+        Else
+            recordFunction()
+        End If
+    End Sub
 
+    ' Manage Devices -> Remove Device entry: Display409_FormClosing asks and removes the device.
+    Public Sub Tsmi_descd_Controll(ByVal sender As Object, ByVal e As EventArgs)
+        ' A window loaded hidden from a configuration has no handle yet; Close would then only
+        ' dispose it and FormClosing would never remove the device.
+        If Not IsHandleCreated Then CreateHandle()
+        Me.Close()
+    End Sub
+
+    ' The device's edit entry.
+    Public Sub EditRecording_1(ByVal sender As Object, ByVal e As EventArgs)
+        editDeviceFunction()
     End Sub
 
 #End Region

@@ -14,9 +14,9 @@ Partial Public Class MDIParent1
         For k = 0 To 42 Step 2
             sonuc(g) = dataArr(k) * 256 + dataArr(k + 1)
             sonuc(g) = sonuc(g) * 1
-            ' Only slots 1-16 get the 0.01 scale, e.g. raw 23015 becomes 230.15. Slot 0 and slots
-            ' 17-21 stay raw.
-            If g > 0 And g < 17 Then sonuc(g) = sonuc(g) * 0.01
+            ' Slots 0-16 get the 0.01 scale, e.g. raw 23015 becomes 230.15; Deger_Ata_409 scales
+            ' slot 0 back by 100. Slots 17-21 stay raw.
+            If g < 17 Then sonuc(g) = sonuc(g) * 0.01
             g = g + 1
         Next
         '4 byte

@@ -107,6 +107,7 @@ Partial Public Class MDIParent1
                     ' A write queued from the Display409 window is sent before the read, so the
                     ' read that follows reflects the new value.
                     If frmDKG.writeSingleFlag Then
+                        SetMBVars(0, 95, 1)
                         MBRegisterDataVar = frmDKG.ComboBox1.SelectedIndex
                         WriteSingleRegister()
                         frmDKG.writeSingleFlag = False
