@@ -31,6 +31,10 @@ Namespace ModBusHandleVB
             Return FinishFrame(txBuf, slave, 16, address, count, 7 + 2 * count)
         End Function
 
+        ' The reply is stored from rxBuf(3) on, so that its register data starts at rxBuf(6), where
+        ' every caller reads it.
+        Private Const RxStart As Integer = 3
+
         ''' <summary>
         ''' Takes one received byte. Returns 1 once a whole reply from slaveAddress with a good CRC
         ''' stands in rxBuf (and for every byte after it until SRStatus is set to 0), else 0.
@@ -38,26 +42,27 @@ Namespace ModBusHandleVB
         Public Function ModBusReceiveDataHandle(ByVal rxByte As Byte, ByVal rxBuf() As Byte, ByVal slaveAddress As Byte) As Byte
             If SRStatus > 0 AndAlso SRStatus = FrameLength(rxBuf, SRStatus) Then Return 1
             If SRStatus = 0 AndAlso rxByte <> slaveAddress Then Return 0
-            If SRStatus >= rxBuf.Length Then
+            If RxStart + SRStatus >= rxBuf.Length Then
                 SRStatus = 0
                 Return 0
             End If
-            rxBuf(SRStatus) = rxByte
+            rxBuf(RxStart + SRStatus) = rxByte
             SRStatus += 1
             If SRStatus <> FrameLength(rxBuf, SRStatus) Then Return 0
-            If Crc16(rxBuf, SRStatus - 2) <> (rxBuf(SRStatus - 2) Or (CInt(rxBuf(SRStatus - 1)) << 8)) Then
+            Dim crcAt As Integer = RxStart + SRStatus - 2
+            If Crc16(rxBuf, RxStart, SRStatus - 2) <> (rxBuf(crcAt) Or (CInt(rxBuf(crcAt + 1)) << 8)) Then
                 SRStatus = 0
                 Return 0
             End If
-            MBFuncErrValue = rxBuf(1)
-            If (rxBuf(1) And &H80) <> 0 Then MBFuncErrCode = rxBuf(2)
+            MBFuncErrValue = rxBuf(RxStart + 1)
+            If (MBFuncErrValue And &H80) <> 0 Then MBFuncErrCode = rxBuf(RxStart + 2)
             Return 1
         End Function
 
-        ''' <summary>CRC-16 of Modbus RTU (polynomial &amp;HA001, start &amp;HFFFF) over the first count bytes.</summary>
-        Public Shared Function Crc16(ByVal buf() As Byte, ByVal count As Integer) As Integer
+        ''' <summary>CRC-16 of Modbus RTU (polynomial &amp;HA001, start &amp;HFFFF) over count bytes from buf(first).</summary>
+        Public Shared Function Crc16(ByVal buf() As Byte, ByVal first As Integer, ByVal count As Integer) As Integer
             Dim crc As Integer = &HFFFF
-            For i As Integer = 0 To count - 1
+            For i As Integer = first To first + count - 1
                 crc = crc Xor buf(i)
                 For bit As Integer = 1 To 8
                     If (crc And 1) <> 0 Then
@@ -70,11 +75,11 @@ Namespace ModBusHandleVB
             Return crc
         End Function
 
-        ' Length of the reply whose first received bytes stand in rxBuf, or -1 while it cannot be told yet.
+        ' Length of the reply whose first received bytes stand in rxBuf from RxStart on, or -1 while it cannot be told yet.
         Private Shared Function FrameLength(ByVal rxBuf() As Byte, ByVal received As Integer) As Integer
             If received < 3 Then Return -1
-            If (rxBuf(1) And &H80) <> 0 Then Return 5
-            If rxBuf(1) = 3 Then Return 5 + rxBuf(2)
+            If (rxBuf(RxStart + 1) And &H80) <> 0 Then Return 5
+            If rxBuf(RxStart + 1) = 3 Then Return 5 + rxBuf(RxStart + 2)
             Return 8
         End Function
 
@@ -86,7 +91,7 @@ Namespace ModBusHandleVB
             txBuf(3) = CByte(word1 And &HFF)
             txBuf(4) = CByte((word2 >> 8) And &HFF)
             txBuf(5) = CByte(word2 And &HFF)
-            Dim crc As Integer = Crc16(txBuf, length)
+            Dim crc As Integer = Crc16(txBuf, 0, length)
             txBuf(length) = CByte(crc And &HFF)
             txBuf(length + 1) = CByte(crc >> 8)
             Return CByte(length + 2)
