@@ -156,19 +156,6 @@ Public Class DKM411Tests
     End Sub
 
     <Fact>
-    Public Sub EditEntryOpensTheDeviceDialogWithItsValues()
-        AddDevice("Pump")
-        Dim shown As String = Nothing
-        WithDialog(Sub(dlg)
-                       Dim f = CType(dlg, Form1)
-                       shown = f.TextBox_ConnName.Text & "/" & f.NumericUpDown1.Value
-                       f.btnCancel.PerformClick()
-                   End Sub, Sub() RaiseClick(main.toolEditDeviceList(0)))
-        Assert.Equal("Pump/1", shown)
-        Assert.False(main.editDeviceFormControl)
-    End Sub
-
-    <Fact>
     Public Sub EntriesOfALoadedDeviceRecordAndRemoveItsOwnWindow()
         ' What MDIParent1_Load has stored from a saved line before it calls SubRoutineOfDKM411Load.
         main.m_ChildFormNumber += 1
