@@ -5,7 +5,7 @@ Public Class VerticalLabel
     ''' Holds the displayed text, because the Text override keeps it here instead of in the base
     ''' control.
     ''' </summary>
-    Private labelText As String
+    Private labelText As String = ""
 
     Sub New()
         InitializeComponent()
