@@ -10,12 +10,12 @@ Public Class DisplayDKM409ProAT_MiniFrm
     Private ReadOnly valueLabels(4) As System.Windows.Forms.Label
 
     Public Sub New()
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.ControlBox = False
+        ' No caption: a tile moves only in move mode (a drag or "Cihazı Buraya Taşı").
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.ClientSize = New System.Drawing.Size(170, 110)
+        Me.ClientSize = New System.Drawing.Size(170, 114)
         Label1 = New System.Windows.Forms.Label With {.Dock = DockStyle.Top, .Height = 20, .TextAlign = ContentAlignment.MiddleCenter, .Font = New Font(Me.Font, FontStyle.Bold)}
         For i As Integer = 4 To 0 Step -1
             valueLabels(i) = New System.Windows.Forms.Label With {.Dock = DockStyle.Top, .Height = 18, .Padding = New Padding(4, 0, 0, 0)}

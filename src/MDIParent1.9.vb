@@ -300,7 +300,7 @@ Partial Public Class MDIParent1
             _menuName = _menu.Name
             newMiniForm = New DisplayDKM409ProAT_MiniFrm
             ' The tile appears just above where ContextMenuStrip2 was opened.
-            newMiniForm.Location = New Point(ContextMenuStrip2.Left, ContextMenuStrip2.Top - 20)
+            newMiniForm.Location = MenuPointOnDiagram()
             newMiniForm.Name = _menuName
             newMiniForm.Text = _menuText
             newMiniForm.Label1.Text = _menuText
@@ -318,6 +318,12 @@ Partial Public Class MDIParent1
             End If
         End Try
     End Sub
+
+    ' Just above where ContextMenuStrip2 was opened, in the coordinates of the MDI area that holds the tiles.
+    Private Function MenuPointOnDiagram() As Point
+        Dim pt As Point = Controls.OfType(Of MdiClient)().First().PointToClient(ContextMenuStrip2.Location)
+        Return New Point(pt.X, pt.Y - 20)
+    End Function
 
     Private Sub AttachMiniFormMouse(ByVal tile As DisplayDKM409ProAT_MiniFrm)
         AddHandler tile.MouseDown, AddressOf miniForm_MouseDown
@@ -511,8 +517,7 @@ Partial Public Class MDIParent1
         ' The tile in move mode goes where ContextMenuStrip2 was opened, as a new tile does.
         For Each childForm As Form In Me.MdiChildren
             If TypeOf childForm Is DisplayDKM409ProAT_MiniFrm AndAlso toolMiniFormDragDict(childForm.Tag) Then
-                childForm.Location = New Point(ContextMenuStrip2.Left, ContextMenuStrip2.Top - 20)
-                childForm.BackColor = System.Drawing.Color.WhiteSmoke
+                childForm.Location = MenuPointOnDiagram()
                 toolMiniFormDragDict(childForm.Tag) = False
             End If
         Next
