@@ -8,6 +8,6 @@
 cd "$(dirname "$0")/.."
 socat pty,raw,echo=0,link=/dev/ttyUSB0 pty,raw,echo=0,link=/tmp/rainbow-device & socat_pid=$!
 trap 'kill $device_pid $socat_pid 2>/dev/null' EXIT
-while [ ! -e /tmp/rainbow-device ]; do sleep 0.1; done
+while [ ! -e /tmp/rainbow-device ] && kill -0 $socat_pid; do sleep 0.1; done
 mono stubs/DeviceStandIn/bin/Debug/net48/DeviceStandIn.exe /tmp/rainbow-device "$@" & device_pid=$!
 MONO_IOMAP=all mono src/bin/Debug/net48/RAINBOWMultiDev.exe

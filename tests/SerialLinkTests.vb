@@ -71,10 +71,11 @@ Public Class SerialLinkTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        If Not standIn.HasExited Then standIn.Kill()
+        socat.Kill()
         main.MBSerPort.Close()
         main.Dispose()
-        standIn.Kill()
-        socat.Kill()
+        socat.WaitForExit()
         Directory.Delete(dir, True)
     End Sub
 
