@@ -109,28 +109,6 @@ Partial Public Class DisplayDKM409ProAT
     End Sub
 
     ''' <summary>
-    ''' Parses the RecordForm interval text, for example "10 sec", "5 min", "1 hour" or "1 day".
-    ''' Text with no known unit gives 10 minutes.
-    ''' </summary>
-    Private Function StringToTimeSpan(ByVal str As String) As TimeSpan
-        Dim myTime As New TimeSpan(0, 10, 0)
-        If str.Contains("day") Then
-            str = str.Substring(0, str.IndexOf("day")).Trim
-            myTime = New TimeSpan(Integer.Parse(str), 0, 0, 0)
-        ElseIf str.Contains("hour") Then
-            str = str.Substring(0, str.IndexOf("hour")).Trim
-            myTime = New TimeSpan(Integer.Parse(str), 0, 0)
-        ElseIf str.Contains("min") Then
-            str = str.Substring(0, str.IndexOf("min")).Trim
-            myTime = New TimeSpan(0, Integer.Parse(str), 0)
-        ElseIf str.Contains("sec") Then
-            str = str.Substring(0, str.IndexOf("sec")).Trim
-            myTime = New TimeSpan(0, 0, Integer.Parse(str))
-        End If
-        Return myTime
-    End Function
-
-    ''' <summary>
     ''' An unchecked record entry opens RecordForm and starts recording; a checked one asks and
     ''' stops it. The entry is found by this window's title.
     ''' </summary>
@@ -155,7 +133,7 @@ Partial Public Class DisplayDKM409ProAT
                 isBeingRecordedDKM409ProAT = True
             End If
         Else
-            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording" & MDIParent1.totalDeviceName(int) & "?", _
+            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording " & MDIParent1.totalDeviceName(int) & "?", _
                                                                     "Stop Recording", _
                                                                     MessageBoxButtons.YesNo, _
                                                                     MessageBoxIcon.Question)

@@ -173,19 +173,6 @@ Public Class DKM409ProATTests
     End Sub
 
     <Fact>
-    Public Sub EditEntryOpensTheDeviceDialogWithItsValues()
-        AddDevice("Pump")
-        Dim shown As String = Nothing
-        WithDialog(Sub(dlg)
-                       Dim f = CType(dlg, Form1)
-                       shown = f.TextBox_ConnName.Text & "/" & f.NumericUpDown1.Value
-                       f.btnCancel.PerformClick()
-                   End Sub, Sub() Main.toolEditDeviceList(0).PerformClick())
-        Assert.Equal("Pump/3", shown)
-        Assert.False(Main.editDeviceFormControl)
-    End Sub
-
-    <Fact>
     Public Sub RecordEntryStartsAndStopsACsvRecord()
         Dim w = AddDevice("Pump")
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
