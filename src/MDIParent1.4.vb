@@ -86,8 +86,8 @@ Partial Public Class MDIParent1
                             End Try
                         End If
 
-                        ' Type codes 0-5 pick the matching load routine. Any other code adds the
-                        ' device to the lists but loads no window.
+                        ' Type codes 0-5 pick the matching load routine. Any other code is taken
+                        ' off the lists again, so the lines after it keep their places.
                         If totalDeviceType.Item(m_ChildFormNumber - 1) = 0 Then
                             DKM409LoadFromFile(buff)
                         ElseIf totalDeviceType.Item(m_ChildFormNumber - 1) = 1 Then
@@ -100,6 +100,9 @@ Partial Public Class MDIParent1
                             SubRoutineOfDKM409ProATLoad(buff)
                         ElseIf totalDeviceType.Item(m_ChildFormNumber - 1) = 5 Then
                             SubRoutineOfDKM411Load(buff)
+                        Else
+                            m_ChildFormNumber -= 1
+                            RemoveFromList()
                         End If
                         devLine = mStreamReader.ReadLine()
                     End While

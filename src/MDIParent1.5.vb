@@ -543,6 +543,9 @@ Partial Public Class MDIParent1
                         SubRoutineOfDKM409ProATLoad(splitArray)
                     ElseIf totalDeviceType(m_ChildFormNumber - 1) = 5 Then
                         SubRoutineOfDKM411Load(splitArray)
+                    Else
+                        m_ChildFormNumber -= 1
+                        RemoveFromList()
                     End If
 
                     line = sr.ReadLine

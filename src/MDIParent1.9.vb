@@ -329,7 +329,8 @@ Partial Public Class MDIParent1
         AddHandler tile.MouseDown, AddressOf miniForm_MouseDown
         AddHandler tile.MouseMove, AddressOf miniForm_MouseMove
         AddHandler tile.MouseUp, AddressOf miniForm_MouseUp
-        AddHandler tile.MouseClick, AddressOf miniForm_Click
+        ' A right click only opens the tile's menu.
+        AddHandler tile.MouseClick, Sub(s, e) If e.Button = MouseButtons.Left Then miniForm_Click(s, e)
     End Sub
 
     Private Sub btnDevice_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)

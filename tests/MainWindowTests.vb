@@ -1,0 +1,239 @@
+Imports System.Reflection
+Imports RAINBOW_MultiDev
+
+''' <summary>
+''' Drives the shown main window (the default instance the device windows reach) and answers the
+''' modal dialogs its menus open.
+''' </summary>
+Public Module MainWindowDriver
+
+    Public Function ShowMain() As MDIParent1
+        EnsureStarted()
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        Dim m As MDIParent1 = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
+        ' With no saved layout, the main window's Load opens Add Device: cancel it.
+        WithDialogs(Sub() m.Show(), Press(DialogResult.Cancel))
+        m.Tmr_Poll.Enabled = False
+        m.Tmr_RecordFile.Enabled = False
+        Return m
+    End Function
+
+    Public Sub DropMain()
+        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1.Dispose()
+        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
+    End Sub
+
+    ' What AddDeviceWindow stores before it calls SubRoutineOfDK40 (type 1) or SubRoutineOfDKM411 (5).
+    Public Function AddDevice(ByVal m As MDIParent1, ByVal type As Integer, ByVal name As String) As Form
+        If Not m.arrayComPort.Contains("/dev/ttyUSB9") Then m.arrayComPort.Add("/dev/ttyUSB9") : m.arrayBaudRate.Add(4) : m.arrayScanInterval.Add(1000)
+        m.totalCom.Add("/dev/ttyUSB9") : m.totalBaudRate.Add(4) : m.totalModBus.Add(2)
+        m.totalDeviceName.Add(name) : m.totalScanInterval.Add(1000) : m.totalDeviceType.Add(type)
+        If type = 1 Then m.SubRoutineOfDK40() Else m.SubRoutineOfDKM411()
+        Return m.typeDeviceList.Last()
+    End Function
+
+    ' Runs act and answers, in turn, each modal dialog it opens.
+    Public Sub WithDialogs(ByVal act As Action, ByVal ParamArray answers() As Action(Of Form))
+        Dim seen As New List(Of Form)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
+                               If dlg IsNot Nothing AndAlso seen.Count < answers.Length Then seen.Add(dlg) : answers(seen.Count - 1)(dlg)
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Assert.Equal(answers.Length, seen.Count)
+    End Sub
+
+    Public Function Press(ByVal result As DialogResult) As Action(Of Form)
+        Return Sub(dlg) dlg.DialogResult = result
+    End Function
+
+    ' Types the path into a file dialog and presses its Open or Save button.
+    Public Function PickFile(ByVal path As String) As Action(Of Form)
+        Return Sub(dlg)
+                   Dim all As List(Of Control) = AllControls(dlg)
+                   all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+                   all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+               End Sub
+    End Function
+
+    Private Function AllControls(ByVal c As Control) As List(Of Control)
+        Dim list As New List(Of Control)
+        For Each child As Control In c.Controls
+            list.Add(child) : list.AddRange(AllControls(child))
+        Next
+        Return list
+    End Function
+
+    ' Raises an item's or a control's event the way a click does (Mono's PerformClick skips an
+    ' item whose menu is not open).
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    Public Function Tiles(ByVal m As MDIParent1) As DisplayDKM409ProAT_MiniFrm()
+        Return m.MdiChildren.OfType(Of DisplayDKM409ProAT_MiniFrm).ToArray()
+    End Function
+End Module
+
+''' <summary>The main window's own jobs: configurations, last layout, background, windows, tree, status bar, language.</summary>
+Public Class MainWindowTests
+    Implements IDisposable
+
+    Private ReadOnly m As MDIParent1 = ShowMain()
+    Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DropMain()
+        Directory.Delete(dir, True)
+        File.Delete(lastTimeRainbowFilePath)
+        File.Delete(backGrndPicPath)
+        RAINBOW_MultiDev.My.Settings.AppFirstOpen = True
+    End Sub
+
+    <Fact>
+    Public Sub SaveConfigurationWritesOneLinePerDeviceWithItsWindow()
+        Dim win As Form = AddDevice(m, 1, "Pump")
+        win.Bounds = New Drawing.Rectangle(30, 40, 350, 300)
+        Dim cfg As String = Path.Combine(dir, "a.cfg")
+        WithDialogs(Sub() m.SaveToolStripMenuItem1.PerformClick(), PickFile(cfg), Press(DialogResult.OK))
+        Dim d As DisplayDK40 = win
+        Assert.Equal({"/dev/ttyUSB9;4;Pump;1000;2;1;Pump DK-40;30;40;300;350;0;True;" & d.ident & ";False;;Pump;0;0;114;170"}, File.ReadAllLines(cfg))
+    End Sub
+
+    <Fact>
+    Public Sub LoadConfigurationReplacesTheWindowsAndSkipsALineOfAnUnknownType()
+        AddDevice(m, 1, "Old")
+        Dim cfg As String = Path.Combine(dir, "b.cfg")
+        File.WriteAllLines(cfg, {"/dev/ttyUSB9;4;Odd;1000;7;9;Odd X;0;0;100;100;0;True;1;False",
+                                 "/dev/ttyUSB9;4;Meter;1000;3;5;My meter;20;25;320;400;0;False;4711;False"})
+        WithDialogs(Sub() m.LoadToolStripMenuItem1.PerformClick(), PickFile(cfg))
+        Dim win As DisplayDKM411 = m.typeDeviceList.Single()
+        Assert.Equal({"Meter"}, m.totalDeviceName)
+        Assert.Equal(1, m.m_ChildFormNumber)
+        Assert.Equal({4711L, 20, 25, 400, 320}, {win.ident, win.Left, win.Top, win.Width, win.Height})
+        Assert.Equal("My meter", win.Text)
+        Assert.False(win.Visible)
+        Assert.Equal("My meter", m.RemoveDeviceToolStripMenuItem.DropDownItems.Cast(Of ToolStripItem).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub LoadCancelledWithNoDeviceOffersToAddOne()
+        Dim asked As New List(Of Form)
+        Dim note As Func(Of DialogResult, Action(Of Form)) = Function(r) Sub(dlg)
+                                                                              asked.Add(dlg)
+                                                                              dlg.DialogResult = r
+                                                                          End Sub
+        WithDialogs(Sub() m.LoadToolStripMenuItem1.PerformClick(), Press(DialogResult.Cancel), note(DialogResult.Yes), note(DialogResult.Cancel))
+        Assert.Equal(languageDict("LoadMsgStr2"), asked(0).Text)
+        Assert.IsType(Of Form1)(asked(1))
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAsksAndOnYesTheNextStartBringsTheLayoutAndBackgroundBack()
+        Dim win As Form = AddDevice(m, 1, "Pump")
+        win.Location = New Drawing.Point(15, 25)
+        Dim pic As String = Path.Combine(dir, "bg.png")
+        Dim bmp As New Drawing.Bitmap(8, 8)
+        bmp.Save(pic, Drawing.Imaging.ImageFormat.Png)
+        bmp.Dispose()
+        WithDialogs(Sub() m.ChangeToolStripMenuItem.PerformClick(), PickFile(pic))
+        Assert.NotNull(m.BackgroundImage)
+
+        WithDialogs(Sub() m.Close(), Press(DialogResult.No))
+        Assert.True(m.Visible)
+        WithDialogs(Sub() m.Close(), Press(DialogResult.Yes))
+        Assert.True(m.IsDisposed)
+        Assert.False(RAINBOW_MultiDev.My.Settings.AppFirstOpen)
+
+        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
+        Dim again As MDIParent1 = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
+        again.Show()
+        again.Tmr_Poll.Enabled = False
+        Dim back As Form = again.typeDeviceList.Single()
+        Assert.Equal({"Pump DK-40", "15", "25"}, {back.Text, CStr(back.Left), CStr(back.Top)})
+        Assert.NotNull(again.BackgroundImage)
+        again.ClearToolStripMenuItem.PerformClick()
+        Assert.Null(again.BackgroundImage)
+        Assert.False(File.Exists(backGrndPicPath))
+    End Sub
+
+    <Fact>
+    Public Sub WindowsMenuArrangesListsAndClosesAllWithoutAsking()
+        Dim a As Form = AddDevice(m, 1, "A"), b As Form = AddDevice(m, 5, "B")
+        m.TileVerticalToolStripMenuItem.PerformClick()
+        Assert.True(a.Top = b.Top AndAlso a.Left <> b.Left)
+        m.TileHorizontalToolStripMenuItem.PerformClick()
+        Assert.True(a.Left = b.Left AndAlso a.Top <> b.Top)
+        m.CascadeToolStripMenuItem.PerformClick()
+        Assert.True(a.Left <> b.Left AndAlso a.Top <> b.Top)
+        m.WindowsMenu.ShowDropDown()
+        Assert.Superset(New HashSet(Of String) From {"A DK-40", "B DKM-411"}, m.WindowsMenu.DropDownItems.Cast(Of ToolStripItem).Select(Function(i) i.Text.Substring(i.Text.IndexOf(" "c) + 1)).ToHashSet())
+        m.WindowsMenu.HideDropDown()
+
+        WithDialogs(Sub() m.CloseAllToolStripMenuItem.PerformClick())
+        Assert.Empty(m.MdiChildren)
+        Assert.Empty(m.totalIdentlist)
+        Assert.Equal(0, m.TreeView1.Nodes.Count + m.RemoveDeviceToolStripMenuItem.DropDownItems.Count)
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickInTheTreeHidesAndShowsTheDeviceWindow()
+        Dim win As Form = AddDevice(m, 5, "Meter")
+        m.TreeView1.SelectedNode = m.TreeView1.Nodes(0)
+        Dim e As New TreeNodeMouseClickEventArgs(m.TreeView1.Nodes(0), MouseButtons.Left, 2, 0, 0)
+        Raise(m.TreeView1, "OnNodeMouseDoubleClick", e)
+        Assert.False(win.Visible)
+        Raise(m.TreeView1, "OnNodeMouseDoubleClick", e)
+        Assert.True(win.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub StatusBarTellsTimeoutsOfflineAndAMissingPort()
+        Const port As String = "/dev/ttyUSB63"
+        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & port & " pty,raw,echo=0,link=" & dir & "/dev")
+        Try
+            While Not File.Exists(Path.Combine(dir, "dev"))
+                Threading.Thread.Sleep(20)
+            End While
+            m.MBTimeOutVar = 50
+            m.arrayComPort.Add(port) : m.arrayBaudRate.Add(4) : m.arrayScanInterval.Add(1000)
+            m.totalCom.Add(port) : m.totalBaudRate.Add(4) : m.totalModBus.Add(2)
+            m.totalDeviceName.Add("Pump") : m.totalScanInterval.Add(1000) : m.totalDeviceType.Add(1)
+            m.ConnectStatus = True
+            m.SubRoutineOfDK40()
+            For i As Integer = 1 To 11
+                m.Tmr_Poll_Tick(Nothing, EventArgs.Empty)
+            Next
+            Assert.Equal({languageDict("ReadHoldMsgStr2"), "Pump", languageDict("LngEditorMsg8").ToUpper}, {m.TSSLbl.Text, m.TSSLbl2.Text, m.TSSLbl3.Text})
+            Assert.Equal(Drawing.Color.Red, m.TSSLbl3.ForeColor)
+        Finally
+            m.MBSerPort.Close()
+            m.MBTimeOutVar = 1000
+            socat.Kill()
+            socat.WaitForExit()
+            File.Delete(port)
+        End Try
+        m.Tmr_Poll_Tick(Nothing, EventArgs.Empty)
+        Assert.Equal(port & " : " & languageDict("TmrPollTickStr1"), m.TSSLbl.Text)
+    End Sub
+
+    <Fact>
+    Public Sub LanguageFormSetsTheChosenLanguageForTheNextStart()
+        softwareLanguageStr = "NONE"
+        ' OK with no language chosen asks for one; then the first one is chosen.
+        Dim choose As Action(Of Form) = Sub(lf) lf.BeginInvoke(Sub()
+                                                                     CType(lf, LanguageForm).Button1.PerformClick()
+                                                                     CType(lf, LanguageForm).cmbBx_LngSelect.SelectedIndex = 0
+                                                                     CType(lf, LanguageForm).Button1.PerformClick()
+                                                                 End Sub)
+        ' The menu item stays hidden; its Click is raised as a click would raise it.
+        WithDialogs(Sub() Raise(m.LanguageToolStripMenuItem, "OnClick", EventArgs.Empty), choose, Press(DialogResult.OK), Press(DialogResult.OK))
+        Assert.Equal("ENGLISH", softwareLanguageStr)
+    End Sub
+End Class
