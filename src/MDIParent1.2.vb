@@ -185,6 +185,9 @@ Partial Public Class MDIParent1
                 Catch ee As Exception
                     MessageBox.Show(ee.Message)
                 End Try
+            ElseIf File.Exists(lastTimeRainbowFilePath) Then
+                ' With no device left the last layout is dropped, so removed devices stay removed.
+                File.Delete(lastTimeRainbowFilePath)
             End If
             Try
                 'Close all form

@@ -164,6 +164,14 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub ClosingWithNoDeviceDropsTheLastLayout()
+        CheckAndCreateFolder(lastTimeRainbowDirectory)
+        File.WriteAllText(lastTimeRainbowFilePath, "/dev/ttyUSB9;4;Gone;1000;2;1")
+        WithDialogs(Sub() m.Close(), Press(DialogResult.Yes))
+        Assert.False(File.Exists(lastTimeRainbowFilePath))
+    End Sub
+
+    <Fact>
     Public Sub WindowsMenuArrangesListsAndClosesAllWithoutAsking()
         Dim a As Form = AddDevice(m, 1, "A"), b As Form = AddDevice(m, 5, "B")
         m.TileVerticalToolStripMenuItem.PerformClick()
