@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class DisplayDK40
+Partial Public Class DeviceWindow
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -18,7 +18,7 @@ Partial Public Class DisplayDK40
     Private components As System.ComponentModel.IContainer
 
     ' ListView1 holds one row per decoder slot, in slot order: the caption (also the record
-    ' file's column header) and the reading. Deger_Ata fills the readings by row index.
+    ' file's column header) and the reading. The device's window adds the rows.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Panel1 = New System.Windows.Forms.Panel()
@@ -148,40 +148,6 @@ Partial Public Class DisplayDK40
         Me.ListView1.FullRowSelect = True
         Me.ListView1.GridLines = True
         Me.ListView1.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
-        Me.ListView1.Items.AddRange(New System.Windows.Forms.ListViewItem() {
-            New System.Windows.Forms.ListViewItem(New String() {"Register 0", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 1", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 2", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 3", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 4", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 5", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 6", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 7", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 8", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 9", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 10", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 11", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 12-13", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 14-15", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 16-17", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 18-19", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 20-21", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 22-23", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 24-25", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Registers 26-27", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 32", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 33", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Register 34", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Dec Min", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Line Frequency", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Line Ser.", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"DC Voltage", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"DC Minimum", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"DC Maximum", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Arrow Symbol", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Silent Compressor Start Count", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"Manual Fire Sensor Impulses", "-"}),
-            New System.Windows.Forms.ListViewItem(New String() {"System Status", "-"})})
         Me.ListView1.Name = "ListView1"
         Me.ListView1.View = System.Windows.Forms.View.Details
         '
@@ -196,12 +162,12 @@ Partial Public Class DisplayDK40
         Me.ColumnHeader2.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.ColumnHeader2.Width = 140
         '
-        'DisplayDK40
+        'DeviceWindow
         '
-        Me.ClientSize = New System.Drawing.Size(440, 640)
+        Me.ClientSize = New System.Drawing.Size(440, 480)
         Me.Controls.Add(Me.ListView1)
         Me.Controls.Add(Me.Panel1)
-        Me.Name = "DisplayDK40"
+        Me.Name = "DeviceWindow"
         Me.Panel1.ResumeLayout(False)
         Me.Panel1.PerformLayout()
         Me.ResumeLayout(False)
