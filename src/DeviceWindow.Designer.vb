@@ -164,7 +164,7 @@ Partial Public Class DeviceWindow
         '
         'DeviceWindow
         '
-        Me.ClientSize = New System.Drawing.Size(440, 480)
+        Me.ClientSize = New System.Drawing.Size(440, 420)
         Me.Controls.Add(Me.ListView1)
         Me.Controls.Add(Me.Panel1)
         Me.Name = "DeviceWindow"

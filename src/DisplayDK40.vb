@@ -16,7 +16,6 @@ Public Class DisplayDK40
             "Registers 24-25", "Registers 26-27", "Register 32", "Register 33", "Register 34", "Dec Min",
             "Line Frequency", "Line Ser.", "DC Voltage", "DC Minimum", "DC Maximum", "Arrow Symbol",
             "Silent Compressor Start Count", "Manual Fire Sensor Impulses", "System Status"})
-        ClientSize = New Size(440, 640)
     End Sub
 
     ''' <summary>
