@@ -123,7 +123,7 @@ Partial Public Class DeviceWindow
     ''' Reads RecordForm's interval text: "30 sec" gives 00:00:30, "2 hour" 02:00:00, "1 day"
     ''' 1.00:00:00. Text with none of the units gives 10 minutes.
     ''' </summary>
-    Private Function StringToTimeSpan(ByVal str As String) As TimeSpan
+    Friend Shared Function StringToTimeSpan(ByVal str As String) As TimeSpan
         Dim tspn As New TimeSpan(0, 10, 0)
         If str.Contains("day") Then
             tspn = New TimeSpan(Int32.Parse(str.Substring(0, str.IndexOf("day")).Trim()), 0, 0, 0)

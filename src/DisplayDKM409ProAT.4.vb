@@ -121,8 +121,8 @@ Partial Public Class DisplayDKM409ProAT
         If Not MDIParent1.toolRecordDeviceList(int).Checked Then
             Dim recForm As New RecordForm(int)
             If recForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                recordInterval = StringToTimeSpan(recForm.recordInterval)
-                recordIntervalDKM409ProAT = StringToTimeSpan(recForm.recordInterval)
+                recordInterval = DeviceWindow.StringToTimeSpan(recForm.recordInterval)
+                recordIntervalDKM409ProAT = DeviceWindow.StringToTimeSpan(recForm.recordInterval)
                 lastRecordTimeDKM409ProAT = DateTime.Now
                 recordFileName = recForm.recordFileName
                 recordFileNameTemp = recForm.recordFileNameTemp
