@@ -297,6 +297,7 @@ Partial Class Display409
         '
         Me.VerticalLabel1.Location = New System.Drawing.Point(10, 55)
         Me.VerticalLabel1.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel1.Text = ""
         Me.VerticalLabel1.Name = "VerticalLabel1"
         Me.VerticalLabel1.TabIndex = 3
         '
@@ -321,6 +322,7 @@ Partial Class Display409
         '
         Me.VerticalLabel2.Location = New System.Drawing.Point(56, 55)
         Me.VerticalLabel2.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel2.Text = ""
         Me.VerticalLabel2.Name = "VerticalLabel2"
         Me.VerticalLabel2.TabIndex = 6
         '
@@ -345,6 +347,7 @@ Partial Class Display409
         '
         Me.VerticalLabel3.Location = New System.Drawing.Point(102, 55)
         Me.VerticalLabel3.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel3.Text = ""
         Me.VerticalLabel3.Name = "VerticalLabel3"
         Me.VerticalLabel3.TabIndex = 9
         '
@@ -369,6 +372,7 @@ Partial Class Display409
         '
         Me.VerticalLabel4.Location = New System.Drawing.Point(148, 55)
         Me.VerticalLabel4.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel4.Text = ""
         Me.VerticalLabel4.Name = "VerticalLabel4"
         Me.VerticalLabel4.TabIndex = 12
         '
@@ -393,6 +397,7 @@ Partial Class Display409
         '
         Me.VerticalLabel5.Location = New System.Drawing.Point(194, 55)
         Me.VerticalLabel5.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel5.Text = ""
         Me.VerticalLabel5.Name = "VerticalLabel5"
         Me.VerticalLabel5.TabIndex = 15
         '
@@ -417,6 +422,7 @@ Partial Class Display409
         '
         Me.VerticalLabel6.Location = New System.Drawing.Point(240, 55)
         Me.VerticalLabel6.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel6.Text = ""
         Me.VerticalLabel6.Name = "VerticalLabel6"
         Me.VerticalLabel6.TabIndex = 18
         '
@@ -441,6 +447,7 @@ Partial Class Display409
         '
         Me.VerticalLabel7.Location = New System.Drawing.Point(286, 55)
         Me.VerticalLabel7.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel7.Text = ""
         Me.VerticalLabel7.Name = "VerticalLabel7"
         Me.VerticalLabel7.TabIndex = 21
         '
@@ -465,6 +472,7 @@ Partial Class Display409
         '
         Me.VerticalLabel8.Location = New System.Drawing.Point(332, 55)
         Me.VerticalLabel8.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel8.Text = ""
         Me.VerticalLabel8.Name = "VerticalLabel8"
         Me.VerticalLabel8.TabIndex = 24
         '
@@ -489,6 +497,7 @@ Partial Class Display409
         '
         Me.VerticalLabel9.Location = New System.Drawing.Point(378, 55)
         Me.VerticalLabel9.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel9.Text = ""
         Me.VerticalLabel9.Name = "VerticalLabel9"
         Me.VerticalLabel9.TabIndex = 27
         '
@@ -513,6 +522,7 @@ Partial Class Display409
         '
         Me.VerticalLabel10.Location = New System.Drawing.Point(424, 55)
         Me.VerticalLabel10.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel10.Text = ""
         Me.VerticalLabel10.Name = "VerticalLabel10"
         Me.VerticalLabel10.TabIndex = 30
         '
@@ -537,6 +547,7 @@ Partial Class Display409
         '
         Me.VerticalLabel11.Location = New System.Drawing.Point(470, 55)
         Me.VerticalLabel11.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel11.Text = ""
         Me.VerticalLabel11.Name = "VerticalLabel11"
         Me.VerticalLabel11.TabIndex = 33
         '
@@ -561,6 +572,7 @@ Partial Class Display409
         '
         Me.VerticalLabel12.Location = New System.Drawing.Point(516, 55)
         Me.VerticalLabel12.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel12.Text = ""
         Me.VerticalLabel12.Name = "VerticalLabel12"
         Me.VerticalLabel12.TabIndex = 36
         '
@@ -585,6 +597,7 @@ Partial Class Display409
         '
         Me.VerticalLabel13.Location = New System.Drawing.Point(562, 55)
         Me.VerticalLabel13.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel13.Text = ""
         Me.VerticalLabel13.Name = "VerticalLabel13"
         Me.VerticalLabel13.TabIndex = 39
         '
@@ -609,6 +622,7 @@ Partial Class Display409
         '
         Me.VerticalLabel14.Location = New System.Drawing.Point(608, 55)
         Me.VerticalLabel14.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel14.Text = ""
         Me.VerticalLabel14.Name = "VerticalLabel14"
         Me.VerticalLabel14.TabIndex = 42
         '
@@ -633,6 +647,7 @@ Partial Class Display409
         '
         Me.VerticalLabel15.Location = New System.Drawing.Point(654, 55)
         Me.VerticalLabel15.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel15.Text = ""
         Me.VerticalLabel15.Name = "VerticalLabel15"
         Me.VerticalLabel15.TabIndex = 45
         '
@@ -657,6 +672,7 @@ Partial Class Display409
         '
         Me.VerticalLabel16.Location = New System.Drawing.Point(700, 55)
         Me.VerticalLabel16.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel16.Text = ""
         Me.VerticalLabel16.Name = "VerticalLabel16"
         Me.VerticalLabel16.TabIndex = 48
         '
@@ -681,6 +697,7 @@ Partial Class Display409
         '
         Me.VerticalLabel17.Location = New System.Drawing.Point(746, 55)
         Me.VerticalLabel17.Size = New System.Drawing.Size(20, 140)
+        Me.VerticalLabel17.Text = ""
         Me.VerticalLabel17.Name = "VerticalLabel17"
         Me.VerticalLabel17.TabIndex = 51
         '

@@ -1,0 +1,297 @@
+Imports System.Reflection
+Imports RAINBOW_MultiDev
+
+''' <summary>
+''' The DKM-409 window (device type 0) as the main window makes, fills, records, edits and removes
+''' it. Each test shows a fresh main window and answers the dialogs from a timer.
+''' </summary>
+Public Class Display409Tests
+    Implements IDisposable
+
+    Private ReadOnly main As MDIParent1
+    Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Public Sub New()
+        ProgramStart.EnsureStarted()
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        main = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
+        ' With no saved configuration, the main window's Load opens Add Device: cancel it.
+        WithDialog(Sub(dlg) dlg.DialogResult = DialogResult.Cancel, Sub() main.Show())
+        main.Tmr_Poll.Enabled = False
+        main.Tmr_RecordFile.Enabled = False
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.Dispose()
+        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
+        Directory.Delete(dir, True)
+    End Sub
+
+    ' What AddDeviceWindow has stored before it calls SubRoutineOfDKM409.
+    Private Function AddDevice(ByVal name As String) As Display409
+        main.totalCom.Add("/dev/ttyUSB9") : main.totalBaudRate.Add(4) : main.totalDeviceName.Add(name)
+        main.totalModBus.Add(1) : main.totalDeviceType.Add(0) : main.totalScanInterval.Add(1000)
+        GetType(MDIParent1).GetMethod("SubRoutineOfDKM409", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
+        Return DirectCast(main.typeDeviceList.Last(), Display409)
+    End Function
+
+    ' Runs answer on the first modal dialog that act opens.
+    Friend Shared Sub WithDialog(ByVal answer As Action(Of Form), ByVal act As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
+                               If dlg IsNot Nothing Then t.Stop() : answer(dlg)
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    ' A poll's decoded values: 61 slots as Oku_DKG409 returns them, set where given.
+    Private Shared Function Values(ByVal ParamArray slotValue() As Double) As Double()
+        Dim v(63) As Double
+        For i As Integer = 0 To slotValue.Length - 1 Step 2
+            v(CInt(slotValue(i))) = slotValue(i + 1)
+        Next
+        Return v
+    End Function
+
+    <Fact>
+    Public Sub RecordEntryAsksForFileAndIntervalThenRowsFollowTheHeaderUntilStopped()
+        Dim opened As Boolean = False
+        ' Right after the device is added, EnableDisableRecord only enables the Record menu.
+        WithDialog(Sub(dlg)
+                       opened = True
+                       dlg.DialogResult = DialogResult.Cancel
+                   End Sub, Sub() AddDevice("Pump"))
+        Assert.False(opened)
+        Dim dev As Display409 = DirectCast(main.typeDeviceList(0), Display409)
+        Assert.True(main.RecordDeviceToolStripMenuItem.Enabled)
+
+        WithDialog(Sub(dlg)
+                       CType(dlg, RecordForm).txtFolderPath.Text = dir
+                       CType(dlg, RecordForm).Button1.PerformClick()
+                   End Sub, Sub() main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        Assert.True(main.toolRecordDeviceList(0).Checked)
+        Assert.Equal({True, False}, {dev.ChcBxYes.Checked, dev.ChcBxNo.Checked})
+        Assert.Equal("5 min", dev.Label99.Text)
+
+        dev.Deger_Ata_409(Values(22, 230.5, 60, 4512.3), True)
+        Dim csv As String = Directory.GetFiles(dir, "*.csv").Single()
+        Assert.Equal("Pump_" & DateTime.Now.Year & ".csv", Path.GetFileName(csv))
+        Dim lines() As String = File.ReadAllLines(csv)
+        Assert.StartsWith("Date;Time;V1;V2;V3;I1;", lines(0))
+        Assert.Equal(lines(0).Split(";"c).Length, lines(1).Split(";"c).Length)
+        Assert.Equal({"230.5", "4512.3"}, {lines(1).Split(";"c)(2), lines(1).Split(";"c).Last()})
+
+        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        Assert.False(main.toolRecordDeviceList(0).Checked)
+        Assert.Equal({False, True}, {dev.ChcBxYes.Checked, dev.ChcBxNo.Checked})
+        dev.Deger_Ata_409(Values(22, 230.5), True)
+        Assert.Equal(2, File.ReadAllLines(csv).Length)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveEntryAsksThenRemovesTheDeviceEverywhere()
+        Dim dev As Display409 = AddDevice("Pump")
+        WithDialog(Sub(box) box.DialogResult = DialogResult.No, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        Assert.False(dev.IsDisposed)
+        Assert.Single(main.totalIdentlist)
+
+        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        Assert.True(dev.IsDisposed)
+        Assert.Equal(0, main.m_ChildFormNumber)
+        Assert.Empty(main.totalIdentlist)
+        Assert.Empty(main.typeDeviceList)
+        Assert.Empty(main.toolDeviceButtonDict)
+        Assert.Equal({0, 0, 0}, {main.RecordDeviceToolStripMenuItem.DropDownItems.Count, main.TreeView1.Nodes.Count, main.CihazEkleToolStripMenuItem.DropDownItems.Count})
+    End Sub
+
+    <Fact>
+    Public Sub EditEntryOpensTheDeviceDialogWithItsValues()
+        AddDevice("Pump")
+        Dim shown As String = Nothing
+        ' No menu holds the edit entries, so their Click is raised the way a click would raise it.
+        WithDialog(Sub(dlg)
+                       Dim f = CType(dlg, Form1)
+                       shown = f.TextBox_ConnName.Text & "/" & f.NumericUpDown1.Value
+                       f.btnCancel.PerformClick()
+                   End Sub, Sub() GetType(ToolStripItem).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.toolEditDeviceList(0), {EventArgs.Empty}))
+        Assert.Equal("Pump/1", shown)
+        Assert.False(main.editDeviceFormControl)
+    End Sub
+
+    <Fact>
+    Public Sub FieldsUpTo999_99KeepTwoDecimalsUpTo9999_9OneAboveNoneAnd43To47AlwaysTwo()
+        Dim dev As Display409 = AddDevice("Pump")
+        dev.Deger_Ata_409(Values(22, 999.99, 23, 1000, 24, 9999.9, 25, 10000, 43, 12345.678, 56, 10000.4), False)
+        Assert.Equal({"999.99", "1000.0", "9999.9", "10000", "12345.68"}, {dev.TextBox1.Text, dev.TextBox2.Text, dev.TextBox3.Text, dev.TextBox8.Text, dev.TextBox26.Text})
+        Assert.Equal("10000%", dev.VerticalLabel17.Text)
+    End Sub
+
+    <Fact>
+    Public Sub BarsStayInsideTheirRangeWhileTheLabelsShowTheReading()
+        Dim dev As Display409 = AddDevice("Pump")
+        dev.Deger_Ata_409(Values(1, 130, 2, 50.5, 3, -5, 4, 42.6), False)
+        Assert.Equal({100, 50, 0, 43}, {dev.MyVerticalProgressBar1.Value, dev.MyVerticalProgressBar2.Value, dev.MyVerticalProgressBar3.Value, dev.MyVerticalProgressBar4.Value})
+        Assert.Equal({"130.00%", "50.50%", "-5.00%"}, {dev.VerticalLabel1.Text, dev.VerticalLabel2.Text, dev.VerticalLabel3.Text})
+    End Sub
+
+    <Fact>
+    Public Sub ARecordFileOfAnEarlierYearMovesToThisYearAfterItsBakRowsAreMerged()
+        Dim dev As Display409 = AddDevice("Pump")
+        Dim thisYear As String = Path.Combine(dir, "Pump_" & DateTime.Now.Year)
+        File.WriteAllLines(thisYear & ".csv", {"header"})
+        File.WriteAllLines(thisYear & ".bak", {"kept row"})
+        dev.recordFileName = Path.Combine(dir, "Pump_2001.csv")
+        dev.recordFileNameTemp = Path.Combine(dir, "Pump_2001.bak")
+        dev.isBeingRecorded = True
+
+        dev.Deger_Ata_409(Values(22, 230.5), True)
+        Assert.Equal(thisYear & ".csv", dev.recordFileName)
+        Assert.Equal(thisYear & ".bak", dev.recordFileNameTemp)
+        Assert.False(File.Exists(thisYear & ".bak"))
+        Dim lines() As String = File.ReadAllLines(thisYear & ".csv")
+        Assert.Equal({"header", "kept row"}, lines.Take(2))
+        Assert.Equal("230.5", lines(2).Split(";"c)(2))
+        Assert.Single(Directory.GetFiles(dir))
+    End Sub
+
+    <Fact>
+    Public Sub ARowTheRecordFileCannotTakeGoesToTheBakFileWithoutHeader()
+        Dim dev As Display409 = AddDevice("Pump")
+        Dim name As String = Path.Combine(dir, "Pump_" & DateTime.Now.Year)
+        Directory.CreateDirectory(name & ".csv")
+        dev.recordFileName = name & ".csv"
+        dev.recordFileNameTemp = name & ".bak"
+        dev.isBeingRecorded = True
+
+        dev.Deger_Ata_409(Values(22, 230.5), True)
+        Dim lines() As String = File.ReadAllLines(name & ".bak")
+        Assert.Single(lines)
+        Assert.Equal(40, lines(0).Split(";"c).Length)
+    End Sub
+End Class
+
+''' <summary>
+''' The DKM-409 jobs as a user runs them: the device stand-in plays slave 1 from
+''' stubs/DeviceStandIn/samples/dkm409.txt over a socat link whose program end is a port the
+''' program lists (/dev/ttyUSB<n>), and the device is added through Manage Devices -> Add Device.
+''' </summary>
+Public Class Display409LinkTests
+    Implements IDisposable
+
+    Private ReadOnly port As String = "/dev/ttyUSB" & New Random().Next(1000, 9999)
+    Private ReadOnly deviceEnd As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly socat As Process
+    Private standIn As Process
+    Private ReadOnly main As MDIParent1
+
+    Public Sub New()
+        ProgramStart.EnsureStarted()
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        socat = Process.Start("socat", "pty,raw,echo=0,link=" & port & " pty,raw,echo=0,link=" & deviceEnd)
+        While Not File.Exists(deviceEnd)
+            Threading.Thread.Sleep(20)
+        End While
+        StartStandIn()
+        main = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
+        Display409Tests.WithDialog(Sub(dlg) dlg.DialogResult = DialogResult.Cancel, Sub() main.Show())
+        main.MBTimeOutVar = 300
+        Display409Tests.WithDialog(Sub(dlg)
+                                       Dim f As Form1 = CType(dlg, Form1)
+                                       f.ComboBox_SlcDevice.SelectedItem = "DKM-409"
+                                       f.ComboBox_Comport.DataSource = IO.Ports.SerialPort.GetPortNames()
+                                       f.ComboBox_Comport.SelectedItem = port
+                                       f.NumericUpDown1.Value = 1
+                                       f.TextBox_ConnName.Text = "Pump"
+                                       f.btnOK.PerformClick()
+                                   End Sub, Sub() main.AddDeviceToolStripMenuItem1.PerformClick())
+        main.Tmr_Poll.Enabled = False
+        main.Tmr_RecordFile.Enabled = False
+    End Sub
+
+    Private Sub StartStandIn()
+        Dim root As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..")
+        Dim exe As String = Path.GetFullPath(Path.Combine(root, "stubs", "DeviceStandIn", "bin", "Debug", "net48", "DeviceStandIn.exe"))
+        Dim regs As String = Path.GetFullPath(Path.Combine(root, "stubs", "DeviceStandIn", "samples", "dkm409.txt"))
+        standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & deviceEnd & " 1=""" & regs & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        standIn.StandardOutput.ReadLine()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        main.MBSerPort.Close()
+        main.Dispose()
+        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
+        standIn.Kill()
+        socat.Kill()
+    End Sub
+
+    Private Function Device() As Display409
+        Return DirectCast(main.typeDeviceList(0), Display409)
+    End Function
+
+    Private Sub Poll()
+        main.Tmr_Poll_Tick(Nothing, EventArgs.Empty)
+        main.Tmr_Poll.Enabled = False
+    End Sub
+
+    <Fact>
+    Public Sub AddDevicePassesTheIdentityCheckAndOpensTheWindow()
+        Assert.Equal("DKM-409", main.TSSLbl3.Text)
+        Assert.Equal("Pump DKM-409", Device().Text)
+        Assert.Equal({port, "1", "Pump", "1000"}, {Device().Label94.Text, Device().Label88.Text, Device().Label89.Text, Device().Label96.Text})
+        Assert.Equal("Pump DKM-409", main.RecordDeviceToolStripMenuItem.DropDownItems(0).Text)
+    End Sub
+
+    <Fact>
+    Public Sub APollFillsBarsLabelsAndFieldsFromTheDevicesRegisters()
+        Poll()
+        Dim dev As Display409 = Device()
+        Assert.Equal(3, dev.ComboBox1.SelectedIndex)
+        Assert.Equal({"3.12%", "18.45%", "4.25%"}, {dev.VerticalLabel1.Text, dev.VerticalLabel2.Text, dev.VerticalLabel17.Text})
+        Assert.Equal({3, 18, 4}, {dev.MyVerticalProgressBar1.Value, dev.MyVerticalProgressBar2.Value, dev.MyVerticalProgressBar17.Value})
+        Assert.Equal({"230.50", "5.20", "3457.4", "0.95", "50.00", "12346", "70000", "4512.3"},
+                     {dev.TextBox1.Text, dev.TextBox8.Text, dev.TextBox25.Text, dev.TextBox26.Text, dev.TextBox4.Text, dev.TextBox32.Text, dev.TextBox39.Text, dev.TextBox30.Text})
+    End Sub
+
+    <Fact>
+    Public Sub AChosenComboEntryIsWrittenToRegister0AtTheNextPoll()
+        Poll()
+        Device().ComboBox1.SelectedIndex = 5
+        ' The register address a DK-40's two-block poll leaves behind.
+        main.MBDtAddrVar = 120
+        Poll()
+        ' Put the combo back without a write: the next read brings register 0 from the device.
+        Device().ComboBox1.SelectedIndex = 0
+        Device().writeSingleFlag = False
+        Poll()
+        Assert.Equal(5, Device().ComboBox1.SelectedIndex)
+    End Sub
+
+    <Fact>
+    Public Sub TenFailedPollsMarkTheDeviceOfflineUntilItAnswersAgain()
+        Poll()
+        standIn.Kill()
+        standIn.WaitForExit()
+        For i As Integer = 1 To 9
+            Poll()
+        Next
+        Assert.True(main.toolRecordDeviceList(0).Enabled)
+        Poll()
+        Assert.False(main.toolRecordDeviceList(0).Enabled)
+        Assert.True(main.totalControlBoolean(0))
+        Poll()
+        Assert.Equal(languageDict("LngEditorMsg8").ToUpper, main.TSSLbl3.Text)
+
+        ' The requests sent while it was away reach the new stand-in first: let it drop them.
+        StartStandIn()
+        Threading.Thread.Sleep(200)
+        Poll()
+        Assert.True(main.toolRecordDeviceList(0).Enabled)
+        Assert.False(main.totalControlBoolean(0))
+    End Sub
+End Class
