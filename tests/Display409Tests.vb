@@ -228,6 +228,10 @@ Public Class Display409LinkTests
         RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
         standIn.Kill()
         socat.Kill()
+        socat.WaitForExit()
+        ' A killed socat leaves its links behind.
+        File.Delete(port)
+        File.Delete(deviceEnd)
     End Sub
 
     Private Function Device() As Display409
