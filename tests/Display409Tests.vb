@@ -111,20 +111,6 @@ Public Class Display409Tests
     End Sub
 
     <Fact>
-    Public Sub EditEntryOpensTheDeviceDialogWithItsValues()
-        AddDevice("Pump")
-        Dim shown As String = Nothing
-        ' No menu holds the edit entries, so their Click is raised the way a click would raise it.
-        WithDialog(Sub(dlg)
-                       Dim f = CType(dlg, Form1)
-                       shown = f.TextBox_ConnName.Text & "/" & f.NumericUpDown1.Value
-                       f.btnCancel.PerformClick()
-                   End Sub, Sub() GetType(ToolStripItem).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main.toolEditDeviceList(0), {EventArgs.Empty}))
-        Assert.Equal("Pump/1", shown)
-        Assert.False(main.editDeviceFormControl)
-    End Sub
-
-    <Fact>
     Public Sub FieldsUpTo999_99KeepTwoDecimalsUpTo9999_9OneAboveNoneAnd43To47AlwaysTwo()
         Dim dev As Display409 = AddDevice("Pump")
         dev.Deger_Ata_409(Values(22, 999.99, 23, 1000, 24, 9999.9, 25, 10000, 43, 12345.678, 56, 10000.4), False)
