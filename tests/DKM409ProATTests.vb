@@ -1,47 +1,11 @@
-Imports System.Globalization
-Imports System.Threading
-
 ''' <summary>The DKM-409ProAT window: layout, menu entries, poll display, ratio rules and recording.</summary>
 Public Class DKM409ProATTests
     Implements IDisposable
 
-    Public Sub New()
-        EnsureStarted()
-        Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
-    End Sub
+    Private ReadOnly main As MDIParent1 = ShowMain()
 
-    ' Each test gets a fresh main window default instance (the one the device window's code reaches).
     Public Sub Dispose() Implements IDisposable.Dispose
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
-    End Sub
-
-    Private Shared ReadOnly Property Main As MDIParent1
-        Get
-            Return RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
-        End Get
-    End Property
-
-    ' The lists AddDeviceWindow fills before it calls SubRoutineOfDKM409ProAT.
-    Private Shared Function AddDevice(ByVal name As String) As DisplayDKM409ProAT
-        Main.totalCom.Add("COM7") : Main.totalBaudRate.Add(0) : Main.totalDeviceName.Add(name)
-        Main.totalModBus.Add(3) : Main.totalDeviceType.Add(4) : Main.totalScanInterval.Add(1000)
-        Main.SubRoutineOfDKM409ProAT()
-        Return CType(Main.typeDeviceList.Last(), DisplayDKM409ProAT)
-    End Function
-
-    ' Runs answer on the first modal dialog that act opens.
-    Private Shared Sub WithDialog(ByVal answer As Action(Of Form), ByVal act As Action)
-        Dim t As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                               If dlg IsNot Nothing Then t.Stop() : answer(dlg)
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
+        DropMain()
     End Sub
 
     ' Registers 20480 to 20543 (the poll block) and 69, 70 (ratios) of the stand-in's sample file.
@@ -52,7 +16,7 @@ Public Class DKM409ProATTests
     End Function
 
     ' The poll's decoding of the sample block, with the ratios as the first poll sets them.
-    Private Shared Function SampleReadings(ByVal w As DisplayDKM409ProAT) As Double()
+    Private Function SampleReadings(ByVal w As DisplayDKM409ProAT) As Double()
         Dim regs = SampleRegisters()
         Dim bytes(127) As Byte
         For i As Integer = 0 To 63
@@ -60,18 +24,18 @@ Public Class DKM409ProATTests
             bytes(2 * i) = CByte(v >> 8) : bytes(2 * i + 1) = CByte(v And &HFF)
         Next
         w.currRatio = regs(69) : w.voltRatio = regs(70) : w.actRatio = regs(69) * regs(70) / 10
-        Return Main.Read_DKM409ProAT(bytes)
+        Return main.Read_DKM409ProAT(bytes)
     End Function
 
     <Fact>
     Public Sub AddedDeviceOpensItsWindowWithInfoFilledAndRecordMenuOn()
-        Dim w = AddDevice("Pump")
+        Dim w As DisplayDKM409ProAT = AddDevice(main, 4, "Pump", "COM7", 3)
         Assert.Equal("Pump DKM-409ProAT", w.Text)
         Assert.Equal({"COM7", "3", "Pump", "1000", "DKM-409ProAT", "NO"},
                      {w.Lbl_Info_Conn_ComPort_Val.Text, w.Lbl_Info_Dev_ModBusAdd_Val.Text, w.Lbl_Info_Dev_DevName_Val.Text,
                       w.Lbl_Info_Conn_ScanInt_Val.Text, w.Lbl_Info_Dev_DevType_Val.Text, w.Lbl_Info_Record_isRec_Val.Text})
         ' EnableDisableRecord turned the Record menu on without opening the record dialog.
-        Assert.True(Main.RecordDeviceToolStripMenuItem.Enabled)
+        Assert.True(main.RecordDeviceToolStripMenuItem.Enabled)
         Assert.Empty(Application.OpenForms.OfType(Of RecordForm)())
     End Sub
 
@@ -97,7 +61,7 @@ Public Class DKM409ProATTests
 
     <Fact>
     Public Sub PollOfTheSampleDeviceFillsValuesAndUnits()
-        Dim w = AddDevice("Pump")
+        Dim w As DisplayDKM409ProAT = AddDevice(main, 4, "Pump")
         w.UpdateValuesDKM409ProATNoCoeff(SampleReadings(w), False)
         Assert.Equal({"230.5", "V", "399.8", "V", "125.4", "A", "79.9", "kW", "26.2", "kVAr", "84.1", "kVA", "0.950"},
                      {w.Lbl_RTM_V1RMS_Val.Text, w.Lbl_RTM_V1RMS_Unt.Text, w.Label4.Text, w.Label7.Text, w.Lbl_RTM_I1_Val.Text,
@@ -107,7 +71,7 @@ Public Class DKM409ProATTests
 
     <Fact>
     Public Sub FailedPollShowsBlankValues()
-        Dim w = AddDevice("Pump")
+        Dim w As DisplayDKM409ProAT = AddDevice(main, 4, "Pump")
         w.UpdateValuesDKM409ProATNoCoeff(SampleReadings(w), False)
         w.NothingValueDKM409ProAT()
         Assert.All({w.Lbl_RTM_V1RMS_Val, w.Lbl_RTM_I1_Unt, w.Label14, w.Label16, w.Label60, w.Label64}, Sub(l) Assert.Equal("---", l.Text))
@@ -162,26 +126,20 @@ Public Class DKM409ProATTests
 
     <Fact>
     Public Sub RemoveDeviceEntryAsksAndRemovesTheDeviceEverywhere()
-        Dim w = AddDevice("Pump")
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() Main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
-        Assert.True(w.IsDisposed)
-        Assert.Empty(Main.totalIdentlist)
-        Assert.Empty(Main.RecordDeviceToolStripMenuItem.DropDownItems)
-        Assert.Equal(0, Main.TreeView1.Nodes.Count)
-        Assert.False(Main.toolDeviceMiniFormDict.ContainsKey(w.ident))
-        Assert.Equal(0, Main.m_ChildFormNumber)
+        Dim w As DisplayDKM409ProAT = AddDevice(main, 4, "Pump")
+        RemoveEntry(main, Press(DialogResult.Yes))
+        AssertRemovedEverywhere(main, w)
+        Assert.False(main.toolDeviceMiniFormDict.ContainsKey(w.ident))
     End Sub
 
     <Fact>
     Public Sub RecordEntryStartsAndStopsACsvRecord()
-        Dim w = AddDevice("Pump")
+        Dim w As DisplayDKM409ProAT = AddDevice(main, 4, "Pump")
         Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-        WithDialog(Sub(dlg)
-                       Dim r = CType(dlg, RecordForm)
-                       r.txtFolderPath.Text = folder
-                       r.cmbRecordInterval.SelectedIndex = 0
-                       r.Button1.PerformClick()
-                   End Sub, Sub() Main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        RecordEntry(main, Sub(dlg)
+                              CType(dlg, RecordForm).cmbRecordInterval.SelectedIndex = 0
+                              RecordTo(folder)(dlg)
+                          End Sub)
         Assert.True(isBeingRecordedDKM409ProAT)
         Assert.Equal(TimeSpan.FromSeconds(10), recordIntervalDKM409ProAT)
         Assert.Equal("YES", w.Lbl_Info_Record_isRec_Val.Text)
@@ -191,7 +149,7 @@ Public Class DKM409ProATTests
         Assert.Equal("PUMP DKM-409PROAT", IO.File.ReadAllLines(csv)(0))
         Assert.EndsWith(";79.9 kW;26.2 kVAr;0.950 ;121.74;399.6 V;", IO.File.ReadAllLines(csv).Last())
 
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() Main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        RecordEntry(main, Press(DialogResult.Yes))
         Assert.Equal("NO", w.Lbl_Info_Record_isRec_Val.Text)
         w.UpdateValuesDKM409ProATNoCoeff(SampleReadings(w), True)
         Assert.Equal(4, IO.File.ReadAllLines(csv).Length)

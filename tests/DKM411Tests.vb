@@ -1,66 +1,19 @@
 Imports RAINBOW_MultiDev
 
 ''' <summary>
-''' The DKM-411 window (device type 5) as the main window makes, fills, records, edits and removes
+''' The DKM-411 window (device type 5) as the main window makes, fills, records and removes
 ''' it. Each test shows a fresh main window (its device windows are only shown, and only then ask
 ''' before closing, inside a shown main window) and answers the dialogs from a timer.
 ''' </summary>
 Public Class DKM411Tests
     Implements IDisposable
 
-    Private ReadOnly main As MDIParent1
+    Private ReadOnly main As MDIParent1 = ShowMain()
     Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    Public Sub New()
-        ProgramStart.EnsureStarted()
-        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
-        main = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
-        ' With no saved configuration, the main window's Load opens Add Device: cancel it.
-        WithDialog(Sub(dlg) dlg.DialogResult = DialogResult.Cancel, Sub() main.Show())
-        main.Tmr_Poll.Enabled = False
-        main.Tmr_RecordFile.Enabled = False
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        main.Dispose()
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
+        DropMain()
         Directory.Delete(dir, True)
-    End Sub
-
-    ' What AddDeviceWindow has stored before it calls SubRoutineOfDKM411.
-    Private Function AddDevice(ByVal name As String) As DisplayDKM411
-        main.totalCom.Add("/dev/ttyUSB9") : main.totalBaudRate.Add(4) : main.totalDeviceName.Add(name)
-        main.totalModBus.Add(1) : main.totalDeviceType.Add(5) : main.totalScanInterval.Add(1000)
-        main.SubRoutineOfDKM411()
-        Return DirectCast(main.typeDeviceList.Last(), DisplayDKM411)
-    End Function
-
-    ' Runs answer on the first modal dialog that act opens.
-    Private Shared Sub WithDialog(ByVal answer As Action(Of Form), ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                               If dlg IsNot Nothing Then t.Stop() : answer(dlg)
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
-    ' No menu holds the edit entries, and Mono's PerformClick skips an item outside a menu, so the
-    ' entry's Click is raised the way a click would raise it.
-    Private Shared Sub RaiseClick(ByVal entry As ToolStripItem)
-        GetType(ToolStripItem).GetMethod("OnClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(entry, {EventArgs.Empty})
-    End Sub
-
-    Private Sub StartRecord(ByVal entry As ToolStripItem)
-        WithDialog(Sub(dlg)
-                       CType(dlg, RecordForm).txtFolderPath.Text = dir
-                       CType(dlg, RecordForm).Button1.PerformClick()
-                   End Sub, Sub() entry.PerformClick())
     End Sub
 
     ' The two blocks one poll reads, as Tmr_Poll_Tick lays them out: &H5000 from byte 0 and
@@ -86,7 +39,7 @@ Public Class DKM411Tests
 
     <Fact>
     Public Sub EachReadingLandsOnItsPageWithItsUnit()
-        Dim dev As DisplayDKM411 = AddDevice("Pump")
+        Dim dev As DisplayDKM411 = AddDevice(main, 5, "Pump")
         dev.voltRatio = 1 : dev.currRatio = 20 : dev.actRatio = 2
         dev.UpdateValuesDKM411NoCoeff(main.Read_DKM411(PollData({{0, 2301}, {12, 524}, {26, 3352}, {45, 950}}, Energy)), False)
 
@@ -118,24 +71,19 @@ Public Class DKM411Tests
 
     <Fact>
     Public Sub RemoveEntryAsksThenRemovesTheDeviceEverywhere()
-        Dim dev As DisplayDKM411 = AddDevice("Pump")
-        WithDialog(Sub(box) box.DialogResult = DialogResult.No, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        Dim dev As DisplayDKM411 = AddDevice(main, 5, "Pump")
+        RemoveEntry(main, Press(DialogResult.No))
         Assert.False(dev.IsDisposed)
         Assert.Single(main.totalIdentlist)
 
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
-        Assert.True(dev.IsDisposed)
-        Assert.Equal(0, main.m_ChildFormNumber)
-        Assert.Empty(main.totalIdentlist)
-        Assert.Empty(main.typeDeviceList)
-        Assert.Empty(main.toolDeviceButtonDict)
-        Assert.Equal({0, 0, 0}, {main.RecordDeviceToolStripMenuItem.DropDownItems.Count, main.TreeView1.Nodes.Count, main.CihazEkleToolStripMenuItem.DropDownItems.Count})
+        RemoveEntry(main, Press(DialogResult.Yes))
+        AssertRemovedEverywhere(main, dev)
     End Sub
 
     <Fact>
     Public Sub RecordEntryStartsAndStopsARecordWhoseRowsCarryTheEnergyUnits()
-        Dim dev As DisplayDKM411 = AddDevice("Pump")
-        StartRecord(main.RecordDeviceToolStripMenuItem.DropDownItems(0))
+        Dim dev As DisplayDKM411 = AddDevice(main, 5, "Pump")
+        RecordEntry(main, RecordTo(dir))
         Assert.True(main.toolRecordDeviceList(0).Checked)
         Assert.Equal("YES", dev.Lbl_Info_Record_isRec_Val.Text)
 
@@ -149,7 +97,7 @@ Public Class DKM411Tests
         Assert.Equal(44, row.Length)
         Assert.Equal({"230.1 V", "1234567.8 kWh", "5432.1 kWh", "0.0 kVArh", "8760.5", "70000"}, {row(2), row(32), row(33), row(34), row(36), row(42)})
 
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        RecordEntry(main, Press(DialogResult.Yes))
         Assert.False(main.toolRecordDeviceList(0).Checked)
         dev.UpdateValuesDKM411NoCoeff(main.Read_DKM411(PollData({{0, 2301}}, Energy)), True)
         Assert.Equal(4, File.ReadAllLines(csv).Length)
@@ -159,18 +107,15 @@ Public Class DKM411Tests
     Public Sub EntriesOfALoadedDeviceRecordAndRemoveItsOwnWindow()
         ' What MDIParent1_Load has stored from a saved line before it calls SubRoutineOfDKM411Load.
         main.m_ChildFormNumber += 1
-        main.totalCom.Add("/dev/ttyUSB9") : main.totalBaudRate.Add(4) : main.totalDeviceName.Add("Pump")
-        main.totalModBus.Add(1) : main.totalDeviceType.Add(5) : main.totalScanInterval.Add(1000)
+        AddEntries(main, 5, "Pump", address:=1)
         main.SubRoutineOfDKM411Load("/dev/ttyUSB9;4;Pump;1000;1;5;Pump DKM-411;10;10;300;400;0;True;123456789;False".Split(";"c))
         Dim dev As DisplayDKM411 = DirectCast(main.typeDeviceList(0), DisplayDKM411)
         Assert.Equal(123456789L, dev.ident)
 
-        StartRecord(main.RecordDeviceToolStripMenuItem.DropDownItems(0))
+        RecordEntry(main, RecordTo(dir))
         Assert.True(dev.isBeingRecorded)
 
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
-        Assert.True(dev.IsDisposed)
-        Assert.Empty(main.totalIdentlist)
-        Assert.Empty(main.RecordDeviceToolStripMenuItem.DropDownItems)
+        RemoveEntry(main, Press(DialogResult.Yes))
+        AssertRemovedEverywhere(main, dev)
     End Sub
 End Class

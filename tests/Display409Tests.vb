@@ -1,53 +1,18 @@
-Imports System.Reflection
 Imports RAINBOW_MultiDev
 
 ''' <summary>
-''' The DKM-409 window (device type 0) as the main window makes, fills, records, edits and removes
+''' The DKM-409 window (device type 0) as the main window makes, fills, records and removes
 ''' it. Each test shows a fresh main window and answers the dialogs from a timer.
 ''' </summary>
 Public Class Display409Tests
     Implements IDisposable
 
-    Private ReadOnly main As MDIParent1
+    Private ReadOnly main As MDIParent1 = ShowMain()
     Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    Public Sub New()
-        ProgramStart.EnsureStarted()
-        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
-        main = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
-        ' With no saved configuration, the main window's Load opens Add Device: cancel it.
-        WithDialog(Sub(dlg) dlg.DialogResult = DialogResult.Cancel, Sub() main.Show())
-        main.Tmr_Poll.Enabled = False
-        main.Tmr_RecordFile.Enabled = False
-    End Sub
-
     Public Sub Dispose() Implements IDisposable.Dispose
-        main.Dispose()
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
+        DropMain()
         Directory.Delete(dir, True)
-    End Sub
-
-    ' What AddDeviceWindow has stored before it calls SubRoutineOfDKM409.
-    Private Function AddDevice(ByVal name As String) As Display409
-        main.totalCom.Add("/dev/ttyUSB9") : main.totalBaudRate.Add(4) : main.totalDeviceName.Add(name)
-        main.totalModBus.Add(1) : main.totalDeviceType.Add(0) : main.totalScanInterval.Add(1000)
-        GetType(MDIParent1).GetMethod("SubRoutineOfDKM409", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(main, Nothing)
-        Return DirectCast(main.typeDeviceList.Last(), Display409)
-    End Function
-
-    ' Runs answer on the first modal dialog that act opens.
-    Friend Shared Sub WithDialog(ByVal answer As Action(Of Form), ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal)
-                               If dlg IsNot Nothing Then t.Stop() : answer(dlg)
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
     End Sub
 
     ' A poll's decoded values: 61 slots as Oku_DKG409 returns them, set where given.
@@ -61,20 +26,12 @@ Public Class Display409Tests
 
     <Fact>
     Public Sub RecordEntryAsksForFileAndIntervalThenRowsFollowTheHeaderUntilStopped()
-        Dim opened As Boolean = False
-        ' Right after the device is added, EnableDisableRecord only enables the Record menu.
-        WithDialog(Sub(dlg)
-                       opened = True
-                       dlg.DialogResult = DialogResult.Cancel
-                   End Sub, Sub() AddDevice("Pump"))
-        Assert.False(opened)
+        ' Right after the device is added, EnableDisableRecord only enables the Record menu (no dialog).
+        WithDialogs(Sub() AddDevice(main, 0, "Pump"))
         Dim dev As Display409 = DirectCast(main.typeDeviceList(0), Display409)
         Assert.True(main.RecordDeviceToolStripMenuItem.Enabled)
 
-        WithDialog(Sub(dlg)
-                       CType(dlg, RecordForm).txtFolderPath.Text = dir
-                       CType(dlg, RecordForm).Button1.PerformClick()
-                   End Sub, Sub() main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        RecordEntry(main, RecordTo(dir))
         Assert.True(main.toolRecordDeviceList(0).Checked)
         Assert.Equal({True, False}, {dev.ChcBxYes.Checked, dev.ChcBxNo.Checked})
         Assert.Equal("5 min", dev.Label99.Text)
@@ -87,7 +44,7 @@ Public Class Display409Tests
         Assert.Equal(lines(0).Split(";"c).Length, lines(1).Split(";"c).Length)
         Assert.Equal({"230.5", "4512.3"}, {lines(1).Split(";"c)(2), lines(1).Split(";"c).Last()})
 
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RecordDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        RecordEntry(main, Press(DialogResult.Yes))
         Assert.False(main.toolRecordDeviceList(0).Checked)
         Assert.Equal({False, True}, {dev.ChcBxYes.Checked, dev.ChcBxNo.Checked})
         dev.Deger_Ata_409(Values(22, 230.5), True)
@@ -96,23 +53,18 @@ Public Class Display409Tests
 
     <Fact>
     Public Sub RemoveEntryAsksThenRemovesTheDeviceEverywhere()
-        Dim dev As Display409 = AddDevice("Pump")
-        WithDialog(Sub(box) box.DialogResult = DialogResult.No, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
+        Dim dev As Display409 = AddDevice(main, 0, "Pump")
+        RemoveEntry(main, Press(DialogResult.No))
         Assert.False(dev.IsDisposed)
         Assert.Single(main.totalIdentlist)
 
-        WithDialog(Sub(box) box.DialogResult = DialogResult.Yes, Sub() main.RemoveDeviceToolStripMenuItem.DropDownItems(0).PerformClick())
-        Assert.True(dev.IsDisposed)
-        Assert.Equal(0, main.m_ChildFormNumber)
-        Assert.Empty(main.totalIdentlist)
-        Assert.Empty(main.typeDeviceList)
-        Assert.Empty(main.toolDeviceButtonDict)
-        Assert.Equal({0, 0, 0}, {main.RecordDeviceToolStripMenuItem.DropDownItems.Count, main.TreeView1.Nodes.Count, main.CihazEkleToolStripMenuItem.DropDownItems.Count})
+        RemoveEntry(main, Press(DialogResult.Yes))
+        AssertRemovedEverywhere(main, dev)
     End Sub
 
     <Fact>
     Public Sub FieldsUpTo999_99KeepTwoDecimalsUpTo9999_9OneAboveNoneAnd43To47AlwaysTwo()
-        Dim dev As Display409 = AddDevice("Pump")
+        Dim dev As Display409 = AddDevice(main, 0, "Pump")
         dev.Deger_Ata_409(Values(22, 999.99, 23, 1000, 24, 9999.9, 25, 10000, 43, 12345.678, 56, 10000.4), False)
         Assert.Equal({"999.99", "1000.0", "9999.9", "10000", "12345.68"}, {dev.TextBox1.Text, dev.TextBox2.Text, dev.TextBox3.Text, dev.TextBox8.Text, dev.TextBox26.Text})
         Assert.Equal("10000%", dev.VerticalLabel17.Text)
@@ -120,7 +72,7 @@ Public Class Display409Tests
 
     <Fact>
     Public Sub BarsStayInsideTheirRangeWhileTheLabelsShowTheReading()
-        Dim dev As Display409 = AddDevice("Pump")
+        Dim dev As Display409 = AddDevice(main, 0, "Pump")
         dev.Deger_Ata_409(Values(1, 130, 2, 50.5, 3, -5, 4, 42.6), False)
         Assert.Equal({100, 50, 0, 43}, {dev.MyVerticalProgressBar1.Value, dev.MyVerticalProgressBar2.Value, dev.MyVerticalProgressBar3.Value, dev.MyVerticalProgressBar4.Value})
         Assert.Equal({"130.00%", "50.50%", "-5.00%"}, {dev.VerticalLabel1.Text, dev.VerticalLabel2.Text, dev.VerticalLabel3.Text})
@@ -128,7 +80,7 @@ Public Class Display409Tests
 
     <Fact>
     Public Sub ARecordFileOfAnEarlierYearMovesToThisYearAfterItsBakRowsAreMerged()
-        Dim dev As Display409 = AddDevice("Pump")
+        Dim dev As Display409 = AddDevice(main, 0, "Pump")
         Dim thisYear As String = Path.Combine(dir, "Pump_" & DateTime.Now.Year)
         File.WriteAllLines(thisYear & ".csv", {"header"})
         File.WriteAllLines(thisYear & ".bak", {"kept row"})
@@ -148,7 +100,7 @@ Public Class Display409Tests
 
     <Fact>
     Public Sub ARowTheRecordFileCannotTakeGoesToTheBakFileWithoutHeader()
-        Dim dev As Display409 = AddDevice("Pump")
+        Dim dev As Display409 = AddDevice(main, 0, "Pump")
         Dim name As String = Path.Combine(dir, "Pump_" & DateTime.Now.Year)
         Directory.CreateDirectory(name & ".csv")
         dev.recordFileName = name & ".csv"
@@ -170,54 +122,19 @@ End Class
 Public Class Display409LinkTests
     Implements IDisposable
 
-    Private ReadOnly port As String = "/dev/ttyUSB" & New Random().Next(1000, 9999)
-    Private ReadOnly deviceEnd As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-    Private ReadOnly socat As Process
-    Private standIn As Process
+    Private ReadOnly link As New DeviceLink("/dev/ttyUSB" & New Random().Next(1000, 9999))
     Private ReadOnly main As MDIParent1
 
     Public Sub New()
-        ProgramStart.EnsureStarted()
-        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
-        socat = Process.Start("socat", "pty,raw,echo=0,link=" & port & " pty,raw,echo=0,link=" & deviceEnd)
-        While Not File.Exists(deviceEnd)
-            Threading.Thread.Sleep(20)
-        End While
-        StartStandIn()
-        main = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
-        Display409Tests.WithDialog(Sub(dlg) dlg.DialogResult = DialogResult.Cancel, Sub() main.Show())
+        link.StartStandIn(1, "dkm409.txt")
+        main = ShowMain()
         main.MBTimeOutVar = 300
-        Display409Tests.WithDialog(Sub(dlg)
-                                       Dim f As Form1 = CType(dlg, Form1)
-                                       f.ComboBox_SlcDevice.SelectedItem = "DKM-409"
-                                       f.ComboBox_Comport.DataSource = IO.Ports.SerialPort.GetPortNames()
-                                       f.ComboBox_Comport.SelectedItem = port
-                                       f.NumericUpDown1.Value = 1
-                                       f.TextBox_ConnName.Text = "Pump"
-                                       f.btnOK.PerformClick()
-                                   End Sub, Sub() main.AddDeviceToolStripMenuItem1.PerformClick())
-        main.Tmr_Poll.Enabled = False
-        main.Tmr_RecordFile.Enabled = False
-    End Sub
-
-    Private Sub StartStandIn()
-        Dim root As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..")
-        Dim exe As String = Path.GetFullPath(Path.Combine(root, "stubs", "DeviceStandIn", "bin", "Debug", "net48", "DeviceStandIn.exe"))
-        Dim regs As String = Path.GetFullPath(Path.Combine(root, "stubs", "DeviceStandIn", "samples", "dkm409.txt"))
-        standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & deviceEnd & " 1=""" & regs & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        standIn.StandardOutput.ReadLine()
+        AddDeviceAsUser(main, 0, "Pump", link.Port)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        main.MBSerPort.Close()
-        main.Dispose()
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
-        standIn.Kill()
-        socat.Kill()
-        socat.WaitForExit()
-        ' A killed socat leaves its links behind.
-        File.Delete(port)
-        File.Delete(deviceEnd)
+        DropMain()
+        link.Dispose()
     End Sub
 
     Private Function Device() As Display409
@@ -233,7 +150,7 @@ Public Class Display409LinkTests
     Public Sub AddDevicePassesTheIdentityCheckAndOpensTheWindow()
         Assert.Equal("DKM-409", main.TSSLbl3.Text)
         Assert.Equal("Pump DKM-409", Device().Text)
-        Assert.Equal({port, "1", "Pump", "1000"}, {Device().Label94.Text, Device().Label88.Text, Device().Label89.Text, Device().Label96.Text})
+        Assert.Equal({link.Port, "1", "Pump", "1000"}, {Device().Label94.Text, Device().Label88.Text, Device().Label89.Text, Device().Label96.Text})
         Assert.Equal("Pump DKM-409", main.RecordDeviceToolStripMenuItem.DropDownItems(0).Text)
     End Sub
 
@@ -265,8 +182,7 @@ Public Class Display409LinkTests
     <Fact>
     Public Sub TenFailedPollsMarkTheDeviceOfflineUntilItAnswersAgain()
         Poll()
-        standIn.Kill()
-        standIn.WaitForExit()
+        link.StopStandIn()
         For i As Integer = 1 To 9
             Poll()
         Next
@@ -278,7 +194,7 @@ Public Class Display409LinkTests
         Assert.Equal(languageDict("LngEditorMsg8").ToUpper, main.TSSLbl3.Text)
 
         ' The requests sent while it was away reach the new stand-in first: let it drop them.
-        StartStandIn()
+        link.StartStandIn(1, "dkm409.txt")
         Threading.Thread.Sleep(200)
         Poll()
         Assert.True(main.toolRecordDeviceList(0).Enabled)

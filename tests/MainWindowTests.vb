@@ -1,85 +1,4 @@
-Imports System.Reflection
 Imports RAINBOW_MultiDev
-
-''' <summary>
-''' Drives the shown main window (the default instance the device windows reach) and answers the
-''' modal dialogs its menus open.
-''' </summary>
-Public Module MainWindowDriver
-
-    Public Function ShowMain() As MDIParent1
-        EnsureStarted()
-        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
-        Dim m As MDIParent1 = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
-        ' With no saved layout, the main window's Load opens Add Device: cancel it.
-        WithDialogs(Sub() m.Show(), Press(DialogResult.Cancel))
-        m.Tmr_Poll.Enabled = False
-        m.Tmr_RecordFile.Enabled = False
-        Return m
-    End Function
-
-    Public Sub DropMain()
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1.Dispose()
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
-    End Sub
-
-    ' What AddDeviceWindow stores before it calls SubRoutineOfDK40 (type 1) or SubRoutineOfDKM411 (5).
-    Public Function AddDevice(ByVal m As MDIParent1, ByVal type As Integer, ByVal name As String) As Form
-        If Not m.arrayComPort.Contains("/dev/ttyUSB9") Then m.arrayComPort.Add("/dev/ttyUSB9") : m.arrayBaudRate.Add(4) : m.arrayScanInterval.Add(1000)
-        m.totalCom.Add("/dev/ttyUSB9") : m.totalBaudRate.Add(4) : m.totalModBus.Add(2)
-        m.totalDeviceName.Add(name) : m.totalScanInterval.Add(1000) : m.totalDeviceType.Add(type)
-        If type = 1 Then m.SubRoutineOfDK40() Else m.SubRoutineOfDKM411()
-        Return m.typeDeviceList.Last()
-    End Function
-
-    ' Runs act and answers, in turn, each modal dialog it opens.
-    Public Sub WithDialogs(ByVal act As Action, ByVal ParamArray answers() As Action(Of Form))
-        Dim seen As New List(Of Form)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim dlg As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
-                               If dlg IsNot Nothing AndAlso seen.Count < answers.Length Then seen.Add(dlg) : answers(seen.Count - 1)(dlg)
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Dispose()
-        End Try
-        Assert.Equal(answers.Length, seen.Count)
-    End Sub
-
-    Public Function Press(ByVal result As DialogResult) As Action(Of Form)
-        Return Sub(dlg) dlg.DialogResult = result
-    End Function
-
-    ' Types the path into a file dialog and presses its Open or Save button.
-    Public Function PickFile(ByVal path As String) As Action(Of Form)
-        Return Sub(dlg)
-                   Dim all As List(Of Control) = AllControls(dlg)
-                   all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                   all.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-               End Sub
-    End Function
-
-    Private Function AllControls(ByVal c As Control) As List(Of Control)
-        Dim list As New List(Of Control)
-        For Each child As Control In c.Controls
-            list.Add(child) : list.AddRange(AllControls(child))
-        Next
-        Return list
-    End Function
-
-    ' Raises an item's or a control's event the way a click does (Mono's PerformClick skips an
-    ' item whose menu is not open).
-    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
-    Public Function Tiles(ByVal m As MDIParent1) As DisplayDKM409ProAT_MiniFrm()
-        Return m.MdiChildren.OfType(Of DisplayDKM409ProAT_MiniFrm).ToArray()
-    End Function
-End Module
 
 ''' <summary>The main window's own jobs: configurations, last layout, background, windows, tree, status bar, language.</summary>
 Public Class MainWindowTests
@@ -151,10 +70,7 @@ Public Class MainWindowTests
         Assert.True(m.IsDisposed)
         Assert.False(RAINBOW_MultiDev.My.Settings.AppFirstOpen)
 
-        RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1 = Nothing
-        Dim again As MDIParent1 = RAINBOW_MultiDev.My.MyProject.Forms.RAINBOW_MultiDev_MDIParent1
-        again.Show()
-        again.Tmr_Poll.Enabled = False
+        Dim again As MDIParent1 = ShowMain(firstStart:=False)
         Dim back As Form = again.typeDeviceList.Single()
         Assert.Equal({"Pump DK-40", "15", "25"}, {back.Text, CStr(back.Left), CStr(back.Top)})
         Assert.NotNull(again.BackgroundImage)
@@ -203,18 +119,11 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub StatusBarTellsTimeoutsOfflineAndAMissingPort()
-        Const port As String = "/dev/ttyUSB63"
-        Dim socat As Process = Process.Start("socat", "pty,raw,echo=0,link=" & port & " pty,raw,echo=0,link=" & dir & "/dev")
+        Dim link As New DeviceLink("/dev/ttyUSB63")
         Try
-            While Not File.Exists(Path.Combine(dir, "dev"))
-                Threading.Thread.Sleep(20)
-            End While
             m.MBTimeOutVar = 50
-            m.arrayComPort.Add(port) : m.arrayBaudRate.Add(4) : m.arrayScanInterval.Add(1000)
-            m.totalCom.Add(port) : m.totalBaudRate.Add(4) : m.totalModBus.Add(2)
-            m.totalDeviceName.Add("Pump") : m.totalScanInterval.Add(1000) : m.totalDeviceType.Add(1)
+            AddDevice(m, 1, "Pump", link.Port)
             m.ConnectStatus = True
-            m.SubRoutineOfDK40()
             For i As Integer = 1 To 11
                 m.Tmr_Poll_Tick(Nothing, EventArgs.Empty)
             Next
@@ -223,12 +132,10 @@ Public Class MainWindowTests
         Finally
             m.MBSerPort.Close()
             m.MBTimeOutVar = 1000
-            socat.Kill()
-            socat.WaitForExit()
-            File.Delete(port)
+            link.Dispose()
         End Try
         m.Tmr_Poll_Tick(Nothing, EventArgs.Empty)
-        Assert.Equal(port & " : " & languageDict("TmrPollTickStr1"), m.TSSLbl.Text)
+        Assert.Equal(link.Port & " : " & languageDict("TmrPollTickStr1"), m.TSSLbl.Text)
     End Sub
 
     <Fact>

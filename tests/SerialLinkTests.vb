@@ -44,24 +44,16 @@ End Class
 Public Class SerialLinkTests
     Implements IDisposable
 
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "rainbow-link-" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly socat As Process
-    Private ReadOnly standIn As Process
+    Private ReadOnly slave As String = Path.GetTempFileName()
+    Private ReadOnly link As New DeviceLink()
     Private ReadOnly main As RAINBOW_MultiDev.MDIParent1
 
     Public Sub New()
         ProgramStart.EnsureStarted()
-        Directory.CreateDirectory(dir)
-        File.WriteAllLines(Path.Combine(dir, "slave1.txt"), {"# test slave", "94 409", "95 7"})
-        socat = Process.Start("socat", "pty,raw,echo=0,link=" & dir & "/prog pty,raw,echo=0,link=" & dir & "/dev")
-        While Not File.Exists(Path.Combine(dir, "dev"))
-            Threading.Thread.Sleep(20)
-        End While
-        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "DeviceStandIn", "bin", "Debug", "net48", "DeviceStandIn.exe"))
-        standIn = Process.Start(New ProcessStartInfo("mono", """" & exe & """ " & dir & "/dev 1=" & dir & "/slave1.txt") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        standIn.StandardOutput.ReadLine()
+        File.WriteAllLines(slave, {"# test slave", "94 409", "95 7"})
+        link.StartStandIn(1, slave)
         main = New RAINBOW_MultiDev.MDIParent1()
-        main.MBSerPort.PortName = dir & "/prog"
+        main.MBSerPort.PortName = link.Port
         main.MBSerPort.Open()
         main.ConnectStatus = True
         main.readHold = True
@@ -71,12 +63,10 @@ Public Class SerialLinkTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        If Not standIn.HasExited Then standIn.Kill()
-        socat.Kill()
         main.MBSerPort.Close()
         main.Dispose()
-        socat.WaitForExit()
-        Directory.Delete(dir, True)
+        link.Dispose()
+        File.Delete(slave)
     End Sub
 
     Private Function Read(ByVal address As UShort, ByVal words As Byte) As Byte
