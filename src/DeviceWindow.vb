@@ -138,23 +138,6 @@ Partial Public Class DeviceWindow
     End Function
 
     ''' <summary>
-    ''' Merges each .bak file into the .csv of the same name in dirname and deletes it. A .bak with
-    ''' no matching .csv, or one that fails, stays for a later attempt.
-    ''' </summary>
-    Private Sub AppendBakFiles(ByVal dirname As String)
-        For Each bakFile As String In Directory.GetFiles(dirname, "*.bak")
-            Dim csvFile As String = bakFile.Replace(".bak", ".csv")
-            If File.Exists(csvFile) Then
-                Try
-                    File.AppendAllLines(csvFile, File.ReadAllLines(bakFile))
-                    File.Delete(bakFile)
-                Catch ex As Exception
-                End Try
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
     ''' Appends one row (date and time of stamp, then the values) to the yearly record file, as
     ''' Display409's WriteValuesToFile_2 does: a new file gets the header first, a file name of an
     ''' earlier year ("name_2023.csv") moves to the current year, and when the .csv cannot be
@@ -164,7 +147,7 @@ Partial Public Class DeviceWindow
         If recordFileName = Nothing Then Return
         Dim index As Integer = recordFileName.LastIndexOf("_")
         Dim tempYear As Integer = Val(recordFileName.Substring(index + 1, 4))
-        AppendBakFiles(Path.GetDirectoryName(recordFileName))
+        Display409.AppendBakFiles(Path.GetDirectoryName(recordFileName))
         If DateTime.Now.Year <> tempYear Then
             recordFileName = recordFileName.Substring(0, index + 1) & DateTime.Now.Year & ".csv"
             recordFileNameTemp = recordFileName.Substring(0, index + 1) & DateTime.Now.Year & ".bak"

@@ -363,7 +363,7 @@ Partial Public Class Display409
     ''' Merges each .bak file into the .csv of the same name in dirname. A .bak with no matching
     ''' .csv is left as it is.
     ''' </summary>
-    Private Sub AppendBakFiles(ByVal dirname As String)
+    Friend Shared Sub AppendBakFiles(ByVal dirname As String)
         Dim bakFiles() As String = Directory.GetFiles(dirname, "*.bak")
         For Each bakFile In bakFiles
             Dim csvFile As String = bakFile.Replace(".bak", ".csv")
