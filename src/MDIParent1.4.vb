@@ -48,6 +48,11 @@ Partial Public Class MDIParent1
                         Dim buff() As String
                         Dim delimeter() As Char = sep.ToCharArray
                         buff = devLine.Trim.Split(delimeter)
+                        ' The fields are read before the count or any list changes. CByte limits the
+                        ' Modbus address to 0-255; a larger, non-numeric or missing field throws, and
+                        ' the Catch below stops reading the remaining lines with nothing of this one
+                        ' left behind.
+                        Dim lineFields() As Object = {CInt(buff(1)), CInt(buff(3)), CByte(buff(4)), CInt(buff(5))}
                         m_ChildFormNumber += 1
                         ' arrayComPort keeps one entry per distinct port, with the baud and
                         ' interval of the first device seen on it. The total* lists get one entry
@@ -61,8 +66,6 @@ Partial Public Class MDIParent1
                         totalBaudRate.Add(CInt(buff(1)))
                         totalDeviceName.Add(buff(2))
                         totalCom.Add(buff(0))
-                        ' CByte limits the Modbus address to 0-255; a larger or non-numeric field
-                        ' throws, and the Catch below stops reading the remaining lines.
                         totalModBus.Add(CByte(buff(4)))
                         totalDeviceType.Add(CInt(buff(5)))
                         totalScanInterval.Add(CInt(buff(3)))

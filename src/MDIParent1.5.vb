@@ -501,6 +501,9 @@ Partial Public Class MDIParent1
                     ' type.
                     splitArray = line.Trim.Split(splitStrChar)
 
+                    ' The fields are read before the count or any list changes, so a line that can't
+                    ' be read throws into the Catch below and leaves nothing behind.
+                    Dim lineFields() As Object = {CInt(splitArray(1)), CInt(splitArray(3)), CByte(splitArray(4)), CInt(splitArray(5))}
                     ' The counter is incremented first, so m_ChildFormNumber - 1 is this line's
                     ' index in the total* lists.
                     m_ChildFormNumber += 1

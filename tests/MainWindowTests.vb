@@ -42,6 +42,28 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub LoadConfigurationKeepsTheDevicesBeforeALineThatCantBeReadAndPollsThem()
+        Dim link As New DeviceLink("/dev/ttyUSB71")
+        Try
+            link.StartStandIn(1, "dkm409.txt")
+            m.MBTimeOutVar = 300
+            Dim cfg As String = Path.Combine(dir, "c.cfg")
+            File.WriteAllLines(cfg, {link.Port & ";4;Pump;1000;1;0;Pump DKM-409;0;0;300;400;0;True;1234;False", "hello world"})
+            WithDialogs(Sub() m.LoadToolStripMenuItem1.PerformClick(), PickFile(cfg))
+            Assert.Equal(1, m.m_ChildFormNumber)
+            Assert.Equal({link.Port}, m.arrayComPort)
+            Assert.Equal({link.Port}, m.totalCom)
+            Assert.IsType(Of Display409)(m.typeDeviceList.Single())
+            m.Tmr_Poll_Tick(Nothing, EventArgs.Empty)
+            Assert.Equal({languageDict("ReadOK!"), "Pump"}, {m.TSSLbl.Text, m.TSSLbl2.Text})
+        Finally
+            m.MBSerPort.Close()
+            m.MBTimeOutVar = 1000
+            link.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LoadCancelledWithNoDeviceOffersToAddOne()
         Dim asked As New List(Of Form)
         Dim note As Func(Of DialogResult, Action(Of Form)) = Function(r) Sub(dlg)
@@ -69,9 +91,12 @@ Public Class MainWindowTests
         WithDialogs(Sub() m.Close(), Press(DialogResult.Yes))
         Assert.True(m.IsDisposed)
         Assert.False(RAINBOW_MultiDev.My.Settings.AppFirstOpen)
+        ' A line that can't be read ends the layout with nothing of it left behind.
+        File.AppendAllText(lastTimeRainbowFilePath, "hello world" & vbCrLf)
 
         Dim again As MDIParent1 = ShowMain(firstStart:=False)
         Dim back As Form = again.typeDeviceList.Single()
+        Assert.Equal(1, again.m_ChildFormNumber)
         Assert.Equal({"Pump DK-40", "15", "25"}, {back.Text, CStr(back.Left), CStr(back.Top)})
         Assert.NotNull(again.BackgroundImage)
         again.ClearToolStripMenuItem.PerformClick()
