@@ -67,7 +67,7 @@ Partial Public Class MDIParent1
 
                     Try
 
-                        strFile = New FileStream(lastTimeRainbowFilePath, FileMode.OpenOrCreate)
+                        strFile = New FileStream(lastTimeRainbowFilePath, FileMode.Create)
                         rainbowStreamWriter = New StreamWriter(strFile, System.Text.Encoding.UTF8)
                         Dim X As Integer 'baudrate
                         Dim Y As String 'comport
@@ -311,7 +311,8 @@ Partial Public Class MDIParent1
     End Function
 
     Public Function ReadHoldingRegister() As Byte
-        ' Stays 5 when MBNumOfBlckVar is 0 or an exception occurs before any block finishes.
+        ' Stays 5 when MBNumOfBlckVar is 0; an exception makes it 4. A block that fails ends the
+        ' read with its status.
         Dim RdHoldRegState As Byte = 5
         Dim Rd_Status As Byte = 0
         Dim i As Integer = 0
@@ -390,6 +391,7 @@ Partial Public Class MDIParent1
                         strTemp = languageDict("LngEditorMsg7") + " : " + MBErrCode(MBFuncErrCode)
                         RdHoldRegState = 2
                         TSSLbl.Text = strTemp
+                        Return 2
 
                     Case 3
                         strTemp = languageDict("ReadHoldMsgStr2")
@@ -405,9 +407,11 @@ Partial Public Class MDIParent1
                         strTemp = languageDict("ReadHoldMsgStr3")
                         RdHoldRegState = 4
                         TSSLbl.Text = strTemp
+                        Return 4
                 End Select
             Next
         Catch ex As Exception
+            RdHoldRegState = 4
         End Try
         Return RdHoldRegState
 

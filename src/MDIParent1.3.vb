@@ -22,8 +22,9 @@ Partial Public Class MDIParent1
         '4 byte
         For k = 44 To 92 Step 4            'Tahmini
             ' Four-byte values arrive low word first: bytes k, k+1 form the low word and k+2, k+3
-            ' the high word. For example, bytes 00 01 00 02 give 2*65536 + 1 = 131073.
-            a = dataArr(k + 2) * (16777216) + dataArr(k + 3) * (65536) + dataArr(k) * (256) + dataArr(k + 1)
+            ' the high word. For example, bytes 00 01 00 02 give 2*65536 + 1 = 131073. The sum is
+            ' read as signed, so FF FF FF FF gives -1.
+            a = Convert.ToInt32(Hex(dataArr(k + 2) * Convert.ToUInt32(16777216) + dataArr(k + 3) * (65536) + dataArr(k) * (256) + dataArr(k + 1)), 16)
             sonuc(g) = a * 0.1
             g = g + 1
         Next
@@ -58,7 +59,7 @@ Partial Public Class MDIParent1
         sonuc(g) = sonuc(g) * 0.01
         g = g + 1
         For k = 138 To 166 Step 4
-            sonuc(g) = dataArr(k + 2) * (16777216) + dataArr(k + 3) * (65536) + dataArr(k) * (256) + dataArr(k + 1)
+            sonuc(g) = dataArr(k + 2) * Convert.ToUInt32(16777216) + dataArr(k + 3) * (65536) + dataArr(k) * (256) + dataArr(k + 1)
             ' Only the first four of these eight values (k = 138 to 150) are scaled by 0.1; the
             ' last four stay raw.
             If k < 154 Then sonuc(g) = sonuc(g) * 0.1
@@ -67,7 +68,7 @@ Partial Public Class MDIParent1
         sonuc(g) = (dataArr(170) * 256 + dataArr(171)) * 0.01
         g = g + 1
         For k = 172 To 184 Step 4
-            sonuc(g) = dataArr(k + 2) * (16777216) + dataArr(k + 3) * (65536) + dataArr(k) * (256) + dataArr(k + 1)
+            sonuc(g) = dataArr(k + 2) * Convert.ToUInt32(16777216) + dataArr(k + 3) * (65536) + dataArr(k) * (256) + dataArr(k + 1)
             sonuc(g) = sonuc(g) * 0.1
             g = g + 1
         Next

@@ -17,10 +17,10 @@ Partial Public Class MDIParent1
             ' default background.
             If System.IO.File.Exists(backGrndPicPath) And Not My.Settings.AppFirstOpen Then
                 Me.BackgroundImageLayout = ImageLayout.Stretch
-                Dim fsImg1 As System.IO.FileStream
-                fsImg1 = New System.IO.FileStream(backGrndPicPath, FileMode.Open, FileAccess.Read)
-                Me.BackgroundImage = System.Drawing.Image.FromStream(fsImg1)
-                fsImg1.Close()
+                ' The picture is copied, so the file is closed and the copy needs no open stream.
+                Using fsImg1 As System.IO.FileStream = New System.IO.FileStream(backGrndPicPath, FileMode.Open, FileAccess.Read), img1 As Image = System.Drawing.Image.FromStream(fsImg1)
+                    Me.BackgroundImage = New Bitmap(img1)
+                End Using
             End If
         Catch ex As Exception
 
@@ -34,7 +34,7 @@ Partial Public Class MDIParent1
                 Dim mFileStream As FileStream = Nothing
                 Dim mStreamReader As StreamReader = Nothing
                 Try
-                    mFileStream = New FileStream(lastTimeRainbowFilePath, FileMode.Open)
+                    mFileStream = New FileStream(lastTimeRainbowFilePath, FileMode.Open, FileAccess.Read)
                     mStreamReader = New StreamReader(mFileStream, Encoding.UTF8)
                     Dim devLine As String = ""
                     devLine = mStreamReader.ReadLine()
@@ -52,7 +52,7 @@ Partial Public Class MDIParent1
                         ' Modbus address to 0-255; a larger, non-numeric or missing field throws, and
                         ' the Catch below stops reading the remaining lines with nothing of this one
                         ' left behind.
-                        Dim lineFields() As Object = {CInt(buff(1)), CInt(buff(3)), CByte(buff(4)), CInt(buff(5))}
+                        Dim lineFields() As Object = {CInt(buff(1)), CInt(buff(3)), CByte(buff(4)), CInt(buff(5)), CBool(buff(12)), CLng(buff(13))}
                         m_ChildFormNumber += 1
                         ' arrayComPort keeps one entry per distinct port, with the baud and
                         ' interval of the first device seen on it. The total* lists get one entry

@@ -428,6 +428,7 @@ Partial Public Class MDIParent1
 
             Catch ex As Exception
                 deleteLock.ReleaseMutex()
+                Tmr_Poll.Enabled = True
             End Try
         Else
             TSSLbl.Text = totalCom(currentDevCnt) + " : " + languageDict("TmrPollTickStr1")
@@ -484,7 +485,7 @@ Partial Public Class MDIParent1
             fileName = openFD.FileName
 
             Try
-                fs = New FileStream(fileName, FileMode.Open)
+                fs = New FileStream(fileName, FileMode.Open, FileAccess.Read)
                 sr = New StreamReader(fs, System.Text.Encoding.UTF8)
                 Dim line As String = ""
                 Dim splitArray As String()
@@ -503,7 +504,7 @@ Partial Public Class MDIParent1
 
                     ' The fields are read before the count or any list changes, so a line that can't
                     ' be read throws into the Catch below and leaves nothing behind.
-                    Dim lineFields() As Object = {CInt(splitArray(1)), CInt(splitArray(3)), CByte(splitArray(4)), CInt(splitArray(5))}
+                    Dim lineFields() As Object = {CInt(splitArray(1)), CInt(splitArray(3)), CByte(splitArray(4)), CInt(splitArray(5)), CBool(splitArray(12)), CLng(splitArray(13))}
                     ' The counter is incremented first, so m_ChildFormNumber - 1 is this line's
                     ' index in the total* lists.
                     m_ChildFormNumber += 1

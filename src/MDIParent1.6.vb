@@ -40,9 +40,9 @@ Partial Public Class MDIParent1
             Dim tmpModBusAddress As Byte
             Dim tmpDeviceType As Integer
             Try
-                ' OpenOrCreate does not truncate, which is why any existing file is deleted first.
-                ' Otherwise a shorter config would keep the tail of the old one.
-                fs = New FileStream(new_file.FileName, FileMode.OpenOrCreate)
+                ' Create truncates any existing file, so a shorter config keeps none of the old one's
+                ' tail.
+                fs = New FileStream(new_file.FileName, FileMode.Create)
                 sw = New StreamWriter(fs, Encoding.UTF8)
 
                 For i As Integer = 0 To (totalCom.Count - 1)
@@ -241,9 +241,10 @@ Partial Public Class MDIParent1
             new_file.Title = languageDict.Item("SaveBckgrndStr1")
             If new_file.ShowDialog = Windows.Forms.DialogResult.OK Then
                 Me.BackgroundImageLayout = ImageLayout.Stretch
-                Dim picStream As FileStream = New FileStream(new_file.FileName, FileMode.Open, FileAccess.Read)
-                Me.BackgroundImage = Image.FromStream(picStream)
-                picStream.Close()
+                ' The picture is copied, so the file is closed and the copy needs no open stream.
+                Using picStream As FileStream = New FileStream(new_file.FileName, FileMode.Open, FileAccess.Read), picImage As Image = Image.FromStream(picStream)
+                    Me.BackgroundImage = New Bitmap(picImage)
+                End Using
                 ' File.Copy does not create folders, so the folder is ensured first. Overwrite
                 ' replaces any earlier picture at backGrndPicPath.
                 CheckAndCreateFolder(lastTimeRainbowDirectory)

@@ -270,6 +270,7 @@ Partial Public Class MDIParent1
             Dim newMiniForm As DisplayDKM409ProAT_MiniFrm
             newMiniForm = New DisplayDKM409ProAT_MiniFrm
             newMiniForm.Location = New Point(miniFormLeft, miniFormTop)
+            newMiniForm.Size = New Size(miniFormWidth, miniFormHeight)
             newMiniForm.Name = miniFormName
             newMiniForm.Text = miniFormText
             newMiniForm.Label1.Text = miniFormText

@@ -71,6 +71,19 @@ Public Class Display409Tests
     End Sub
 
     <Fact>
+    Public Sub Oku_DKG409ReadsAFourByteValueWithTheTopBitSetAsNegativeAndACounterAsUnsigned()
+        Dim data(191) As Byte
+        ' Slot 22 from bytes 44-47, counter slot 52 (raw) from 154-157, slot 57 from 172-175: low word first.
+        data(44) = &HFF : data(45) = &HFF : data(46) = &HFF : data(47) = &HFF
+        data(156) = &H80
+        data(174) = &H80
+        Dim v() As Double = main.Oku_DKG409(data)
+        Assert.Equal(-0.1, v(22), 6)
+        Assert.Equal(2147483648.0, v(52), 6)
+        Assert.Equal(214748364.8, v(57), 6)
+    End Sub
+
+    <Fact>
     Public Sub BarsStayInsideTheirRangeWhileTheLabelsShowTheReading()
         Dim dev As Display409 = AddDevice(main, 0, "Pump")
         dev.Deger_Ata_409(Values(1, 130, 2, 50.5, 3, -5, 4, 42.6), False)

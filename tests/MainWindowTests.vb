@@ -48,7 +48,7 @@ Public Class MainWindowTests
             link.StartStandIn(1, "dkm409.txt")
             m.MBTimeOutVar = 300
             Dim cfg As String = Path.Combine(dir, "c.cfg")
-            File.WriteAllLines(cfg, {link.Port & ";4;Pump;1000;1;0;Pump DKM-409;0;0;300;400;0;True;1234;False", "hello world"})
+            File.WriteAllLines(cfg, {link.Port & ";4;Pump;1000;1;0;Pump DKM-409;0;0;300;400;0;True;1234;False", link.Port & ";4;Short;1000;2;1"})
             WithDialogs(Sub() m.LoadToolStripMenuItem1.PerformClick(), PickFile(cfg))
             Assert.Equal(1, m.m_ChildFormNumber)
             Assert.Equal({link.Port}, m.arrayComPort)
