@@ -24,7 +24,7 @@ Module MBVariable
     ''' Modbus unicast addresses run 1 to 247; address 0 is broadcast, which slaves do not answer.
     ''' </summary>
     Public Const MBSlvAddrMax As Byte = 247
-    Public Const MBSlvAddrMin As Byte = 0
+    Public Const MBSlvAddrMin As Byte = 1
     Public Const MBSlvAddrDef As Byte = 1
 
     Public Const MBDtAddrMax As UInt16 = 65535

@@ -867,17 +867,17 @@ Public Class MDIParent1
 
             deger(dtIndex) = deger(dtIndex) * 1.0#
 
-            If 0 < dtIndex < 17 Then deger(dtIndex) = deger(dtIndex) * 0.01
+            If dtIndex < 17 Then deger(dtIndex) = deger(dtIndex) * 0.01
 
             dtIndex += 1
 
         Next
 
-        ' These are 32-bit values with the low word first: b(i+2)*2^24 + b(i+3)*2^16 + b(i)*256 +
-        ' b(i+1). Bytes 00 01 00 02 give 2*65536 + 1 = 131073.
+        ' These are unsigned 32-bit values with the low word first: b(i+2)*2^24 + b(i+3)*2^16 +
+        ' b(i)*256 + b(i+1). Bytes 00 01 00 02 give 2*65536 + 1 = 131073.
         For btIndex = 44 To 92 Step 4
 
-            Dim degerl As Integer = dataArr(btIndex + 2) * 16777216 + dataArr(btIndex + 3) * 65536 + _
+            Dim degerl As Long = dataArr(btIndex + 2) * 16777216L + dataArr(btIndex + 3) * 65536 + _
                 dataArr(btIndex) * 256 + dataArr(btIndex + 1)
 
             deger(dtIndex) = degerl * 0.1
@@ -922,7 +922,7 @@ Public Class MDIParent1
 
         For btIndex = 138 To 166 Step 4
 
-            deger(dtIndex) = dataArr(btIndex + 2) * 16777216 + dataArr(btIndex + 3) * 65536 + _
+            deger(dtIndex) = dataArr(btIndex + 2) * 16777216L + dataArr(btIndex + 3) * 65536 + _
             dataArr(btIndex) * 256 + dataArr(btIndex + 1)
 
             ' Only the first four of these eight values (bytes 138 to 153) are scaled by 0.1; the
@@ -940,7 +940,7 @@ Public Class MDIParent1
 
         For btIndex = 172 To 184 Step 4
 
-            deger(dtIndex) = dataArr(btIndex + 2) * 16777216 + dataArr(btIndex + 3) * 65536 + _
+            deger(dtIndex) = dataArr(btIndex + 2) * 16777216L + dataArr(btIndex + 3) * 65536 + _
             dataArr(btIndex) * 256 + dataArr(btIndex + 1)
 
             deger(dtIndex) = deger(dtIndex) * 0.1
@@ -1501,9 +1501,12 @@ Public Class MDIParent1
             End If
 
 
-            If Not MBSerPort.IsOpen Then
+            ' The probe must run on the chosen port, so a port that polling left open on another
+            ' device's port is closed and reopened on this one.
+            If Not MBSerPort.IsOpen Or MBSerPort.PortName <> CType(form1.ComboBox_Comport.SelectedItem, String) Then
 
                 Try
+                    MBSerPort.Close()
                     MBSerPort.PortName = CType(form1.ComboBox_Comport.SelectedItem, String)
 
                     MBSerPort.Open()
@@ -1804,7 +1807,9 @@ Public Class MDIParent1
                     device409 = typeDeviceList(currentDevCnt - 1)
 
                     ' A pending write from the window goes out before this tick's read. The
-                    ' register value sent is the combo box's selected index.
+                    ' register value sent is the combo box's selected index. Both start at
+                    ' register 0 with one block, whatever an earlier device's read left.
+                    SetMBVars(0, 95, 1)
                     If device409.writeSingleFlag = True Then
 
                         MBRegisterDataVar = device409.ComboBox1.SelectedIndex
@@ -1901,12 +1906,14 @@ Public Class MDIParent1
                 ElseIf totalDeviceType(currentDevCnt - 1) = 2 Then
                     Dim buf(128) As Byte
                     Dim device509 As Display509
+                    ' Four blocks of 16 registers from 0, 16, 32 and 48, 32 bytes each.
                     For i As Integer = 0 To 3
+                        SetMBVars(i * 16, 16, 1)
                         Sts = ReadHoldingRegister()
 
                         For r As Integer = 6 To 37
 
-                            buf(i * 16 + (r - 6)) = MBRxBuf(r)
+                            buf(i * 32 + (r - 6)) = MBRxBuf(r)
 
                         Next
                     Next
@@ -1986,6 +1993,7 @@ Public Class MDIParent1
                 deleteLock.ReleaseMutex()
             Catch ex As Exception
                 deleteLock.ReleaseMutex()
+                Tmr_Poll.Enabled = True
             End Try
         Else
             TSSLbl.Text = totalCom(currentDevCnt) + " is Not Exist"
@@ -2226,7 +2234,7 @@ Public Class MDIParent1
                                     device30 = ChildForm
                                     controlIdent = device30.ident
                                 Catch expp As Exception
-
+                                    If TypeOf ChildForm Is Display509 Then controlIdent = CType(ChildForm, Display509).ident
                                 End Try
                             End Try
 
@@ -2327,15 +2335,15 @@ Public Class MDIParent1
     End Function
 
     ''' <summary>
-    ''' Points the port at the current device's COM port with fixed 9600 baud 8N1. It must run while
-    ''' the port is closed.
+    ''' Points the port at the current device's COM port and baud rate, 8N1. totalBaudRate holds the
+    ''' index in Form1's baud rate list (600 to 38400). It must run while the port is closed.
     ''' </summary>
     Public Sub connSerialPort()
 
 
         MBSerPort.PortName = totalCom(currentDevCnt)
 
-        MBSerPort.BaudRate = 9600
+        MBSerPort.BaudRate = New Integer() {600, 1200, 2400, 4800, 9600, 19200, 38400}(totalBaudRate(currentDevCnt))
 
         MBSerPort.StopBits = StopBits.One
 
@@ -2404,9 +2412,9 @@ Public Class MDIParent1
             If rslt = Windows.Forms.DialogResult.OK Then
                 Me.BackgroundImageLayout = Windows.Forms.ImageLayout.Stretch
 
-                Dim fs As New FileStream(find.FileName, FileMode.Open, FileAccess.Read)
-                Me.BackgroundImage = System.Drawing.Image.FromStream(fs)
-                fs.Close()
+                Using fs As New FileStream(find.FileName, FileMode.Open, FileAccess.Read)
+                    Me.BackgroundImage = System.Drawing.Image.FromStream(fs)
+                End Using
                 System.IO.File.Copy(find.FileName, Application.StartupPath + "\\background.png", True)
 
             End If
@@ -2982,8 +2990,9 @@ Public Class MDIParent1
 
     ''' <summary>
     ''' Drops the rejected device at index m_ChildFormNumber from the total* lists, and drops its
-    ''' port from arrayComPort when no other device uses it. Call it only before SubRoutineOf*,
-    ''' since the window and menu lists are not trimmed.
+    ''' port from arrayComPort, with that port's arrayBaudRate and arrayScanInterval entries, when
+    ''' no other device uses it. Call it only before SubRoutineOf*, since the window and menu lists
+    ''' are not trimmed.
     ''' </summary>
     Public Sub RemoveFromList()
         Dim controlComPort As String = totalCom(m_ChildFormNumber)
@@ -2997,7 +3006,10 @@ Public Class MDIParent1
 
         totalScanInterval.RemoveAt(m_ChildFormNumber)
         If Not totalCom.Contains(controlComPort) Then
-            arrayComPort.Remove(controlComPort)
+            Dim portIndex As Integer = arrayComPort.IndexOf(controlComPort)
+            arrayComPort.RemoveAt(portIndex)
+            arrayBaudRate.RemoveAt(portIndex)
+            arrayScanInterval.RemoveAt(portIndex)
         End If
 
     End Sub
