@@ -231,8 +231,8 @@ Public Class MDIParent1
                     Dim fsNew As FileStream = Nothing
                     Dim sw As StreamWriter = Nothing
                     Try
-                        ' Delete first, because FileMode.OpenOrCreate does not truncate. A shorter
-                        ' new file would otherwise keep the end of the old one.
+                        ' Delete first; FileMode.Create also truncates, so a shorter new file keeps
+                        ' none of the old one's end.
                         If (System.IO.File.Exists(lastTimeRainbow)) Then
                             System.IO.File.Delete(lastTimeRainbow)
                         End If
@@ -244,7 +244,7 @@ Public Class MDIParent1
 
 
                         fsNew = New FileStream(lastTimeRainbow, _
-                        FileMode.OpenOrCreate)
+                        FileMode.Create)
                         sw = New StreamWriter(fsNew, Encoding.UTF8)
 
                         Dim cnt, cnt2, cnt3 As Integer
@@ -554,8 +554,7 @@ Public Class MDIParent1
     Public Function ReadHoldingRegister() As Byte
 
         Dim readRequest As Integer
-        ' 5 is returned only if no block status was set before an exception, which the Catch below
-        ' swallows.
+        ' 5 is returned only when there is no block; an exception returns 4.
         Dim MBReadSts As Byte = &H5
         Dim RtyCnt, RqstTim As Byte
         Dim RqstCnt As Integer = 0
@@ -637,10 +636,8 @@ Public Class MDIParent1
 
                 End While
 
-                ' Only the last attempt's status counts. Not connected, timeout and send failure
-                ' return at once and skip the remaining blocks. Modbus errors and invalid data go
-                ' on to the next block, and since MBRdByteBufIx advances only on success, that
-                ' block lands at this one's offset.
+                ' Only the last attempt's status counts. Any failure returns at once and skips the
+                ' remaining blocks.
                 Select Case MBReadSts2
 
                     Case &H0                            '''Device is not connected
@@ -673,6 +670,8 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
+                        Return Convert.ToByte(2)
+
                     Case &H3                            '''Time Out, No Response
 
                         errorMessage = "No Response, Time Out"
@@ -698,12 +697,14 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
+                        Return Convert.ToByte(4)
+
                 End Select
 
             Next
 
         Catch ex As Exception
-
+            MBReadSts = 4
         End Try
 
         Return MBReadSts
@@ -1278,9 +1279,9 @@ Public Class MDIParent1
             ' accepts it, and the same literal is used wherever the file is copied or deleted.
             If System.IO.File.Exists(Application.StartupPath + "\\background.png") Then
                 Me.BackgroundImageLayout = Windows.Forms.ImageLayout.Stretch
-                Dim fs As New FileStream(Application.StartupPath + "\\background.png", FileMode.Open, FileAccess.Read)
-                Me.BackgroundImage = System.Drawing.Image.FromStream(fs)
-                fs.Close()
+                Using fs As New FileStream(Application.StartupPath + "\\background.png", FileMode.Open, FileAccess.Read), img As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                    Me.BackgroundImage = New System.Drawing.Bitmap(img)
+                End Using
             End If
 
         Catch exp As Exception
@@ -1297,7 +1298,7 @@ Public Class MDIParent1
 
                 Try
 
-                    fs = New FileStream(Application.StartupPath + "\lastRainbow+.cfg", FileMode.Open)
+                    fs = New FileStream(Application.StartupPath + "\lastRainbow+.cfg", FileMode.Open, FileAccess.Read)
                     sr = New StreamReader(fs, Encoding.UTF8)
 
                     Dim line As String = ""
@@ -2045,7 +2046,7 @@ Public Class MDIParent1
 
 
                 fsNew = New FileStream(fDlg.FileName, _
-                FileMode.Open)
+                FileMode.Open, FileAccess.Read)
                 sr = New StreamReader(fsNew, Encoding.UTF8)
 
                 Dim line As String = ""
@@ -2173,7 +2174,7 @@ Public Class MDIParent1
             Dim fsNew As FileStream = Nothing
             Dim sw As StreamWriter = Nothing
             Try
-                ' Deleted first for the same reason as on exit: OpenOrCreate does not truncate.
+                ' Deleted first as on exit; FileMode.Create also truncates.
                 If (System.IO.File.Exists(fDlg.FileName)) Then
                     System.IO.File.Delete(fDlg.FileName)
                 End If
@@ -2185,7 +2186,7 @@ Public Class MDIParent1
 
 
                 fsNew = New FileStream(fDlg.FileName, _
-                FileMode.OpenOrCreate)
+                FileMode.Create)
                 sw = New StreamWriter(fsNew, Encoding.UTF8)
 
                 Dim cnt, cnt2, cnt3 As Integer
@@ -2412,8 +2413,9 @@ Public Class MDIParent1
             If rslt = Windows.Forms.DialogResult.OK Then
                 Me.BackgroundImageLayout = Windows.Forms.ImageLayout.Stretch
 
-                Using fs As New FileStream(find.FileName, FileMode.Open, FileAccess.Read)
-                    Me.BackgroundImage = System.Drawing.Image.FromStream(fs)
+                ' The picture is copied, so the file is closed and the copy needs no open stream.
+                Using fs As New FileStream(find.FileName, FileMode.Open, FileAccess.Read), img As System.Drawing.Image = System.Drawing.Image.FromStream(fs)
+                    Me.BackgroundImage = New System.Drawing.Bitmap(img)
                 End Using
                 System.IO.File.Copy(find.FileName, Application.StartupPath + "\\background.png", True)
 
