@@ -64,6 +64,20 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AddDeviceGivesTheIntervalBackWhenSerialPortIsPickedAfterNetwork()
+        Dim interval As ComboBox = Nothing
+        WithDialogs(Sub() m.AddDeviceToolStripMenuItem1.PerformClick(),
+                    Sub(dlg)
+                        Dim f As Form1 = dlg
+                        f.RadioBtn_Network.Checked = True
+                        f.RadioBtn_SerialPort.Checked = True
+                        interval = f.ComboBox1_Interval
+                        f.DialogResult = DialogResult.Cancel
+                    End Sub)
+        Assert.Equal({"True", "1000"}, {interval.Enabled.ToString, interval.Text})
+    End Sub
+
+    <Fact>
     Public Sub LoadCancelledWithNoDeviceOffersToAddOne()
         Dim asked As New List(Of Form)
         Dim note As Func(Of DialogResult, Action(Of Form)) = Function(r) Sub(dlg)
