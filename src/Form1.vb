@@ -213,7 +213,7 @@ Public Class Form1
                 ' this index to lock later devices to the same interval.
                 scanIntSerial = ComboBox1_Interval.SelectedIndex
                 checkComplt = 5
-            ElseIf checkComplt = 4 And IsNumeric(ComboBox1_Interval) And Val(ComboBox1_Interval.Text) <= 0 Then
+            ElseIf checkComplt = 4 And IsNumeric(ComboBox1_Interval.Text) And Val(ComboBox1_Interval.Text) <= 0 Then
                 MsgBox("please enter positive number for Scan Interval")
                 Return False
             ElseIf checkComplt = 4 And Not IsNumeric(ComboBox1_Interval.Text) Then

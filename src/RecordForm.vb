@@ -26,6 +26,7 @@ Public Class RecordForm
             txtFolderPath.Text = fBrowser.SelectedPath
             Dim temp As Environment.SpecialFolder = fBrowser.RootFolder
         End If
+        fBrowser.Dispose()
     End Sub
 
     Private Sub RecordForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

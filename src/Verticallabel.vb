@@ -26,6 +26,9 @@ Public Class VerticalLabel
         e.Graphics.TranslateTransform(0, height)
         e.Graphics.RotateTransform(270)
         e.Graphics.DrawString(labelText, MyBase.Font, brushText, 0, 0)
+        penBorder.Dispose()
+        brushBG.Dispose()
+        brushText.Dispose()
     End Sub
 
     Private Sub VTextBox_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize

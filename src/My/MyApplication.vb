@@ -32,6 +32,7 @@ Namespace My
                     DeviceListDict.Add(i, tempLine)
                     i = i + 1
                 Loop
+                objReader.Close()
             Else
                 MessageBox.Show("File Does Not Exist!" & vbNewLine & "The Program will be Shutdown!", "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return False
