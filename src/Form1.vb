@@ -136,6 +136,12 @@ Public Class Form1
         TextBox_IP.Clear()
         TextBox_ModbusPort.Enabled = False
         TextBox_ModbusPort.Clear()
+        ' Network clears and locks the interval: it comes back as Form1_Load (or, in edit, the
+        ' caller) sets it.
+        If ComboBox1_Interval.SelectedIndex = -1 Then
+            ComboBox1_Interval.Enabled = (MDIParent1.m_ChildFormNumber = If(MDIParent1.editDeviceFormControl, 1, 0))
+            ComboBox1_Interval.SelectedIndex = If(MDIParent1.m_ChildFormNumber = 0, 1, scanIntSerial)
+        End If
         myComboboxControl()
     End Sub
     Private Sub RadioBtn_Network_CheckedChanged(sender As Object, e As EventArgs) Handles RadioBtn_Network.CheckedChanged
@@ -207,7 +213,7 @@ Public Class Form1
                 ' this index to lock later devices to the same interval.
                 scanIntSerial = ComboBox1_Interval.SelectedIndex
                 checkComplt = 5
-            ElseIf checkComplt = 4 And IsNumeric(ComboBox1_Interval) And Val(ComboBox1_Interval.Text) <= 0 Then
+            ElseIf checkComplt = 4 And IsNumeric(ComboBox1_Interval.Text) And Val(ComboBox1_Interval.Text) <= 0 Then
                 MsgBox("please enter positive number for Scan Interval")
                 Return False
             ElseIf checkComplt = 4 And Not IsNumeric(ComboBox1_Interval.Text) Then
