@@ -132,16 +132,16 @@ Public Class Form1
         Else
             ComboBox_BaudRate.SelectedIndex = 4
         End If
+        ' Network (the only one that enables the IP box) clears and locks the interval: it comes
+        ' back as Form1_Load (or, in edit, the caller) sets it.
+        If TextBox_IP.Enabled Then
+            ComboBox1_Interval.Enabled = (MDIParent1.m_ChildFormNumber = If(MDIParent1.editDeviceFormControl, 1, 0))
+            ComboBox1_Interval.SelectedIndex = If(MDIParent1.m_ChildFormNumber = 0, 1, scanIntSerial)
+        End If
         TextBox_IP.Enabled = False
         TextBox_IP.Clear()
         TextBox_ModbusPort.Enabled = False
         TextBox_ModbusPort.Clear()
-        ' Network clears and locks the interval: it comes back as Form1_Load (or, in edit, the
-        ' caller) sets it.
-        If ComboBox1_Interval.SelectedIndex = -1 Then
-            ComboBox1_Interval.Enabled = (MDIParent1.m_ChildFormNumber = If(MDIParent1.editDeviceFormControl, 1, 0))
-            ComboBox1_Interval.SelectedIndex = If(MDIParent1.m_ChildFormNumber = 0, 1, scanIntSerial)
-        End If
         myComboboxControl()
     End Sub
     Private Sub RadioBtn_Network_CheckedChanged(sender As Object, e As EventArgs) Handles RadioBtn_Network.CheckedChanged
