@@ -33,6 +33,8 @@ Partial Public Class Display409
     ''' Fills warnStr with the alarm texts, so the caller's array must have at least 68 slots.
     ''' Indexes 0-33 are the lower-limit texts and 34-67 are the upper-limit texts, in the same
     ''' quantity order. warnBuff is read at indexes 0 to 4, so it needs at least five words.
+    ''' Each set bit shows one text; counted from bit 15 of word 0 down, bits 0-33 are the
+    ''' lower-limit alarms, 34-39 have none and 40-73 are the upper-limit alarms.
     ''' </summary>
     Private Sub Warnings(ByVal warnBuff() As Integer, ByVal warnStr() As String)
         warnStr(0) = "V1 RMS Değeri alt limitin altında"
@@ -106,11 +108,11 @@ Partial Public Class Display409
 
         Dim k As Integer
         For i As Integer = 0 To 4
-            k = 0
+            k = 16 * i
             Dim xasd As String = Convert.ToString(warnBuff(i), 2)
 
-            For j As Integer = 15 To 0
-                If xasd.IndexOf(CStr(j)) = 1 Then
+            For j As Integer = 15 To 0 Step -1
+                If xasd.PadLeft(16, "0"c)(15 - j) = "1"c Then
                     If 6 + 33 < k Then
                         MessageBox.Show(warnStr(k - 6))
                     ElseIf k < 34 Then
@@ -152,6 +154,7 @@ Partial Public Class Display409
                     MDIParent1.totalCom.RemoveAt(index)
                     MDIParent1.totalIdentlist.RemoveAt(index)
                     MDIParent1.totalModBus.RemoveAt(index)
+                    MDIParent1.totalBaudRate.RemoveAt(index)
                     MDIParent1.totalDeviceName.RemoveAt(index)
                     MDIParent1.totalDeviceType.RemoveAt(index)
                     MDIParent1.totalScanInterval.RemoveAt(index)
@@ -210,6 +213,7 @@ Partial Public Class Display409
                         MDIParent1.totalCom.RemoveAt(index)
                         MDIParent1.totalIdentlist.RemoveAt(index)
                         MDIParent1.totalModBus.RemoveAt(index)
+                        MDIParent1.totalBaudRate.RemoveAt(index)
                         MDIParent1.totalDeviceName.RemoveAt(index)
                         MDIParent1.totalDeviceType.RemoveAt(index)
                         MDIParent1.totalScanInterval.RemoveAt(index)

@@ -39,40 +39,20 @@ Partial Public Class Display409
                 ' This check must come before the stream is opened, because FileMode.Append
                 ' creates a missing file and the header would then never be written.
                 Dim writeFlag As Boolean = Not File.Exists(recordFileName)
-                Dim fs As New FileStream(recordFileName, FileMode.Append)
-                Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
-                If writeFlag Then
-                    sw.Write("Date;Time;V1;V2;V3;I1;I2;I3;U12;U23;U31;S1;S2;S3;S Total;")
-                    sw.Write("P1;Q1;P2;Q2;P3;Q3;P Total;Q Total;")
-                    sw.Write("Cos1;Cos2;Cos3;Total Cos;F(hz);")
-                    sw.Write("Act Pow Counter1;ReAct Pow Counter1;Act Pow Counter2;ReAct Pow Counter2;User Counter1;User Counter2;User Counter3;User Counter4;")
-                    sw.Write("I1 max;I2 max;I3 max;P max")
-                    sw.WriteLine()
-                End If
-                ' The row has 40 fields, which match the header columns one for one, so any change
-                ' here must change the header too. ToString follows the current culture, so the
-                ' decimal separator may be a comma; the ";" delimiter keeps such values in one
-                ' field.
-                sw.Write(insLstRecTime & ";" & timeStr & ";" & addArr(22).ToString & ";" & addArr(23).ToString & ";" & addArr(24).ToString & ";")
-                sw.Write(addArr(25).ToString & ";" & addArr(26).ToString & ";" & addArr(27).ToString & ";")
-                sw.Write(addArr(28).ToString & ";" & addArr(29).ToString & ";" & addArr(30).ToString & ";")
-                sw.Write(addArr(31).ToString & ";" & addArr(32).ToString & ";" & addArr(33).ToString & ";" & addArr(34).ToString & ";")
-                sw.Write(addArr(35).ToString & ";" & addArr(36).ToString & ";" & addArr(37).ToString & ";" & addArr(38).ToString & ";" & addArr(39).ToString & ";" & addArr(40).ToString & ";" & addArr(41).ToString & ";" & addArr(42).ToString & ";")
-                sw.Write(addArr(43).ToString & ";" & addArr(44).ToString & ";" & addArr(45).ToString & ";" & addArr(46).ToString & ";" & addArr(47).ToString & ";")
-                sw.Write(addArr(48).ToString & ";" & addArr(49).ToString & ";" & addArr(50).ToString & ";" & addArr(51).ToString & ";" & addArr(52).ToString & ";" & addArr(53).ToString & ";" & addArr(54).ToString & ";" & addArr(55).ToString & ";")
-                sw.Write(addArr(57).ToString & ";" & addArr(58).ToString & ";" & addArr(59).ToString & ";" & addArr(60).ToString)
-                sw.WriteLine()
-                sw.Close()
-                fs.Close()
-            Catch ex As Exception
-                Try
-                    ' The backup file gets no header row, only data rows in the same column order.
-                    Dim fs As New FileStream(recordFileNameTemp, FileMode.Append)
+                Using fs As New FileStream(recordFileName, FileMode.Append)
                     Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
-                    Dim tempfile As FileInfo = My.Computer.FileSystem.GetFileInfo(recordFileNameTemp)
-                    ' Assigning Hidden replaces every other attribute on the file, and this
-                    ' happens on each fallback write.
-                    tempfile.Attributes = FileAttributes.Hidden
+                    If writeFlag Then
+                        sw.Write("Date;Time;V1;V2;V3;I1;I2;I3;U12;U23;U31;S1;S2;S3;S Total;")
+                        sw.Write("P1;Q1;P2;Q2;P3;Q3;P Total;Q Total;")
+                        sw.Write("Cos1;Cos2;Cos3;Total Cos;F(hz);")
+                        sw.Write("Act Pow Counter1;ReAct Pow Counter1;Act Pow Counter2;ReAct Pow Counter2;User Counter1;User Counter2;User Counter3;User Counter4;")
+                        sw.Write("I1 max;I2 max;I3 max;P max")
+                        sw.WriteLine()
+                    End If
+                    ' The row has 40 fields, which match the header columns one for one, so any change
+                    ' here must change the header too. ToString follows the current culture, so the
+                    ' decimal separator may be a comma; the ";" delimiter keeps such values in one
+                    ' field.
                     sw.Write(insLstRecTime & ";" & timeStr & ";" & addArr(22).ToString & ";" & addArr(23).ToString & ";" & addArr(24).ToString & ";")
                     sw.Write(addArr(25).ToString & ";" & addArr(26).ToString & ";" & addArr(27).ToString & ";")
                     sw.Write(addArr(28).ToString & ";" & addArr(29).ToString & ";" & addArr(30).ToString & ";")
@@ -84,6 +64,28 @@ Partial Public Class Display409
                     sw.WriteLine()
                     sw.Close()
                     fs.Close()
+                End Using
+            Catch ex As Exception
+                Try
+                    ' The backup file gets no header row, only data rows in the same column order.
+                    Using fs As New FileStream(recordFileNameTemp, FileMode.Append)
+                        Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
+                        Dim tempfile As FileInfo = My.Computer.FileSystem.GetFileInfo(recordFileNameTemp)
+                        ' Assigning Hidden replaces every other attribute on the file, and this
+                        ' happens on each fallback write.
+                        tempfile.Attributes = FileAttributes.Hidden
+                        sw.Write(insLstRecTime & ";" & timeStr & ";" & addArr(22).ToString & ";" & addArr(23).ToString & ";" & addArr(24).ToString & ";")
+                        sw.Write(addArr(25).ToString & ";" & addArr(26).ToString & ";" & addArr(27).ToString & ";")
+                        sw.Write(addArr(28).ToString & ";" & addArr(29).ToString & ";" & addArr(30).ToString & ";")
+                        sw.Write(addArr(31).ToString & ";" & addArr(32).ToString & ";" & addArr(33).ToString & ";" & addArr(34).ToString & ";")
+                        sw.Write(addArr(35).ToString & ";" & addArr(36).ToString & ";" & addArr(37).ToString & ";" & addArr(38).ToString & ";" & addArr(39).ToString & ";" & addArr(40).ToString & ";" & addArr(41).ToString & ";" & addArr(42).ToString & ";")
+                        sw.Write(addArr(43).ToString & ";" & addArr(44).ToString & ";" & addArr(45).ToString & ";" & addArr(46).ToString & ";" & addArr(47).ToString & ";")
+                        sw.Write(addArr(48).ToString & ";" & addArr(49).ToString & ";" & addArr(50).ToString & ";" & addArr(51).ToString & ";" & addArr(52).ToString & ";" & addArr(53).ToString & ";" & addArr(54).ToString & ";" & addArr(55).ToString & ";")
+                        sw.Write(addArr(57).ToString & ";" & addArr(58).ToString & ";" & addArr(59).ToString & ";" & addArr(60).ToString)
+                        sw.WriteLine()
+                        sw.Close()
+                        fs.Close()
+                    End Using
                 Catch exx As Exception
                 End Try
             End Try
@@ -143,6 +145,7 @@ Partial Public Class Display409
             MDIParent1.toolDeviceList(MDIParent1.editIndex).Text = Me.Text
 
         End If
+        frmEdit.Dispose()
         MDIParent1.editDeviceFormControl = False
         MDIParent1.editIndex = 0
         ' Polling is re-enabled after the dialog whether it was confirmed or cancelled.

@@ -31,6 +31,7 @@ Partial Public Class DisplayDK30
                     MDIParent1.totalCom.RemoveAt(i)
                     MDIParent1.totalIdentlist.RemoveAt(i)
                     MDIParent1.totalModBus.RemoveAt(i)
+                    MDIParent1.totalBaudRate.RemoveAt(i)
                     MDIParent1.totalDeviceName.RemoveAt(i)
                     MDIParent1.totalDeviceType.RemoveAt(i)
                     MDIParent1.totalScanInterval.RemoveAt(i)
@@ -111,6 +112,7 @@ Partial Public Class DisplayDK30
                         MDIParent1.totalCom.RemoveAt(i)
                         MDIParent1.totalIdentlist.RemoveAt(i)
                         MDIParent1.totalModBus.RemoveAt(i)
+                        MDIParent1.totalBaudRate.RemoveAt(i)
                         MDIParent1.totalDeviceName.RemoveAt(i)
                         MDIParent1.totalDeviceType.RemoveAt(i)
                         MDIParent1.totalScanInterval.RemoveAt(i)
@@ -395,35 +397,17 @@ Partial Public Class DisplayDK30
             ' Checked before the stream opens, because FileMode.Append creates the file. The
             ' header is written only to a new file.
             yesFile = Not File.Exists(recordFileName)
-            Dim fileStreamYes As New FileStream(recordFileName, FileMode.Append)
-            Dim SWYes As New StreamWriter(fileStreamYes, System.Text.Encoding.UTF8)
-            If yesFile Then
-                SWYes.Write("Date;Time;Engine Speed(RPM);Oil Pressure;Fuel Level;Engine Battery Voltage;Charge Alternator Voltage;")
-                SWYes.Write("Pressure1;Pressure2;Temp1;Temp2;")
-                SWYes.Write("Service A Counter;Service B Counter;Service C Counter;Service D Counter;Service E Counter;")
-                SWYes.Write("Tot.Working Hour;Tot.Engine Hour;Tot.Load Hour")
-                SWYes.WriteLine()
-            End If
-            ' Semicolons keep the fields apart even where the current culture writes decimals with
-            ' a comma.
-            SWYes.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
-            SWYes.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
-            SWYes.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
-            SWYes.Write(addArr(22).ToString + ";" + addArr(23).ToString + ";" + addArr(24).ToString)
-            SWYes.WriteLine()
-            SWYes.Close()
-            fileStreamYes.Close()
-
-        Catch ex As Exception
-            ' Fallback when the .csv cannot be written. The .bak gets no header, since its lines
-            ' are later appended under the .csv header.
-            Try
-                Dim fileStreamYes As New FileStream(recordFileNameTemp, FileMode.Append)
+            Using fileStreamYes As New FileStream(recordFileName, FileMode.Append)
                 Dim SWYes As New StreamWriter(fileStreamYes, System.Text.Encoding.UTF8)
-                Dim fileYes As FileInfo = My.Computer.FileSystem.GetFileInfo(recordFileNameTemp)
-                ' Reapplied on every fallback write. This replaces all other attributes with
-                ' Hidden only.
-                fileYes.Attributes = FileAttributes.Hidden
+                If yesFile Then
+                    SWYes.Write("Date;Time;Engine Speed(RPM);Oil Pressure;Fuel Level;Engine Battery Voltage;Charge Alternator Voltage;")
+                    SWYes.Write("Pressure1;Pressure2;Temp1;Temp2;")
+                    SWYes.Write("Service A Counter;Service B Counter;Service C Counter;Service D Counter;Service E Counter;")
+                    SWYes.Write("Tot.Working Hour;Tot.Engine Hour;Tot.Load Hour")
+                    SWYes.WriteLine()
+                End If
+                ' Semicolons keep the fields apart even where the current culture writes decimals with
+                ' a comma.
                 SWYes.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
                 SWYes.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
                 SWYes.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
@@ -431,6 +415,26 @@ Partial Public Class DisplayDK30
                 SWYes.WriteLine()
                 SWYes.Close()
                 fileStreamYes.Close()
+            End Using
+
+        Catch ex As Exception
+            ' Fallback when the .csv cannot be written. The .bak gets no header, since its lines
+            ' are later appended under the .csv header.
+            Try
+                Using fileStreamYes As New FileStream(recordFileNameTemp, FileMode.Append)
+                    Dim SWYes As New StreamWriter(fileStreamYes, System.Text.Encoding.UTF8)
+                    Dim fileYes As FileInfo = My.Computer.FileSystem.GetFileInfo(recordFileNameTemp)
+                    ' Reapplied on every fallback write. This replaces all other attributes with
+                    ' Hidden only.
+                    fileYes.Attributes = FileAttributes.Hidden
+                    SWYes.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
+                    SWYes.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
+                    SWYes.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
+                    SWYes.Write(addArr(22).ToString + ";" + addArr(23).ToString + ";" + addArr(24).ToString)
+                    SWYes.WriteLine()
+                    SWYes.Close()
+                    fileStreamYes.Close()
+                End Using
             Catch ex2 As Exception
 
             End Try

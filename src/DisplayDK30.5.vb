@@ -70,6 +70,7 @@ Partial Public Class DisplayDK30
                 MDIParent1.toolRecordDeviceList(MDIParent1.editIndex).Text = Me.Text
                 MDIParent1.toolDeviceList(MDIParent1.editIndex).Text = Me.Text
             End If
+            parForm.Dispose()
 
             MDIParent1.editDeviceFormControl = False
             MDIParent1.editIndex = 0
@@ -79,6 +80,9 @@ Partial Public Class DisplayDK30
                 MDIParent1.Tmr_Poll.Enabled = True
             End If
         Catch ex As Exception
+            MDIParent1.editDeviceFormControl = False
+            MDIParent1.editIndex = 0
+            MDIParent1.Tmr_Poll.Enabled = True
             If ExpMsgEnable Then
                 MessageBox.Show("editDeviceFunction() --> " & vbNewLine & ex.Message, "Rainbow+",
                    MessageBoxButtons.OK, MessageBoxIcon.Error)

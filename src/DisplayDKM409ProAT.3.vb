@@ -8,7 +8,7 @@ Partial Public Class DisplayDKM409ProAT
             MDIParent1.editDeviceFormControl = True
             ' The search starts from the current editIndex, which the end of this method resets to
             ' 0. The window title must equal an entry of toolEditDeviceList, otherwise the index
-            ' runs past the end and the catch skips the reset below.
+            ' runs past the end and the catch resets it.
             While (MDIParent1.toolEditDeviceList(MDIParent1.editIndex).ToString <> Me.Text)
                 MDIParent1.editIndex = MDIParent1.editIndex + 1
             End While
@@ -56,10 +56,14 @@ Partial Public Class DisplayDKM409ProAT
                 MDIParent1.toolDeviceList(MDIParent1.editIndex).Text = Me.Text
 
             End If
+            editDeviceForm.Dispose()
             MDIParent1.editDeviceFormControl = False
             MDIParent1.editIndex = 0
             If MDIParent1.Tmr_Poll.Enabled = False Then MDIParent1.Tmr_Poll.Enabled = True
         Catch ex As Exception
+            MDIParent1.editDeviceFormControl = False
+            MDIParent1.editIndex = 0
+            MDIParent1.Tmr_Poll.Enabled = True
             ' Errors are shown only when ExpMsgEnable is True, otherwise they are swallowed.
             If ExpMsgEnable = True Then MessageBox.Show("DisplayDKM409ProAT/editDeviceFunction() --> " & vbNewLine & ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -145,8 +149,7 @@ Partial Public Class DisplayDKM409ProAT
             ElseIf (voltRatio < 10001) Then
                 mustWI = 4
                 mustDp = 2
-                ' Example: 120500 / 10000 = 12.05, text "12.05", cut to "12.", which
-                ' CheckStrValueIsValid turns into "12.0" kV.
+                ' Example: 120500 / 10000 = 12.05, text "12.0500", cut to "12.05" kV.
                 Dim retValue As Double = inputValue / 10000
                 strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
                 volValAndUnt(0) = CheckStrValueIsValid(strResult)
@@ -341,15 +344,15 @@ Partial Public Class DisplayDKM409ProAT
         Return returnValue
     End Function
     ''' <summary>
-    ''' Cuts the last dontWriteInt characters off the text form of inputValue. It works on
-    ''' characters, not decimal places, and truncates without rounding. dotPos is only tested for
-    ''' zero. Callers pass mustDp as dontWriteInt and mustWI as dotPos. For example, 123456 / 10000
-    ''' = 12.3456, text "12.3456"; cutting 2 gives "12.34".
+    ''' Cuts the last dontWriteInt characters off inputValue written with dotPos decimals. It works
+    ''' on characters, not decimal places, and truncates without rounding. Callers pass mustDp as
+    ''' dontWriteInt and mustWI as dotPos. For example, 123456 / 10000 = 12.3456, text "12.3456";
+    ''' cutting 2 gives "12.34", and 12 with 3 decimals, "12.000", gives "12.0".
     ''' </summary>
     Private Function ArrangeInputValueWithDotPos(ByVal inputValue As Double, ByVal dontWriteInt As Integer, ByVal dotPos As Integer)
         Dim retStrValue As String = ""
         Try
-            Dim strValue As String = inputValue.ToString
+            Dim strValue As String = inputValue.ToString("F" & dotPos)
             Dim valueLength As Integer = strValue.Length
             If inputValue < 0 Then valueLength = valueLength - 1
             ' The sign is not counted, so "-5" counts as one character. A value no longer than the

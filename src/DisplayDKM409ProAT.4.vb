@@ -223,40 +223,42 @@ Partial Public Class DisplayDKM409ProAT
                     ' creates the file. The header is written only into a file that did not exist
                     ' yet.
                     Dim writeHeader As Boolean = Not IO.File.Exists(Me.recordFileName)
-                    Dim fs As New IO.FileStream(Me.recordFileName, IO.FileMode.Append)
-                    Dim sw As New IO.StreamWriter(fs, System.Text.Encoding.UTF8)
+                    Using fs As New IO.FileStream(Me.recordFileName, IO.FileMode.Append)
+                        Dim sw As New IO.StreamWriter(fs, System.Text.Encoding.UTF8)
 
-                    If writeHeader = True Then
-                        ' The header is the form title in upper case, a blank line, then the
-                        ' column names. Fields are separated by semicolons, and every row ends
-                        ' with a trailing semicolon.
-                        sw.Write(Me.Text.ToUpper)
+                        If writeHeader = True Then
+                            ' The header is the form title in upper case, a blank line, then the
+                            ' column names. Fields are separated by semicolons, and every row ends
+                            ' with a trailing semicolon.
+                            sw.Write(Me.Text.ToUpper)
+                            sw.WriteLine()
+                            sw.WriteLine()
+                            sw.Write("Tarih;Saat;Toplam Aktif Güç(∑P);Toplam Reaktif Güç(∑Q);Toplam Güç Faktörü(∑CosΦ);Ortalama Akım(Ia RMS);Ortalama Faz-Faz Gerilim(Ua RMS);")
+                            sw.WriteLine()
+                        End If
+                        ' The column order must match the header: date, time, strValues 13, 17, 25,
+                        ' then 29 before 28. Index 29 is current and index 28 is voltage. strValues
+                        ' needs at least 30 entries.
+                        sw.Write(loggingDate & ";" & loggingTime & ";" & strValues(13) & ";" & strValues(17) & ";" & strValues(25) & ";" & strValues(29) & ";" & strValues(28) & ";")
                         sw.WriteLine()
-                        sw.WriteLine()
-                        sw.Write("Tarih;Saat;Toplam Aktif Güç(∑P);Toplam Reaktif Güç(∑Q);Toplam Güç Faktörü(∑CosΦ);Ortalama Akım(Ia RMS);Ortalama Faz-Faz Gerilim(Ua RMS);")
-                        sw.WriteLine()
-                    End If
-                    ' The column order must match the header: date, time, strValues 13, 17, 25,
-                    ' then 29 before 28. Index 29 is current and index 28 is voltage. strValues
-                    ' needs at least 30 entries.
-                    sw.Write(loggingDate & ";" & loggingTime & ";" & strValues(13) & ";" & strValues(17) & ";" & strValues(25) & ";" & strValues(29) & ";" & strValues(28) & ";")
-                    sw.WriteLine()
-                    sw.Close()
-                    fs.Close()
+                        sw.Close()
+                        fs.Close()
+                    End Using
                 Catch ex As Exception
                     ' If the csv cannot be written, the same row goes to the hidden .bak file of
                     ' the same day. AppendBakFiles later merges it once the csv exists. If this
                     ' also fails, the row is dropped without any message.
                     Try
-                        Dim fs_temp As New IO.FileStream(Me.recordFileNameTemp, IO.FileMode.Append)
-                        Dim sw_temp As New IO.StreamWriter(fs_temp, System.Text.Encoding.UTF8)
-                        Dim fileInfo_temp As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(Me.recordFileNameTemp)
-                        ' Assigning Hidden replaces all other attributes on the .bak file.
-                        fileInfo_temp.Attributes = IO.FileAttributes.Hidden
-                        sw_temp.Write(loggingDate & ";" & loggingTime & ";" & strValues(13) & ";" & strValues(17) & ";" & strValues(25) & ";" & strValues(29) & ";" & strValues(28) & ";")
-                        sw_temp.WriteLine()
-                        sw_temp.Close()
-                        fs_temp.Close()
+                        Using fs_temp As New IO.FileStream(Me.recordFileNameTemp, IO.FileMode.Append)
+                            Dim sw_temp As New IO.StreamWriter(fs_temp, System.Text.Encoding.UTF8)
+                            Dim fileInfo_temp As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(Me.recordFileNameTemp)
+                            ' Assigning Hidden replaces all other attributes on the .bak file.
+                            fileInfo_temp.Attributes = IO.FileAttributes.Hidden
+                            sw_temp.Write(loggingDate & ";" & loggingTime & ";" & strValues(13) & ";" & strValues(17) & ";" & strValues(25) & ";" & strValues(29) & ";" & strValues(28) & ";")
+                            sw_temp.WriteLine()
+                            sw_temp.Close()
+                            fs_temp.Close()
+                        End Using
                     Catch ex_2 As Exception
                     End Try
                 End Try

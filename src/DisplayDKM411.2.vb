@@ -28,6 +28,7 @@ Partial Public Class DisplayDKM411
                     MDIParent1.totalCom.RemoveAt(devicesIndex)
                     MDIParent1.totalIdentlist.RemoveAt(devicesIndex)
                     MDIParent1.totalModBus.RemoveAt(devicesIndex)
+                    MDIParent1.totalBaudRate.RemoveAt(devicesIndex)
                     MDIParent1.totalDeviceName.RemoveAt(devicesIndex)
                     MDIParent1.totalDeviceType.RemoveAt(devicesIndex)
                     MDIParent1.totalScanInterval.RemoveAt(devicesIndex)
@@ -105,6 +106,7 @@ Partial Public Class DisplayDKM411
                         MDIParent1.totalCom.RemoveAt(devicesIndex)
                         MDIParent1.totalIdentlist.RemoveAt(devicesIndex)
                         MDIParent1.totalModBus.RemoveAt(devicesIndex)
+                        MDIParent1.totalBaudRate.RemoveAt(devicesIndex)
                         MDIParent1.totalDeviceName.RemoveAt(devicesIndex)
                         MDIParent1.totalDeviceType.RemoveAt(devicesIndex)
                         MDIParent1.totalScanInterval.RemoveAt(devicesIndex)
@@ -268,6 +270,7 @@ Partial Public Class DisplayDKM411
 
 
             End If
+            editFrm.Dispose()
 
             MDIParent1.editDeviceFormControl = False
             ' Reset so the next search starts from the first entry.
@@ -279,6 +282,9 @@ Partial Public Class DisplayDKM411
 
 
         Catch ex As Exception
+            MDIParent1.editDeviceFormControl = False
+            MDIParent1.editIndex = 0
+            MDIParent1.Tmr_Poll.Enabled = True
             If ExpMsgEnable Then MessageBox.Show("DisplayDKM411/editDeviceFunction() --> " & vbCrLf & ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -539,10 +545,11 @@ Partial Public Class DisplayDKM411
 
 
     ''' <summary>
-    ''' Drops the last dontWriteInt characters of the value's text, any separator included; the
-    ''' minus sign is not counted. For example, 2305 with 1 gives "230". When the text is no longer
-    ''' than dontWriteInt, dotPos 0 yields "0" (7 with 1). Otherwise zeros are appended up to
-    ''' dontWriteInt + 1 characters first, so at least one character remains.
+    ''' Drops the last dontWriteInt characters of the value's text with dotPos decimals, any
+    ''' separator included; the minus sign is not counted. For example, 2305 with 1 gives "230"
+    ''' and 12 with 4 decimals and 2 gives "12.00". When the text is no longer than dontWriteInt,
+    ''' dotPos 0 yields "0" (7 with 1). Otherwise zeros are appended up to dontWriteInt + 1
+    ''' characters first, so at least one character remains.
     ''' </summary>
     Private Function ArrangeInputValueWithDotPos(ByVal inputValue As Double, ByVal dontWriteInt As Int32, ByVal dotPos As Int32)
         Dim arranged As String = ""
@@ -550,7 +557,7 @@ Partial Public Class DisplayDKM411
         Dim StrOfInput As String
         Try
 
-            StrOfInput = inputValue.ToString()
+            StrOfInput = inputValue.ToString("F" & dotPos)
             fnIntLen = StrOfInput.Length
             If inputValue < 0 Then
                 fnIntLen -= 1

@@ -63,7 +63,7 @@ Public Class DKM409ProATTests
     Public Sub PollOfTheSampleDeviceFillsValuesAndUnits()
         Dim w As DisplayDKM409ProAT = AddDevice(main, 4, "Pump")
         w.UpdateValuesDKM409ProATNoCoeff(SampleReadings(w), False)
-        Assert.Equal({"230.5", "V", "399.8", "V", "125.4", "A", "79.9", "kW", "26.2", "kVAr", "84.1", "kVA", "0.950"},
+        Assert.Equal({"230.5", "V", "399.8", "V", "125.43", "A", "79.9", "kW", "26.2", "kVAr", "84.1", "kVA", "0.950"},
                      {w.Lbl_RTM_V1RMS_Val.Text, w.Lbl_RTM_V1RMS_Unt.Text, w.Label4.Text, w.Label7.Text, w.Lbl_RTM_I1_Val.Text,
                       w.Lbl_RTM_I1_Unt.Text, w.Label14.Text, w.Label17.Text, w.Label15.Text, w.Label18.Text, w.Label60.Text,
                       w.Label64.Text, w.Label16.Text})
@@ -80,7 +80,7 @@ Public Class DKM409ProATTests
     <Theory>
     <InlineData(1, 2305, "230.5", "V")>
     <InlineData(1000, 23050, "2305", "V")>
-    <InlineData(5000, 120500, "12.0", "kV")>
+    <InlineData(5000, 120500, "12.05", "kV")>
     <InlineData(20000, 12345678, "1234.5", "kV")>
     Public Sub VoltageScaleAndUnitFollowTheVoltageRatio(ByVal ratio As Integer, ByVal raw As Double, ByVal value As String, ByVal unit As String)
         Using w As New DisplayDKM409ProAT()
@@ -93,8 +93,9 @@ Public Class DKM409ProATTests
 
     <Theory>
     <InlineData(5, 1234, "1.234", "A")>
-    <InlineData(40, 125430, "125.4", "A")>
-    <InlineData(500, 1254300, "1254", "A")>
+    <InlineData(40, 125430, "125.43", "A")>
+    <InlineData(500, 1254300, "1254.3", "A")>
+    <InlineData(500, 12000, "12.0", "A")>
     <InlineData(5000, 123456, "123", "A")>
     <InlineData(5000, 5, "0", "A")>
     <InlineData(20000, 12345678, "12.34", "kA")>

@@ -104,6 +104,15 @@ Public Class DKM411Tests
     End Sub
 
     <Fact>
+    Public Sub AnEditThatFailsLeavesNoEditStateBehindAndPollingOn()
+        Dim dev As DisplayDKM411 = AddDevice(main, 5, "Pump")
+        ' The device combo holds five entries until Form1 loads, so selecting type 5 throws.
+        WithDialogs(Sub() dev.editDeviceFunction())
+        Assert.Equal({False, True}, {main.editDeviceFormControl, main.Tmr_Poll.Enabled})
+        Assert.Equal(0, main.editIndex)
+    End Sub
+
+    <Fact>
     Public Sub EntriesOfALoadedDeviceRecordAndRemoveItsOwnWindow()
         ' What MDIParent1_Load has stored from a saved line before it calls SubRoutineOfDKM411Load.
         main.m_ChildFormNumber += 1

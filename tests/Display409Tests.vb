@@ -71,6 +71,22 @@ Public Class Display409Tests
     End Sub
 
     <Fact>
+    Public Sub WarningsShowTheTextOfEachSetAlarmBit()
+        Dim shown As New List(Of String)
+        Dim read As Action(Of Form) = Sub(dlg)
+                                          shown.Add(CStr(dlg.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dlg)))
+                                          dlg.DialogResult = DialogResult.OK
+                                      End Sub
+        Dim texts(67) As String
+        ' Bit 15 of word 0 is the first lower-limit alarm, bit 14 of word 1 the 18th and bit 7 of
+        ' word 2 the first upper-limit alarm.
+        Using dev As New Display409()
+            WithDialogs(Sub() GetType(Display409).GetMethod("Warnings", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dev, {New Integer() {&H8000, &H4000, &H80, 0, 0}, texts}), read, read, read)
+        End Using
+        Assert.Equal({texts(0), texts(17), texts(34)}, shown)
+    End Sub
+
+    <Fact>
     Public Sub BarsStayInsideTheirRangeWhileTheLabelsShowTheReading()
         Dim dev As Display409 = AddDevice(main, 0, "Pump")
         dev.Deger_Ata_409(Values(1, 130, 2, 50.5, 3, -5, 4, 42.6), False)

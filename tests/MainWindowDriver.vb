@@ -102,7 +102,7 @@ Public Module MainWindowDriver
     Public Sub AssertRemovedEverywhere(ByVal m As MDIParent1, ByVal dev As Form)
         Assert.True(dev.IsDisposed)
         Assert.Equal(0, m.m_ChildFormNumber)
-        Assert.Empty(m.totalIdentlist) : Assert.Empty(m.typeDeviceList) : Assert.Empty(m.arrayComPort)
+        Assert.Empty(m.totalIdentlist) : Assert.Empty(m.typeDeviceList) : Assert.Empty(m.arrayComPort) : Assert.Empty(m.totalBaudRate)
         Assert.Empty(m.toolDeviceButtonDict)
         Assert.Equal({0, 0, 0, 0}, {m.RemoveDeviceToolStripMenuItem.DropDownItems.Count, m.RecordDeviceToolStripMenuItem.DropDownItems.Count, m.TreeView1.Nodes.Count, m.CihazEkleToolStripMenuItem.DropDownItems.Count})
         Assert.False(m.RemoveDeviceToolStripMenuItem.Enabled)
