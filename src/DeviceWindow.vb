@@ -229,6 +229,7 @@ Partial Public Class DeviceWindow
                     Label88.Text = .totalModBus(.editIndex)
                     Label89.Text = .totalDeviceName(.editIndex)
                 End If
+                frmEdit.Dispose()
             Catch ex As Exception
                 If ExpMsgEnable Then MessageBox.Show("editDeviceFunction() --> " & vbCrLf & ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
