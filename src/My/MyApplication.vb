@@ -39,8 +39,7 @@ Namespace My
             End If
 
             ' Application Resource yüklemesi
-            Dim sotf = softwareLanguageStr
-            languageDict = returnLangDict(sotf)
+            languageDict = returnLangDict(softwareLanguageStr)
             If languageDict Is Nothing Then
                 Return False
             End If
@@ -69,8 +68,7 @@ Namespace My
             Return selectedDeviceListFile
         End Function
         Private Function returnLangDict(ByVal softLangStr As String) As Dictionary(Of String, String)
-            Dim languageDictionary As Dictionary(Of String, String) = setLanguage(softLangStr)
-            Return languageDictionary
+            Return setLanguage(softLangStr)
         End Function
 
         Private Function setLanguage(ByVal _softLangStr As String) As Dictionary(Of String, String)
