@@ -55,9 +55,9 @@ Namespace My
                 ' A SoftOwner other than 0 or 1 leaves the path as the DeviceList folder itself.
                 ' File.Exists then returns False and startup stops.
                 Select Case My.Settings.SoftOwner
-                    Case 0
+                    Case SoftOwner.Norbetec
                         selectedDeviceListFile = selectedDeviceListFile & "\Norbetec.txt"
-                    Case 1
+                    Case SoftOwner.Belbenix
                         selectedDeviceListFile = selectedDeviceListFile & "\Belbenix.txt"
                 End Select
 
