@@ -48,11 +48,9 @@ Public Class LanguageForm
 
             If ret = Windows.Forms.DialogResult.OK Then
 
-                Dim strLng As String = ""
-                strLng = CType(cmbBx_LngSelect.SelectedItem, String)
                 ' Only the setting is stored here; texts already shown are not reloaded, so the
                 ' change appears after a restart.
-                softwareLanguageStr = strLng
+                softwareLanguageStr = CType(cmbBx_LngSelect.SelectedItem, String)
                 Me.Close()
             Else
                 Me.Close()
