@@ -24,7 +24,6 @@ Public Class RecordForm
 
         If fBrowser.ShowDialog() = Windows.Forms.DialogResult.OK Then
             txtFolderPath.Text = fBrowser.SelectedPath
-            Dim temp As Environment.SpecialFolder = fBrowser.RootFolder
         End If
         fBrowser.Dispose()
     End Sub
