@@ -1,6 +1,6 @@
 Imports System.IO.Ports
 Public Class Form1
-    Dim tempSelectedDevIdx As Integer
+    Dim tempSelectedDevType As Integer
     Dim tempSelectedModBus As Integer
     Dim tempDeviceName As String
     Dim tempScanInterval As Integer
@@ -59,7 +59,7 @@ Public Class Form1
             ' Validation failed, so the slot blanked above gets back the values captured in
             ' Form1_Load.
             If MDIParent1.editDeviceFormControl Then '-----> back to original value
-                MDIParent1.totalDeviceType(MDIParent1.editIndex) = tempSelectedDevIdx
+                MDIParent1.totalDeviceType(MDIParent1.editIndex) = tempSelectedDevType
                 MDIParent1.totalModBus(MDIParent1.editIndex) = tempSelectedModBus
                 MDIParent1.totalDeviceName(MDIParent1.editIndex) = tempDeviceName
                 MDIParent1.totalScanInterval(MDIParent1.editIndex) = tempScanInterval
@@ -102,7 +102,7 @@ Public Class Form1
             ComboBox_BaudRate.SelectedIndex = MDIParent1.tempBaudRate
         ElseIf MDIParent1.editDeviceFormControl Then
             ' Snapshot of the current entries, written back by btnOK_Click if validation fails.
-            tempSelectedDevIdx = FindValue_SlcDevice(ComboBox_SlcDevice.SelectedIndex, My.Settings.SoftOwner)
+            tempSelectedDevType = FindValue_SlcDevice(ComboBox_SlcDevice.SelectedIndex, My.Settings.SoftOwner)
             tempSelectedModBus = NumericUpDown1.Value
             tempDeviceName = TextBox_ConnName.Text
             tempScanInterval = ComboBox1_Interval.SelectedItem
