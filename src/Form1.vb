@@ -232,11 +232,11 @@ Public Class Form1
     Private Sub ComboBox_Comport_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox_Comport.SelectedIndexChanged
         '-------for Baudrate linked to Comport selection (avoid user to input a different baudrate for the same COM port-------
         If MDIParent1.arrayComPort.Contains(ComboBox_Comport.SelectedItem) Then
-            Dim symbol As Integer = 0
-            While (MDIParent1.arrayComPort(symbol) <> ComboBox_Comport.SelectedItem)
-                symbol = symbol + 1
+            Dim portIdx As Integer = 0
+            While (MDIParent1.arrayComPort(portIdx) <> ComboBox_Comport.SelectedItem)
+                portIdx = portIdx + 1
             End While
-            ComboBox_BaudRate.SelectedIndex = MDIParent1.arrayBaudRate(symbol)
+            ComboBox_BaudRate.SelectedIndex = MDIParent1.arrayBaudRate(portIdx)
             ComboBox_BaudRate.Enabled = False
         ElseIf ComboBox_SlcDevice.SelectedIndex = 0 Or ComboBox_SlcDevice.SelectedIndex = 1 Then
             ComboBox_BaudRate.SelectedIndex = 4
@@ -249,11 +249,11 @@ Public Class Form1
         ' Same port-to-baud-rate rule as ComboBox_Comport_SelectedIndexChanged, called from
         ' Form1_Load and RadioBtn_SerialPort_CheckedChanged.
         If MDIParent1.arrayComPort.Contains(ComboBox_Comport.SelectedItem) Then
-            Dim symbol As Integer = 0
-            While (MDIParent1.arrayComPort(symbol) <> ComboBox_Comport.SelectedItem)
-                symbol = symbol + 1
+            Dim portIdx As Integer = 0
+            While (MDIParent1.arrayComPort(portIdx) <> ComboBox_Comport.SelectedItem)
+                portIdx = portIdx + 1
             End While
-            ComboBox_BaudRate.SelectedIndex = MDIParent1.arrayBaudRate(symbol)
+            ComboBox_BaudRate.SelectedIndex = MDIParent1.arrayBaudRate(portIdx)
             ComboBox_BaudRate.Enabled = False
         ElseIf ComboBox_SlcDevice.SelectedIndex = 0 Or ComboBox_SlcDevice.SelectedIndex = 1 Then
             ComboBox_BaudRate.SelectedIndex = 4
