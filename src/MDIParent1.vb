@@ -35,25 +35,25 @@ Partial Public Class MDIParent1
     Public arrayComPort As New List(Of String)
     Public arrayBaudRate As New List(Of Integer)
     Public arrayScanInterval As New List(Of Integer)
-    Public MBSlvAddrVar As Byte = 1
-    Public MBDtAddrVar As UShort = Convert.ToUInt16("0")
+    Public MBSlvAddrVar As Byte = MBSlvAddrDef
+    Public MBDtAddrVar As UShort = MBDtAddrDef
     ''' <summary>
     ''' Convert.ToByte parses the text when the form is constructed; text above 255 would throw
     ''' OverflowException.
     ''' </summary>
     Public MBWordOfBlckVar As Byte = Convert.ToByte("100")
-    Public MBNumOfBlckVar As Byte = Convert.ToByte("1")
+    Public MBNumOfBlckVar As Byte = MBNumOfBlckDef
     ''' <summary>
     ''' UInt16 caps this value at 65535.
     ''' </summary>
-    Public MBPollTimeVar As UInt16 = 1000
-    Public MBTimeOutVar As UShort = Convert.ToUInt16("1000")
+    Public MBPollTimeVar As UInt16 = MBPollTimeDef
+    Public MBTimeOutVar As UShort = MBTimeOutDef
     Public DataReceivedSts As Boolean = False
 
     'This variable tell data reading for which device now
     Public MBDataStatus As Byte = 0
 
-    Public MBRegisterDataVar As UShort = 0
+    Public MBRegisterDataVar As UShort = MBRegisterDataDef
 
     'For error correction parameter
     Public OneByteTime As UInt16 = 0
