@@ -156,18 +156,18 @@ Partial Public Class MDIParent1
     ''' block count of 0 becomes 1.
     ''' </summary>
     Private Sub SetMBVars(ByVal Addr As UShort, ByVal wrd As Byte, ByVal blck As Byte)
-        If (Addr < 0) Or (Addr > 65535) Then
-            MBDtAddrVar = 0
+        If (Addr < MBDtAddrMin) Or (Addr > MBDtAddrMax) Then
+            MBDtAddrVar = MBDtAddrDef
         Else
             MBDtAddrVar = Addr
         End If
-        If (wrd < 1) Or (wrd > 123) Then
-            MBWordOfBlckVar = 64
+        If (wrd < MBWordOfBlckMin) Or (wrd > MBWordOfBlckMax) Then
+            MBWordOfBlckVar = MBWordOfBlckDef
         Else
             MBWordOfBlckVar = wrd
         End If
-        If (blck < 1) Or (blck > 255) Then
-            MBNumOfBlckVar = 1
+        If (blck < MBNumOfBlckMin) Or (blck > MBNumOfBlckMax) Then
+            MBNumOfBlckVar = MBNumOfBlckDef
         Else
             MBNumOfBlckVar = blck
         End If

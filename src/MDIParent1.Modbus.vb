@@ -233,13 +233,13 @@ Partial Public Class MDIParent1
     Public Function SendRequet(ByVal RqstTyp As Byte) As Boolean
         Dim CmdLength As Byte = 0
         ' send required request of modbus
-        If RqstTyp = 3 Then
+        If RqstTyp = RqstTypRdHldReg Then
             'read holding request
             CmdLength = MBReadHoldingRegister(MBSlvAddrVar, CInt(MBDtAddrVar), MBWordOfBlckVar, MBTxBuf)
-        ElseIf RqstTyp = 16 Then
+        ElseIf RqstTyp = RqstTypWrMulReg Then
             'write multiple register request
             CmdLength = MBWriteMultipleRegister(MBSlvAddrVar, CInt(MBDtAddrVar), MBWordOfBlckVar, MBTxBuf, MBWrRegBuf, MBWrRegOffset)
-        ElseIf RqstTyp = 6 Then
+        ElseIf RqstTyp = RqstTypWrSingReg Then
             'write single register request
             CmdLength = MBWriteSingleRegister(MBSlvAddrVar, CInt(MBDtAddrVar), MBRegisterDataVar, MBTxBuf)
         Else
@@ -278,7 +278,7 @@ Partial Public Class MDIParent1
         Call ClrMBVars()
         If ConnectStatus = True Then    'check connection status
             'execute read holding register modbus function 
-            If SendRequet(3) = False Then   ' if function is faild return ff
+            If SendRequet(RqstTypRdHldReg) = False Then   ' if function is faild return ff
                 Return &HFF
             End If
             ' This second wait starts only after SendRequet's fixed wait has already run out.
@@ -421,7 +421,7 @@ Partial Public Class MDIParent1
         Dim TempFuncStatus As Byte = 0
         Call ClrMBVars()
         If ConnectStatus = True Then
-            If SendRequet(6) = False Then
+            If SendRequet(RqstTypWrSingReg) = False Then
                 Return &HFF
             End If
             Tmr_TimeOut.Interval = MBTimeOutVar

@@ -204,7 +204,7 @@ Partial Public Class MDIParent1
         MBSerPort.DtrEnable = True
         MBSerPort.RtsEnable = True
         ' DataReceived is raised as soon as one byte arrives.
-        MBSerPort.ReceivedBytesThreshold = 1
+        MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
     End Sub
 

@@ -137,7 +137,7 @@ Partial Public Class MDIParent1
                 MBSerPort.Parity = 0
                 MBSerPort.DtrEnable = True
                 MBSerPort.RtsEnable = True
-                MBSerPort.ReceivedBytesThreshold = 1
+                MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
                 ' A zero MBPollTimeVar throws here, and the outer Catch then skips the add-device
                 ' prompt below.
