@@ -322,7 +322,6 @@ Partial Public Class MDIParent1
 
                     SetMBVars(&H5000, 64, 1)
                     retVal = ReadHoldingRegister()
-                    Dim TempByteBuf() As Byte = MBVariable.MBRdByteBuf
                     ' Success for this type is judged by the status label text matching the
                     ' localised "ReadOK!" string, not by retVal.
                     If TSSLbl.Text = languageDict("ReadOK!") Then
@@ -331,7 +330,7 @@ Partial Public Class MDIParent1
                             toolRecordDeviceList(currentDevCnt - 1).Enabled = True
                         End If
                         totalControlBoolean(currentDevCnt - 1) = False
-                        VariableDKM409.UpdateValuesDKM409ProATNoCoeff(Read_DKM409ProAT(TempByteBuf), writeToRecordFileFlag)
+                        VariableDKM409.UpdateValuesDKM409ProATNoCoeff(Read_DKM409ProAT(MBVariable.MBRdByteBuf), writeToRecordFileFlag)
 
                     Else
                         If totalControlBoolean(currentDevCnt - 1) Then
@@ -385,15 +384,13 @@ Partial Public Class MDIParent1
                     'voltam, current, cosphi, power, reaction, apparent power, energy, cos phi sign
                     SetMBVars(&H5000, 64, 1)
                     retVal = ReadHoldingRegister()
-                    Dim TempByteBuf1() As Byte = MBVariable.MBRdByteBuf
                     ' The first block is copied out before the second read so it is kept in
                     ' AllData.
-                    TempByteBuf1.CopyTo(AllData, 0)
+                    MBVariable.MBRdByteBuf.CopyTo(AllData, 0)
                     '--- First Page --------------------------------------------------------------------------------------------------------------
                     SetMBVars(&H3000, 48, 1)
                     retVal = ReadHoldingRegister()
-                    Dim TempByteBuf() As Byte = MBVariable.MBRdByteBuf
-                    TempByteBuf.CopyTo(AllData, MBVariable.MBRdByteBuf.Length)
+                    MBVariable.MBRdByteBuf.CopyTo(AllData, MBVariable.MBRdByteBuf.Length)
                     '---------------------------------------------------------------------------------------------------
 
                     If retVal = 1 Then
@@ -515,8 +512,8 @@ Partial Public Class MDIParent1
                     End If
 
                     totalBaudRate.Add(CInt(splitArray(1)))
-                    totalDeviceName.Add(CStr(splitArray(2)))
-                    totalCom.Add(CStr(splitArray(0)))
+                    totalDeviceName.Add(splitArray(2))
+                    totalCom.Add(splitArray(0))
 
                     totalModBus.Add(CByte(splitArray(4)))
                     totalDeviceType.Add(CInt(splitArray(5)))
