@@ -404,9 +404,9 @@ Partial Public Class MDIParent1
         Try
             ' A click while the tile is in move mode does not toggle the device window.
             If toolMiniFormDragDict(sender.Tag) = False Then
-                Dim intFormName As Long
-                intFormName = sender.Tag
-                VisibleOrUnvisibleFormWithTag(intFormName)
+                Dim deviceIdent As Long
+                deviceIdent = sender.Tag
+                VisibleOrUnvisibleFormWithTag(deviceIdent)
             End If
         Catch exp As Exception
             If ExpMsgEnable Then
@@ -418,10 +418,10 @@ Partial Public Class MDIParent1
     Private Sub TreeView1_NodeMouseDoubleClick(ByVal sender As Object, _
    ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) _
    Handles TreeView1.NodeMouseDoubleClick
-        Dim intFormName As Long
+        Dim deviceIdent As Long
         Try
-            intFormName = TreeView1.SelectedNode.Tag
-            VisibleOrUnvisibleFormWithTag(intFormName)
+            deviceIdent = TreeView1.SelectedNode.Tag
+            VisibleOrUnvisibleFormWithTag(deviceIdent)
         Catch exp As Exception
             If ExpMsgEnable Then
                 MessageBox.Show("MDIParent1/TreeView1_NodeMouseDoubleClick()-->" & vbCrLf & exp.Message, _

@@ -451,15 +451,15 @@ Partial Public Class MDIParent1
     Public Function WriteSingleRegister() As Byte
         Dim WrSnglRegState As Byte = 5
         ' Starting at 1 means exactly one attempt is made, whatever the status.
-        Dim Numfound As Byte = 1
+        Dim MBWriteAttmp As Byte = 1
         Dim SRepStatus As Byte = 0
         Dim ReadOK As Boolean = True
         Dim ReadNoOfAttmp As Byte = 0
         Dim SRMsgStatus As String = ""
-        While (Numfound <> 0) And (ReadOK = True)
+        While (MBWriteAttmp <> 0) And (ReadOK = True)
             SRepStatus = WriteSingleRegOnce()
             Application.DoEvents()
-            Numfound = Numfound - 1
+            MBWriteAttmp = MBWriteAttmp - 1
             ReadNoOfAttmp = ReadNoOfAttmp + 1
             If (SRepStatus = 0) Or (SRepStatus = 1) Or (SRepStatus = 2) Or (SRepStatus = &HFF) Then
                 ReadOK = False

@@ -306,10 +306,10 @@ Partial Public Class MDIParent1
                     If toolDeviceFirstRead(currentDevCnt - 1) Then
                         SetMBVars(&H4000, 1, 1)
                         MBRegisterDataVar = 3282
-                        Dim writeValue As Integer = WriteSingleRegister()
+                        Dim writeStatus As Integer = WriteSingleRegister()
                         SetMBVars(69, 2, 1)
-                        Dim Value2Write As Integer = ReadHoldingRegister()
-                        If Value2Write = 1 Then
+                        Dim readStatus As Integer = ReadHoldingRegister()
+                        If readStatus = 1 Then
                             Dim Result() As Integer = CalculateCurrVoltRatio(MBVariable.MBRdByteBuf)
                             VariableDKM409.currRatio = Result(0)
                             VariableDKM409.voltRatio = Result(1)
@@ -366,10 +366,10 @@ Partial Public Class MDIParent1
                     If toolDeviceFirstRead(currentDevCnt - 1) Then
                         SetMBVars(&H4000, 1, 1)
                         MBRegisterDataVar = 3282 '0x0CD2
-                        Dim writeValue As Integer = WriteSingleRegister()
+                        Dim writeStatus As Integer = WriteSingleRegister()
                         SetMBVars(107, 2, 1)
-                        Dim Value2Write As Integer = ReadHoldingRegister()
-                        If Value2Write = 1 Then
+                        Dim readStatus As Integer = ReadHoldingRegister()
+                        If readStatus = 1 Then
                             Dim Result() As Integer = CalculateCurrVoltRatio(MBVariable.MBRdByteBuf)
                             VariableDKM411.currRatio = Result(0)
                             VariableDKM411.voltRatio = Result(1)

@@ -156,7 +156,7 @@ Partial Public Class MDIParent1
 
         Dim frm As Form1 = New Form1()
         Dim DialogResult As DialogResult = System.Windows.Forms.DialogResult.No
-        Dim buttonRead As Byte
+        Dim identReadStatus As Byte
         DialogResult = frm.ShowDialog()
 
         If DialogResult = System.Windows.Forms.DialogResult.OK Then
@@ -219,24 +219,24 @@ Partial Public Class MDIParent1
             MBWordOfBlckVar = 1
 
             ' Each type reads its own identification register. Type 2 reads nothing here and is
-            ' handled separately below, and buttonRead then stays 0.
+            ' handled separately below, and identReadStatus then stays 0.
             Select Case tempSlcDevice
                 Case 0
                     SetMBVars(94, 1, 1)
-                    buttonRead = ReadHoldingRegister()
+                    identReadStatus = ReadHoldingRegister()
                     MBWordOfBlckVar = 95
                 Case 1
                     SetMBVars(266, 1, 1)
-                    buttonRead = ReadHoldingRegister()
+                    identReadStatus = ReadHoldingRegister()
                 Case 3
                     SetMBVars(266, 1, 1)
-                    buttonRead = ReadHoldingRegister()
+                    identReadStatus = ReadHoldingRegister()
                 Case 4
                     SetMBVars(21162, 1, 1)
-                    buttonRead = ReadHoldingRegister()
+                    identReadStatus = ReadHoldingRegister()
                 Case 5
                     SetMBVars(23492, 1, 1)
-                    buttonRead = ReadHoldingRegister()
+                    identReadStatus = ReadHoldingRegister()
             End Select
 
             ' The data address is reset and readHold cleared once the identification read is done.
@@ -246,7 +246,7 @@ Partial Public Class MDIParent1
 
             If tempSlcDevice = 2 Then
                 SubRoutineOf509()
-            ElseIf buttonRead = 0 Or buttonRead = 2 Or buttonRead = 3 Or buttonRead = 4 Or buttonRead = 255 Then
+            ElseIf identReadStatus = 0 Or identReadStatus = 2 Or identReadStatus = 3 Or identReadStatus = 4 Or identReadStatus = 255 Then
                 Dim result As DialogResult = MessageBox.Show(languageDict("LngEditorMsg8") + vbNewLine + _
                                                              languageDict("AddDeviceMsgStr1"), "RAINBOW+", System.Windows.Forms.MessageBoxButtons.YesNo, System.Windows.Forms.MessageBoxIcon.Question)
 
@@ -272,7 +272,7 @@ Partial Public Class MDIParent1
                     AddDeviceToolStripMenuItem1.PerformClick()
                 End If
 
-            ElseIf buttonRead = 1 And totalDeviceType(m_ChildFormNumber) = 0 Then
+            ElseIf identReadStatus = 1 And totalDeviceType(m_ChildFormNumber) = 0 Then
                 ' A successful read is checked against the identity value expected for the chosen
                 ' type: 409, 40, 30, 54288 or 54289. tempDevType is not set in this method.
                 If tempDevType = 409 Then
@@ -289,7 +289,7 @@ Partial Public Class MDIParent1
                         AddDeviceToolStripMenuItem1.PerformClick()
                     End If
                 End If
-            ElseIf buttonRead = 1 And totalDeviceType(m_ChildFormNumber) = 1 Then
+            ElseIf identReadStatus = 1 And totalDeviceType(m_ChildFormNumber) = 1 Then
                 If tempDevType = 40 Then
                     TSSLbl3.Text = DK40UnitName
                     SubRoutineOfDK40()
@@ -304,7 +304,7 @@ Partial Public Class MDIParent1
                     End If
 
                 End If
-            ElseIf buttonRead = 1 And totalDeviceType(m_ChildFormNumber) = 3 Then
+            ElseIf identReadStatus = 1 And totalDeviceType(m_ChildFormNumber) = 3 Then
                 If tempDevType = 30 Then
                     TSSLbl3.Text = DK30UnitName
                     SubRoutineOfDK30()
@@ -319,7 +319,7 @@ Partial Public Class MDIParent1
                     End If
                 End If
 
-            ElseIf buttonRead = 1 And totalDeviceType(m_ChildFormNumber) = 4 Then
+            ElseIf identReadStatus = 1 And totalDeviceType(m_ChildFormNumber) = 4 Then
                 If tempDevType = 54288 Then
                     'DKM-409ProAT
                     TSSLbl3.Text = "DKM-409ProAT"
@@ -336,7 +336,7 @@ Partial Public Class MDIParent1
                     End If
                 End If
 
-            ElseIf buttonRead = 1 And totalDeviceType(m_ChildFormNumber) = 5 Then
+            ElseIf identReadStatus = 1 And totalDeviceType(m_ChildFormNumber) = 5 Then
                 If tempDevType = 54289 Then
                     'DKM-411
                     TSSLbl3.Text = "DKM-411"
