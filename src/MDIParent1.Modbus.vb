@@ -69,13 +69,13 @@ Partial Public Class MDIParent1
 
                         strFile = New FileStream(lastTimeRainbowFilePath, FileMode.Create)
                         rainbowStreamWriter = New StreamWriter(strFile, System.Text.Encoding.UTF8)
-                        Dim X As Integer 'baudrate
-                        Dim Y As String 'comport
-                        Dim Z As Integer 'interval
-                        Dim L As String 'devicename
+                        Dim baudRate As Integer
+                        Dim comPort As String
+                        Dim scanInterval As Integer
+                        Dim deviceName As String
                         Dim devType As Integer
                         Dim m As Integer
-                        Dim n As Byte  'modbusvariable
+                        Dim modBusAddress As Byte
                         For m = 0 To totalCom.Count - 1
                             Dim idx = 0
                             For idx = 0 To arrayComPort.Count - 1
@@ -86,11 +86,11 @@ Partial Public Class MDIParent1
                             ' If totalCom(m) is not in arrayComPort, idx ends at
                             ' arrayComPort.Count and this index is out of range, so every device
                             ' port must be in arrayComPort.
-                            Y = arrayComPort(idx)
-                            X = arrayBaudRate(idx)
-                            L = totalDeviceName(m)
-                            Z = arrayScanInterval(idx)
-                            n = totalModBus(m)
+                            comPort = arrayComPort(idx)
+                            baudRate = arrayBaudRate(idx)
+                            deviceName = totalDeviceName(m)
+                            scanInterval = arrayScanInterval(idx)
+                            modBusAddress = totalModBus(m)
                             devType = totalDeviceType(m)
 
                             For Each frm In Me.MdiChildren
@@ -164,7 +164,7 @@ Partial Public Class MDIParent1
                                     ' then the mini-form's left, top, height and width. Height
                                     ' comes before width. A ';' inside a name or window text would
                                     ' shift every later field.
-                                    rainbowStreamWriter.WriteLine((Y + ";") + (CStr(X) + ";") + (L + ";") + CStr(Z) + ";" + CStr(n) + ";" + CStr(devType) + ";" + frm.Text + ";" + CStr(frm.Left) + ";" + CStr(frm.Top) + ";" + CStr(frm.Size.Height) + ";" + CStr(frm.Size.Width) + ";" + CStr(frm.WindowState) + ";" + CStr(frm.Visible) + ";" + CStr(FormIdent) + ";" + CStr(FormMiniFormValid) + ";" & FormMiniForm.Tag & ";" & L & ";" & FormMiniForm.Left & ";" & FormMiniForm.Top & ";" & FormMiniForm.Size.Height & ";" & FormMiniForm.Size.Width)
+                                    rainbowStreamWriter.WriteLine((comPort + ";") + (CStr(baudRate) + ";") + (deviceName + ";") + CStr(scanInterval) + ";" + CStr(modBusAddress) + ";" + CStr(devType) + ";" + frm.Text + ";" + CStr(frm.Left) + ";" + CStr(frm.Top) + ";" + CStr(frm.Size.Height) + ";" + CStr(frm.Size.Width) + ";" + CStr(frm.WindowState) + ";" + CStr(frm.Visible) + ";" + CStr(FormIdent) + ";" + CStr(FormMiniFormValid) + ";" & FormMiniForm.Tag & ";" & deviceName & ";" & FormMiniForm.Left & ";" & FormMiniForm.Top & ";" & FormMiniForm.Size.Height & ";" & FormMiniForm.Size.Width)
                                 End If
                             Next
                         Next
