@@ -191,8 +191,8 @@ Partial Public Class MDIParent1
 
             ' Bits per byte are data + stop + parity + 1 start bit. For 8N1 at 9600 baud:
             ' 1000*10/9600 ≈ 1.04 ms, stored as 1. At 19200 it is 0.52 ms, which also becomes 1.
-            x = (1000 * (MBSerPort.DataBits + MBSerPort.StopBits + MBSerPort.Parity + 1)) / MBSerPort.BaudRate
-            OneByteTime = x
+            byteTimeMs = (1000 * (MBSerPort.DataBits + MBSerPort.StopBits + MBSerPort.Parity + 1)) / MBSerPort.BaudRate
+            OneByteTime = byteTimeMs
             ' A zero m_ChildFormNumber means no device was added before, so this device's interval
             ' becomes the poll interval.
             If m_ChildFormNumber = 0 Then

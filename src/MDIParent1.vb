@@ -57,7 +57,7 @@ Partial Public Class MDIParent1
 
     'For error correction parameter
     Public OneByteTime As UInt16 = 0
-    Dim x As Double = 0
+    Dim byteTimeMs As Double = 0
 
     Public AllRcvByteTime As UInt32 = 0
 
