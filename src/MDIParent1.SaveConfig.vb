@@ -1,4 +1,3 @@
-Imports Microsoft.VisualBasic.PowerPacks
 Imports System.IO
 Imports System.IO.Ports
 Imports System.Text
