@@ -69,13 +69,13 @@ Partial Public Class MDIParent1
 
                         strFile = New FileStream(lastTimeRainbowFilePath, FileMode.Create)
                         rainbowStreamWriter = New StreamWriter(strFile, System.Text.Encoding.UTF8)
-                        Dim X As Integer 'baudrate
-                        Dim Y As String 'comport
-                        Dim Z As Integer 'interval
-                        Dim L As String 'devicename
+                        Dim baudRate As Integer
+                        Dim comPort As String
+                        Dim scanInterval As Integer
+                        Dim deviceName As String
                         Dim devType As Integer
                         Dim m As Integer
-                        Dim n As Byte  'modbusvariable
+                        Dim modBusAddress As Byte
                         For m = 0 To totalCom.Count - 1
                             Dim idx = 0
                             For idx = 0 To arrayComPort.Count - 1
@@ -86,11 +86,11 @@ Partial Public Class MDIParent1
                             ' If totalCom(m) is not in arrayComPort, idx ends at
                             ' arrayComPort.Count and this index is out of range, so every device
                             ' port must be in arrayComPort.
-                            Y = arrayComPort(idx)
-                            X = arrayBaudRate(idx)
-                            L = totalDeviceName(m)
-                            Z = arrayScanInterval(idx)
-                            n = totalModBus(m)
+                            comPort = arrayComPort(idx)
+                            baudRate = arrayBaudRate(idx)
+                            deviceName = totalDeviceName(m)
+                            scanInterval = arrayScanInterval(idx)
+                            modBusAddress = totalModBus(m)
                             devType = totalDeviceType(m)
 
                             For Each frm In Me.MdiChildren
@@ -164,7 +164,7 @@ Partial Public Class MDIParent1
                                     ' then the mini-form's left, top, height and width. Height
                                     ' comes before width. A ';' inside a name or window text would
                                     ' shift every later field.
-                                    rainbowStreamWriter.WriteLine((Y + ";") + (CStr(X) + ";") + (L + ";") + CStr(Z) + ";" + CStr(n) + ";" + CStr(devType) + ";" + frm.Text + ";" + CStr(frm.Left) + ";" + CStr(frm.Top) + ";" + CStr(frm.Size.Height) + ";" + CStr(frm.Size.Width) + ";" + CStr(frm.WindowState) + ";" + CStr(frm.Visible) + ";" + CStr(FormIdent) + ";" + CStr(FormMiniFormValid) + ";" & FormMiniForm.Tag & ";" & L & ";" & FormMiniForm.Left & ";" & FormMiniForm.Top & ";" & FormMiniForm.Size.Height & ";" & FormMiniForm.Size.Width)
+                                    rainbowStreamWriter.WriteLine((comPort + ";") + (CStr(baudRate) + ";") + (deviceName + ";") + CStr(scanInterval) + ";" + CStr(modBusAddress) + ";" + CStr(devType) + ";" + frm.Text + ";" + CStr(frm.Left) + ";" + CStr(frm.Top) + ";" + CStr(frm.Size.Height) + ";" + CStr(frm.Size.Width) + ";" + CStr(frm.WindowState) + ";" + CStr(frm.Visible) + ";" + CStr(FormIdent) + ";" + CStr(FormMiniFormValid) + ";" & FormMiniForm.Tag & ";" & deviceName & ";" & FormMiniForm.Left & ";" & FormMiniForm.Top & ";" & FormMiniForm.Size.Height & ";" & FormMiniForm.Size.Width)
                                 End If
                             Next
                         Next
@@ -233,13 +233,13 @@ Partial Public Class MDIParent1
     Public Function SendRequet(ByVal RqstTyp As Byte) As Boolean
         Dim CmdLength As Byte = 0
         ' send required request of modbus
-        If RqstTyp = 3 Then
+        If RqstTyp = RqstTypRdHldReg Then
             'read holding request
             CmdLength = MBReadHoldingRegister(MBSlvAddrVar, CInt(MBDtAddrVar), MBWordOfBlckVar, MBTxBuf)
-        ElseIf RqstTyp = 16 Then
+        ElseIf RqstTyp = RqstTypWrMulReg Then
             'write multiple register request
             CmdLength = MBWriteMultipleRegister(MBSlvAddrVar, CInt(MBDtAddrVar), MBWordOfBlckVar, MBTxBuf, MBWrRegBuf, MBWrRegOffset)
-        ElseIf RqstTyp = 6 Then
+        ElseIf RqstTyp = RqstTypWrSingReg Then
             'write single register request
             CmdLength = MBWriteSingleRegister(MBSlvAddrVar, CInt(MBDtAddrVar), MBRegisterDataVar, MBTxBuf)
         Else
@@ -278,7 +278,7 @@ Partial Public Class MDIParent1
         Call ClrMBVars()
         If ConnectStatus = True Then    'check connection status
             'execute read holding register modbus function 
-            If SendRequet(3) = False Then   ' if function is faild return ff
+            If SendRequet(RqstTypRdHldReg) = False Then   ' if function is faild return ff
                 Return &HFF
             End If
             ' This second wait starts only after SendRequet's fixed wait has already run out.
@@ -421,7 +421,7 @@ Partial Public Class MDIParent1
         Dim TempFuncStatus As Byte = 0
         Call ClrMBVars()
         If ConnectStatus = True Then
-            If SendRequet(6) = False Then
+            If SendRequet(RqstTypWrSingReg) = False Then
                 Return &HFF
             End If
             Tmr_TimeOut.Interval = MBTimeOutVar
@@ -451,15 +451,15 @@ Partial Public Class MDIParent1
     Public Function WriteSingleRegister() As Byte
         Dim WrSnglRegState As Byte = 5
         ' Starting at 1 means exactly one attempt is made, whatever the status.
-        Dim Numfound As Byte = 1
+        Dim MBWriteAttmp As Byte = 1
         Dim SRepStatus As Byte = 0
         Dim ReadOK As Boolean = True
         Dim ReadNoOfAttmp As Byte = 0
         Dim SRMsgStatus As String = ""
-        While (Numfound <> 0) And (ReadOK = True)
+        While (MBWriteAttmp <> 0) And (ReadOK = True)
             SRepStatus = WriteSingleRegOnce()
             Application.DoEvents()
-            Numfound = Numfound - 1
+            MBWriteAttmp = MBWriteAttmp - 1
             ReadNoOfAttmp = ReadNoOfAttmp + 1
             If (SRepStatus = 0) Or (SRepStatus = 1) Or (SRepStatus = 2) Or (SRepStatus = &HFF) Then
                 ReadOK = False

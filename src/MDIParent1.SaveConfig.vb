@@ -1,4 +1,3 @@
-Imports Microsoft.VisualBasic.PowerPacks
 Imports System.IO
 Imports System.IO.Ports
 Imports System.Text
@@ -204,7 +203,7 @@ Partial Public Class MDIParent1
         MBSerPort.DtrEnable = True
         MBSerPort.RtsEnable = True
         ' DataReceived is raised as soon as one byte arrives.
-        MBSerPort.ReceivedBytesThreshold = 1
+        MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
     End Sub
 

@@ -156,18 +156,18 @@ Partial Public Class MDIParent1
     ''' block count of 0 becomes 1.
     ''' </summary>
     Private Sub SetMBVars(ByVal Addr As UShort, ByVal wrd As Byte, ByVal blck As Byte)
-        If (Addr < 0) Or (Addr > 65535) Then
-            MBDtAddrVar = 0
+        If (Addr < MBDtAddrMin) Or (Addr > MBDtAddrMax) Then
+            MBDtAddrVar = MBDtAddrDef
         Else
             MBDtAddrVar = Addr
         End If
-        If (wrd < 1) Or (wrd > 123) Then
-            MBWordOfBlckVar = 64
+        If (wrd < MBWordOfBlckMin) Or (wrd > MBWordOfBlckMax) Then
+            MBWordOfBlckVar = MBWordOfBlckDef
         Else
             MBWordOfBlckVar = wrd
         End If
-        If (blck < 1) Or (blck > 255) Then
-            MBNumOfBlckVar = 1
+        If (blck < MBNumOfBlckMin) Or (blck > MBNumOfBlckMax) Then
+            MBNumOfBlckVar = MBNumOfBlckDef
         Else
             MBNumOfBlckVar = blck
         End If
@@ -404,9 +404,9 @@ Partial Public Class MDIParent1
         Try
             ' A click while the tile is in move mode does not toggle the device window.
             If toolMiniFormDragDict(sender.Tag) = False Then
-                Dim intFormName As Long
-                intFormName = sender.Tag
-                VisibleOrUnvisibleFormWithTag(intFormName)
+                Dim deviceIdent As Long
+                deviceIdent = sender.Tag
+                VisibleOrUnvisibleFormWithTag(deviceIdent)
             End If
         Catch exp As Exception
             If ExpMsgEnable Then
@@ -418,10 +418,10 @@ Partial Public Class MDIParent1
     Private Sub TreeView1_NodeMouseDoubleClick(ByVal sender As Object, _
    ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) _
    Handles TreeView1.NodeMouseDoubleClick
-        Dim intFormName As Long
+        Dim deviceIdent As Long
         Try
-            intFormName = TreeView1.SelectedNode.Tag
-            VisibleOrUnvisibleFormWithTag(intFormName)
+            deviceIdent = TreeView1.SelectedNode.Tag
+            VisibleOrUnvisibleFormWithTag(deviceIdent)
         Catch exp As Exception
             If ExpMsgEnable Then
                 MessageBox.Show("MDIParent1/TreeView1_NodeMouseDoubleClick()-->" & vbCrLf & exp.Message, _
