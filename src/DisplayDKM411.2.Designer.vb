@@ -1,4 +1,0 @@
-Partial Class DisplayDKM411
-    Inherits System.Windows.Forms.Form
-
-End Class
