@@ -119,15 +119,15 @@ Partial Public Class DisplayDKM409ProAT
     ''' 10000 with three cut in kV.
     ''' </summary>
     Private Function FindValueDisplayVoltWithRatio(ByVal inputValue As Double) As String()
-        Dim mustDp As Integer
-        Dim mustWI As Integer
+        Dim dontWriteInt As Integer
+        Dim dotPos As Integer
         Dim volValAndUnt(1) As String
         Dim strResult = ""
         Try
 
             If voltRatio < 101 Then
-                mustWI = 1
-                mustDp = 0
+                dotPos = 1
+                dontWriteInt = 0
                 ' Example: 2305 becomes 230.5 V, using the culture's separator. There is no
                 ' truncation here.
                 Dim retValue As Double = inputValue / 10
@@ -137,30 +137,30 @@ Partial Public Class DisplayDKM409ProAT
                 Exit Try
 
             ElseIf (voltRatio < 1001) Then
-                mustWI = 0
-                mustDp = 1
+                dotPos = 0
+                dontWriteInt = 1
                 ' Example: 23050 becomes "2305" V.
                 Dim retValue As Double = inputValue
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 volValAndUnt(0) = CheckStrValueIsValid(strResult)
                 volValAndUnt(1) = "V"
                 Exit Try
 
             ElseIf (voltRatio < 10001) Then
-                mustWI = 4
-                mustDp = 2
+                dotPos = 4
+                dontWriteInt = 2
                 ' Example: 120500 / 10000 = 12.05, text "12.0500", cut to "12.05" kV.
                 Dim retValue As Double = inputValue / 10000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 volValAndUnt(0) = CheckStrValueIsValid(strResult)
                 volValAndUnt(1) = "kV"
 
             Else
 
-                mustWI = 4
-                mustDp = 3
+                dotPos = 4
+                dontWriteInt = 3
                 Dim retValue As Double = inputValue / 10000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 volValAndUnt(0) = CheckStrValueIsValid(strResult)
                 volValAndUnt(1) = "kV"
 
@@ -177,15 +177,15 @@ Partial Public Class DisplayDKM409ProAT
     ''' Above that, raw / 1000000 with four cut in kA.
     ''' </summary>
     Private Function FindValueDisplayCurrentWithRatio(ByVal inputValue As Double) As String()
-        Dim mustDp As Integer
-        Dim mustWI As Integer
+        Dim dontWriteInt As Integer
+        Dim dotPos As Integer
         Dim amperValAndUnt(1) As String
         Dim strResult = ""
         Try
 
             If currRatio < 11 Then
-                mustWI = 3
-                mustDp = 0
+                dotPos = 3
+                dontWriteInt = 0
                 Dim retValue As Double = inputValue / 1000
                 strResult = retValue.ToString
                 amperValAndUnt(0) = CheckStrValueIsValid(strResult)
@@ -193,36 +193,36 @@ Partial Public Class DisplayDKM409ProAT
 
                 Exit Try
             ElseIf (currRatio < 101) Then
-                mustWI = 3
-                mustDp = 1
+                dotPos = 3
+                dontWriteInt = 1
                 Dim retValue As Double = inputValue / 1000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 amperValAndUnt(0) = CheckStrValueIsValid(strResult)
                 amperValAndUnt(1) = "A"
                 Exit Try
             ElseIf (currRatio < 1001) Then
-                mustWI = 3
-                mustDp = 2
+                dotPos = 3
+                dontWriteInt = 2
                 Dim retValue As Double = inputValue / 1000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 amperValAndUnt(0) = CheckStrValueIsValid(strResult)
                 amperValAndUnt(1) = "A"
                 Exit Try
             ElseIf (currRatio < 10001) Then
-                mustWI = 0
-                mustDp = 3
+                dotPos = 0
+                dontWriteInt = 3
                 ' Example: 123456 becomes "123" A.
                 Dim retValue As Double = inputValue
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 amperValAndUnt(0) = CheckStrValueIsValid(strResult)
                 amperValAndUnt(1) = "A"
                 Exit Try
             Else
-                mustWI = 6
-                mustDp = 4
+                dotPos = 6
+                dontWriteInt = 4
                 ' Example: 12345678 / 1000000 = 12.345678; cutting four gives "12.34" kA.
                 Dim retValue As Double = inputValue / 1000000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 amperValAndUnt(0) = CheckStrValueIsValid(strResult)
                 amperValAndUnt(1) = "kA"
             End If
@@ -239,52 +239,52 @@ Partial Public Class DisplayDKM409ProAT
     ''' valueType gives an empty unit.
     ''' </summary>
     Private Function FindValueDisplayPowerWithRatio(ByVal inputValue As Double, ByVal valueType As Integer) As String()
-        Dim mustDp As Integer
-        Dim mustWI As Integer
+        Dim dontWriteInt As Integer
+        Dim dotPos As Integer
         Dim watValueAndUnt(1) As String
         Dim strResult = ""
         Try
 
             If actRatio < 101 Then
-                mustWI = 2
-                mustDp = 1
+                dotPos = 2
+                dontWriteInt = 1
                 ' Example: 12345 / 100 = 123.45; cutting one gives "123.4".
                 Dim retValue As Double = inputValue / 100
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 watValueAndUnt(0) = CheckStrValueIsValid(strResult)
                 watValueAndUnt(1) = ReturnUnitOfValue(valueType)
 
                 Exit Try
             ElseIf (actRatio < 1001) Then
-                mustWI = 0
-                mustDp = 2
+                dotPos = 0
+                dontWriteInt = 2
                 Dim retValue As Double = inputValue
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 watValueAndUnt(0) = CheckStrValueIsValid(strResult)
                 watValueAndUnt(1) = ReturnUnitOfValue(valueType)
                 Exit Try
             ElseIf (actRatio < 10001) Then
-                mustWI = 5
-                mustDp = 3
+                dotPos = 5
+                dontWriteInt = 3
                 ' Example: 1234567 / 100000 = 12.34567; cutting three gives "12.34" MW.
                 Dim retValue As Double = inputValue / 100000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 watValueAndUnt(0) = CheckStrValueIsValid(strResult)
                 watValueAndUnt(1) = ReturnUnitOfValue(valueType * 10)
                 Exit Try
             ElseIf (actRatio < 100001) Then
-                mustWI = 5
-                mustDp = 4
+                dotPos = 5
+                dontWriteInt = 4
                 Dim retValue As Double = inputValue / 100000
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 watValueAndUnt(0) = CheckStrValueIsValid(strResult)
                 watValueAndUnt(1) = ReturnUnitOfValue(valueType * 10)
                 Exit Try
             Else
-                mustWI = 0
-                mustDp = 5
+                dotPos = 0
+                dontWriteInt = 5
                 Dim retValue As Double = inputValue
-                strResult = ArrangeInputValueWithDotPos(retValue, mustDp, mustWI)
+                strResult = ArrangeInputValueWithDotPos(retValue, dontWriteInt, dotPos)
                 watValueAndUnt(0) = CheckStrValueIsValid(strResult)
                 watValueAndUnt(1) = ReturnUnitOfValue(valueType * 10)
             End If
@@ -297,16 +297,16 @@ Partial Public Class DisplayDKM409ProAT
     End Function
 
     Private Function FindValueDisplayCosPhi(ByVal inputValue As Double) As String
-        Dim mustDp As Integer
-        Dim mustWI As Integer
+        Dim dontWriteInt As Integer
+        Dim dotPos As Integer
         Dim cosPhiReturnValue As String = ""
         Dim strResult = ""
         Try
-            mustWI = 3
-            mustDp = 0
+            dotPos = 3
+            dontWriteInt = 0
             Dim retValue As Double = inputValue / 1000
-            ' Always three decimals, so 985 gives "0.985" and -985 gives "-0.985". mustWI and
-            ' mustDp are not used.
+            ' Always three decimals, so 985 gives "0.985" and -985 gives "-0.985". dotPos and
+            ' dontWriteInt are not used.
             strResult = String.Format("{0:0.000}", retValue)
             cosPhiReturnValue = CheckStrValueIsValid(strResult)
 
@@ -345,8 +345,8 @@ Partial Public Class DisplayDKM409ProAT
     End Function
     ''' <summary>
     ''' Cuts the last dontWriteInt characters off inputValue written with dotPos decimals. It works
-    ''' on characters, not decimal places, and truncates without rounding. Callers pass mustDp as
-    ''' dontWriteInt and mustWI as dotPos. For example, 123456 / 10000 = 12.3456, text "12.3456";
+    ''' on characters, not decimal places, and truncates without rounding. For example, 123456 /
+    ''' 10000 = 12.3456, text "12.3456";
     ''' cutting 2 gives "12.34", and 12 with 3 decimals, "12.000", gives "12.0".
     ''' </summary>
     Private Function ArrangeInputValueWithDotPos(ByVal inputValue As Double, ByVal dontWriteInt As Integer, ByVal dotPos As Integer)
