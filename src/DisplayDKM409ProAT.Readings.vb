@@ -563,9 +563,9 @@ Partial Public Class DisplayDKM409ProAT
             ' Recording runs after every slot is formatted and before the mini windows are
             ' refreshed.
             If IsWritingToFile(recordAllow) Then WriteStrValuesToFile_DKM409ProAT(strAllValues)
-            For Each irgendein_Formular As Form In MDIParent1.MdiChildren
-                If TypeOf irgendein_Formular Is DisplayDKM409ProAT_MiniFrm Then
-                    Dim DispDKM409ProAT_MiniFrm = TryCast(irgendein_Formular, DisplayDKM409ProAT_MiniFrm)
+            For Each childForm As Form In MDIParent1.MdiChildren
+                If TypeOf childForm Is DisplayDKM409ProAT_MiniFrm Then
+                    Dim DispDKM409ProAT_MiniFrm = TryCast(childForm, DisplayDKM409ProAT_MiniFrm)
                     ' Only mini windows whose Tag equals this window's ident are refreshed. They
                     ' receive label texts, not raw registers.
                     If DispDKM409ProAT_MiniFrm.Tag = ident Then
