@@ -113,13 +113,13 @@ Partial Public Class DisplayDKM409ProAT
     ''' stops it. The entry is found by this window's title.
     ''' </summary>
     Public Sub recordFunction()
-        Dim int As Integer = 0
-        While Not MDIParent1.toolRecordDeviceList(int).ToString = Me.Text
-            int = int + 1
+        Dim deviceIndex As Integer = 0
+        While Not MDIParent1.toolRecordDeviceList(deviceIndex).ToString = Me.Text
+            deviceIndex = deviceIndex + 1
         End While
 
-        If Not MDIParent1.toolRecordDeviceList(int).Checked Then
-            Dim recForm As New RecordForm(int)
+        If Not MDIParent1.toolRecordDeviceList(deviceIndex).Checked Then
+            Dim recForm As New RecordForm(deviceIndex)
             If recForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 recordInterval = DeviceWindow.StringToTimeSpan(recForm.recordInterval)
                 recordIntervalDKM409ProAT = DeviceWindow.StringToTimeSpan(recForm.recordInterval)
@@ -128,19 +128,19 @@ Partial Public Class DisplayDKM409ProAT
                 recordFileNameTemp = recForm.recordFileNameTemp
                 Lbl_Info_Record_isRec_Val.Text = "YES"
                 Lbl_Info_Rec_RecInt_Val.Text = recForm.recordInterval
-                MDIParent1.toolRecordDeviceList(int).Checked = True
+                MDIParent1.toolRecordDeviceList(deviceIndex).Checked = True
                 isBeingRecorded = True
                 isBeingRecordedDKM409ProAT = True
             End If
         Else
-            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording " & MDIParent1.totalDeviceName(int) & "?", _
+            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording " & MDIParent1.totalDeviceName(deviceIndex) & "?", _
                                                                     "Stop Recording", _
                                                                     MessageBoxButtons.YesNo, _
                                                                     MessageBoxIcon.Question)
             If res = Windows.Forms.DialogResult.Yes Then
                 Lbl_Info_Record_isRec_Val.Text = "NO"
                 Lbl_Info_Rec_RecInt_Val.Text = "---"
-                MDIParent1.toolRecordDeviceList(int).Checked = False
+                MDIParent1.toolRecordDeviceList(deviceIndex).Checked = False
                 isBeingRecorded = False
             End If
         End If

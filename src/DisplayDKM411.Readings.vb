@@ -607,17 +607,17 @@ Partial Public Class DisplayDKM411
     End Sub
 
     Public Sub recordFunction()
-        Dim int As Integer = 0
+        Dim deviceIndex As Integer = 0
         ' Finds the menu entry whose text equals this form's caption. With no match, the index
         ' runs past the end of the list and throws.
-        While Not MDIParent1.toolRecordDeviceList(int).ToString = Me.Text
-            int = int + 1
+        While Not MDIParent1.toolRecordDeviceList(deviceIndex).ToString = Me.Text
+            deviceIndex = deviceIndex + 1
         End While
 
-        If Not MDIParent1.toolRecordDeviceList(int).Checked Then
+        If Not MDIParent1.toolRecordDeviceList(deviceIndex).Checked Then
             ' The same index is used for RecordForm and MDIParent1.totalDeviceName, so those lists
             ' must stay parallel with toolRecordDeviceList.
-            Dim recForm As New RecordForm(int)
+            Dim recForm As New RecordForm(deviceIndex)
             If recForm.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 recordInterval = StringToTimeSpan(recForm.recordInterval)
                 recordIntervalDKM411 = StringToTimeSpan(recForm.recordInterval)
@@ -628,12 +628,12 @@ Partial Public Class DisplayDKM411
                 recordFileNameTemp = recForm.recordFileNameTemp
                 Lbl_Info_Record_isRec_Val.Text = "YES"
                 Lbl_Info_Rec_RecInt_Val.Text = recForm.recordInterval
-                MDIParent1.toolRecordDeviceList(int).Checked = True
+                MDIParent1.toolRecordDeviceList(deviceIndex).Checked = True
                 isBeingRecorded = True
                 isBeingRecordedDKM411 = True
             End If
         Else
-            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording" & MDIParent1.totalDeviceName(int) & "?", _
+            Dim res As Windows.Forms.DialogResult = MessageBox.Show("Are you sure to stop the Recording" & MDIParent1.totalDeviceName(deviceIndex) & "?", _
                                                                     "Stop Recording", _
                                                                     MessageBoxButtons.YesNo, _
                                                                     MessageBoxIcon.Question)
@@ -642,7 +642,7 @@ Partial Public Class DisplayDKM411
             If res = Windows.Forms.DialogResult.Yes Then
                 Lbl_Info_Record_isRec_Val.Text = "NO"
                 Lbl_Info_Rec_RecInt_Val.Text = "-"
-                MDIParent1.toolRecordDeviceList(int).Checked = False
+                MDIParent1.toolRecordDeviceList(deviceIndex).Checked = False
                 isBeingRecorded = False
             End If
         End If
