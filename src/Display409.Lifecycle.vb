@@ -109,10 +109,10 @@ Partial Public Class Display409
         Dim k As Integer
         For i As Integer = 0 To 4
             k = 16 * i
-            Dim xasd As String = Convert.ToString(warnBuff(i), 2)
+            Dim bits As String = Convert.ToString(warnBuff(i), 2)
 
             For j As Integer = 15 To 0 Step -1
-                If xasd.PadLeft(16, "0"c)(15 - j) = "1"c Then
+                If bits.PadLeft(16, "0"c)(15 - j) = "1"c Then
                     If 6 + 33 < k Then
                         MessageBox.Show(warnStr(k - 6))
                     ElseIf k < 34 Then
