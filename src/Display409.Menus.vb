@@ -202,7 +202,7 @@ Partial Public Class Display409
     End Sub
 
     ' The device's edit entry.
-    Public Sub EditRecording_1(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub ToolEditDeviceClick(ByVal sender As Object, ByVal e As EventArgs)
         editDeviceFunction()
     End Sub
 

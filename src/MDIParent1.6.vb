@@ -320,7 +320,7 @@ Partial Public Class MDIParent1
 
             AddHandler toolDeviceList.Item(m_ChildFormNumber).Click, AddressOf tmpFormNme.Tsmi_descd_Controll
             AddHandler toolRecordDeviceList.Item(m_ChildFormNumber).Click, AddressOf tmpFormNme.EnableDisableRecord
-            AddHandler toolEditDeviceList.Item(m_ChildFormNumber).Click, AddressOf tmpFormNme.EditRecording_1
+            AddHandler toolEditDeviceList.Item(m_ChildFormNumber).Click, AddressOf tmpFormNme.ToolEditDeviceClick
 
             TreeView1.Nodes.Add(totalDeviceName.Item(m_ChildFormNumber))
             ' Tree nodes are indexed in device order, so node m_ChildFormNumber belongs to this
@@ -436,7 +436,7 @@ Partial Public Class MDIParent1
 
             AddHandler toolDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf tmpFormNme.Tsmi_descd_Controll
             AddHandler toolRecordDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf tmpFormNme.EnableDisableRecord
-            AddHandler toolEditDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf tmpFormNme.EditRecording_1
+            AddHandler toolEditDeviceList.Item(m_ChildFormNumber - 1).Click, AddressOf tmpFormNme.ToolEditDeviceClick
 
             TreeView1.Nodes.Add(totalDeviceName.Item(m_ChildFormNumber - 1))
             TreeView1.Nodes.Item(m_ChildFormNumber - 1).Tag = tmpFormNme.ident
