@@ -21,8 +21,7 @@ Partial Public Class DisplayDKM409ProAT
             ' The scan interval can only be changed while m_ChildFormNumber is 1.
             If MDIParent1.m_ChildFormNumber <> 1 Then editDeviceForm.ComboBox1_Interval.Enabled = False
             editDeviceForm.RadioBtn_SerialPort.Checked = True
-            Dim portnames() As String = SerialPort.GetPortNames()
-            editDeviceForm.ComboBox_Comport.DataSource = portnames
+            editDeviceForm.ComboBox_Comport.DataSource = SerialPort.GetPortNames()
             ' Must follow the DataSource assignment. The list holds only ports present now, so a
             ' stored port that is absent cannot be selected.
             editDeviceForm.ComboBox_Comport.SelectedItem = MDIParent1.totalCom(MDIParent1.editIndex)
@@ -77,9 +76,7 @@ Partial Public Class DisplayDKM409ProAT
     Private Sub SelectTabWithIndex(ByVal slcIdxParent As Integer, ByVal slcIdxChild As Integer)
         Dim mychildtabcntrl As New TabControl
 
-        Dim myParenttabCntrl As TabControl = TabControl2
-
-        myParenttabCntrl.SelectedIndex = slcIdxParent
+        TabControl2.SelectedIndex = slcIdxParent
         ' A negative child index leaves the inner tab unchanged. Parents 1 and 2 both use
         ' TabControl3.
         If slcIdxChild >= 0 Then

@@ -187,8 +187,7 @@ Partial Public Class DisplayDKM409ProAT
             End If
         Catch ex As Exception
             If ExpMsgEnable = True Then
-                Dim message As String = "DisplayDKM409ProAT/AppendBakFiles()-->" & vbNewLine & ex.Message
-                MessageBox.Show(message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("DisplayDKM409ProAT/AppendBakFiles()-->" & vbNewLine & ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
     End Sub
@@ -265,8 +264,7 @@ Partial Public Class DisplayDKM409ProAT
             End If
         Catch ex As Exception
             If ExpMsgEnable = True Then
-                Dim message As String = "DisplayDKM409ProAT/WriteStrValuesToFile_DKM409ProAT()-->" & vbNewLine & ex.Message
-                MessageBox.Show(message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("DisplayDKM409ProAT/WriteStrValuesToFile_DKM409ProAT()-->" & vbNewLine & ex.Message, "Rainbow+", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Try
     End Sub

@@ -296,8 +296,7 @@ Partial Public Class DisplayDKM411
     ''' </summary>
     Private Sub SelectTabWithIndex(ByVal slcIdxParent As Int32, ByVal slcIdxChild As Int32)
         Dim tbCln As New TabControl
-        Dim tbClnParent As TabControl = Me.TabControl2
-        tbClnParent.SelectedIndex = slcIdxParent
+        Me.TabControl2.SelectedIndex = slcIdxParent
 
         If slcIdxChild >= 0 Then
             Select Case slcIdxParent
