@@ -392,48 +392,48 @@ Partial Public Class DisplayDK30
             recordFileNameTemp = recordFileName.Substring(0, idxOfYear + 1) & orjYear + (Date.Now.Year - orjYear) & ".bak"
         End If
 
-        Dim yesFile As Boolean
+        Dim writeHeader As Boolean
         Try
             ' Checked before the stream opens, because FileMode.Append creates the file. The
             ' header is written only to a new file.
-            yesFile = Not File.Exists(recordFileName)
-            Using fileStreamYes As New FileStream(recordFileName, FileMode.Append)
-                Dim SWYes As New StreamWriter(fileStreamYes, System.Text.Encoding.UTF8)
-                If yesFile Then
-                    SWYes.Write("Date;Time;Engine Speed(RPM);Oil Pressure;Fuel Level;Engine Battery Voltage;Charge Alternator Voltage;")
-                    SWYes.Write("Pressure1;Pressure2;Temp1;Temp2;")
-                    SWYes.Write("Service A Counter;Service B Counter;Service C Counter;Service D Counter;Service E Counter;")
-                    SWYes.Write("Tot.Working Hour;Tot.Engine Hour;Tot.Load Hour")
-                    SWYes.WriteLine()
+            writeHeader = Not File.Exists(recordFileName)
+            Using fs As New FileStream(recordFileName, FileMode.Append)
+                Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
+                If writeHeader Then
+                    sw.Write("Date;Time;Engine Speed(RPM);Oil Pressure;Fuel Level;Engine Battery Voltage;Charge Alternator Voltage;")
+                    sw.Write("Pressure1;Pressure2;Temp1;Temp2;")
+                    sw.Write("Service A Counter;Service B Counter;Service C Counter;Service D Counter;Service E Counter;")
+                    sw.Write("Tot.Working Hour;Tot.Engine Hour;Tot.Load Hour")
+                    sw.WriteLine()
                 End If
                 ' Semicolons keep the fields apart even where the current culture writes decimals with
                 ' a comma.
-                SWYes.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
-                SWYes.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
-                SWYes.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
-                SWYes.Write(addArr(22).ToString + ";" + addArr(23).ToString + ";" + addArr(24).ToString)
-                SWYes.WriteLine()
-                SWYes.Close()
-                fileStreamYes.Close()
+                sw.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
+                sw.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
+                sw.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
+                sw.Write(addArr(22).ToString + ";" + addArr(23).ToString + ";" + addArr(24).ToString)
+                sw.WriteLine()
+                sw.Close()
+                fs.Close()
             End Using
 
         Catch ex As Exception
             ' Fallback when the .csv cannot be written. The .bak gets no header, since its lines
             ' are later appended under the .csv header.
             Try
-                Using fileStreamYes As New FileStream(recordFileNameTemp, FileMode.Append)
-                    Dim SWYes As New StreamWriter(fileStreamYes, System.Text.Encoding.UTF8)
-                    Dim fileYes As FileInfo = My.Computer.FileSystem.GetFileInfo(recordFileNameTemp)
+                Using fs As New FileStream(recordFileNameTemp, FileMode.Append)
+                    Dim sw As New StreamWriter(fs, System.Text.Encoding.UTF8)
+                    Dim tempfile As FileInfo = My.Computer.FileSystem.GetFileInfo(recordFileNameTemp)
                     ' Reapplied on every fallback write. This replaces all other attributes with
                     ' Hidden only.
-                    fileYes.Attributes = FileAttributes.Hidden
-                    SWYes.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
-                    SWYes.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
-                    SWYes.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
-                    SWYes.Write(addArr(22).ToString + ";" + addArr(23).ToString + ";" + addArr(24).ToString)
-                    SWYes.WriteLine()
-                    SWYes.Close()
-                    fileStreamYes.Close()
+                    tempfile.Attributes = FileAttributes.Hidden
+                    sw.Write(shortDateString & ";" & shortTimeString & ";" & addArr(0).ToString + ";" + addArr(7).ToString + ";" + addArr(8).ToString + ";" + addArr(15).ToString + ";" + addArr(16).ToString + ";")
+                    sw.Write(addArr(1).ToString + ";" + addArr(2).ToString + ";" + addArr(3).ToString + ";" + addArr(4).ToString + ";")
+                    sw.Write(addArr(17).ToString + ";" + addArr(18).ToString + ";" + addArr(19).ToString + ";" + addArr(20).ToString + ";" + addArr(21).ToString + ";")
+                    sw.Write(addArr(22).ToString + ";" + addArr(23).ToString + ";" + addArr(24).ToString)
+                    sw.WriteLine()
+                    sw.Close()
+                    fs.Close()
                 End Using
             Catch ex2 As Exception
 
