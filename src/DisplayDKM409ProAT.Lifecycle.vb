@@ -44,7 +44,7 @@ Partial Public Class DisplayDKM409ProAT
                     End While
                     ' Read before the RemoveAt below, because afterwards this index points at the
                     ' next device.
-                    Dim duplicateComPort = MDIParent1.totalCom(identCounter)
+                    Dim comPortName = MDIParent1.totalCom(identCounter)
                     'I remove the device from all the lists.
                     MDIParent1.totalCom.RemoveAt(identCounter)
                     MDIParent1.totalIdentlist.RemoveAt(identCounter)
@@ -63,8 +63,8 @@ Partial Public Class DisplayDKM409ProAT
                     ' Searched after this device's entry is gone, so a port shared with another
                     ' device stays in arrayComPort. With two devices on the same port, closing one
                     ' keeps the port, and closing the second drops it.
-                    If (MDIParent1.totalCom.Contains(duplicateComPort) = False) Then
-                        MDIParent1.arrayComPort.Remove(duplicateComPort)
+                    If (MDIParent1.totalCom.Contains(comPortName) = False) Then
+                        MDIParent1.arrayComPort.Remove(comPortName)
                     End If
                     ' The button on the parent form carries the same name as the record menu item,
                     ' so the text must be taken before that item is removed.
@@ -123,7 +123,7 @@ Partial Public Class DisplayDKM409ProAT
                         While MDIParent1.totalIdentlist(identCounter) <> ident
                             identCounter += 1
                         End While
-                        Dim duplicateComPort = MDIParent1.totalCom(identCounter)
+                        Dim comPortName = MDIParent1.totalCom(identCounter)
                         'I remove the device from all the lists.
                         MDIParent1.totalCom.RemoveAt(identCounter)
                         MDIParent1.totalIdentlist.RemoveAt(identCounter)
@@ -139,8 +139,8 @@ Partial Public Class DisplayDKM409ProAT
                         MDIParent1.toolEditDeviceList.RemoveAt(identCounter)
                         MDIParent1.totalControlCounter.RemoveAt(identCounter)
                         MDIParent1.totalControlBoolean.RemoveAt(identCounter)
-                        If (MDIParent1.totalCom.Contains(duplicateComPort) = False) Then
-                            MDIParent1.arrayComPort.Remove(duplicateComPort)
+                        If (MDIParent1.totalCom.Contains(comPortName) = False) Then
+                            MDIParent1.arrayComPort.Remove(comPortName)
                         End If
                         Dim toCheck As String = MDIParent1.toolRecordDeviceList(identCounter).Text
                         MDIParent1.toolRecordDeviceList(identCounter).Checked = False
