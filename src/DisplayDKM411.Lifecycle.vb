@@ -229,9 +229,7 @@ Partial Public Class DisplayDKM411
             editFrm.ComboBox_BaudRate.SelectedIndex = MDIParent1.totalBaudRate(MDIParent1.editIndex)
 
 
-            Dim se As DialogResult = editFrm.ShowDialog()
-
-            If se = DialogResult.OK Then
+            If editFrm.ShowDialog() = DialogResult.OK Then
 
                 ' Polling stops before the shared lists are rewritten. It is re-enabled below
                 ' whether or not the dialog was accepted.
