@@ -229,9 +229,7 @@ Partial Public Class DisplayDKM411
             editFrm.ComboBox_BaudRate.SelectedIndex = MDIParent1.totalBaudRate(MDIParent1.editIndex)
 
 
-            Dim se As DialogResult = editFrm.ShowDialog()
-
-            If se = DialogResult.OK Then
+            If editFrm.ShowDialog() = DialogResult.OK Then
 
                 ' Polling stops before the shared lists are rewritten. It is re-enabled below
                 ' whether or not the dialog was accepted.
@@ -296,8 +294,7 @@ Partial Public Class DisplayDKM411
     ''' </summary>
     Private Sub SelectTabWithIndex(ByVal slcIdxParent As Int32, ByVal slcIdxChild As Int32)
         Dim tbCln As New TabControl
-        Dim tbClnParent As TabControl = Me.TabControl2
-        tbClnParent.SelectedIndex = slcIdxParent
+        Me.TabControl2.SelectedIndex = slcIdxParent
 
         If slcIdxChild >= 0 Then
             Select Case slcIdxParent
