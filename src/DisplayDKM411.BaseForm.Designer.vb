@@ -1,0 +1,4 @@
+Partial Class DisplayDKM411
+    Inherits System.Windows.Forms.Form
+
+End Class
