@@ -35,24 +35,24 @@ Public Class MDIParent1
 
     Public arrayScanInterval As New List(Of Integer)
 
-    Public MBSlvAddrVar As Byte = 1D
+    Public MBSlvAddrVar As Byte = MBSlvAddrDef
 
-    Public MBDtAddrVar As UInt16 = System.Convert.ToUInt16("0")
+    Public MBDtAddrVar As UInt16 = MBDtAddrDef
 
     Public MBWordOfBlckVar As Byte = System.Convert.ToByte("100")
 
-    Public MBNumOfBlckVar As Byte = System.Convert.ToByte("1")
+    Public MBNumOfBlckVar As Byte = MBNumOfBlckDef
 
-    Public MBPollTimeVar As UInt16 = 1000D
+    Public MBPollTimeVar As UInt16 = MBPollTimeDef
 
-    Public MBTimeOutVar As UInt16 = System.Convert.ToUInt16("1000")
+    Public MBTimeOutVar As UInt16 = MBTimeOutDef
 
     Public DataReceivedSts As Boolean = False
 
 
     Public MBDataStatus As Byte = 0D
 
-    Public MBRegisterDataVar As UInt16 = 0D
+    Public MBRegisterDataVar As UInt16 = MBRegisterDataDef
 
     ''' <summary>
     ''' Time for one serial character in ms, computed in AddDeviceWindow from the port settings.
@@ -3039,20 +3039,20 @@ Public Class MDIParent1
     Private Sub SetMBVars(ByVal Addr As UInt16, ByVal wrd As Byte, ByVal blck As Byte)
 
 
-        If (Addr < 0 Or Addr > 65535) Then
-            MBDtAddrVar = 0                                 '''Device memory address
+        If (Addr < MBDtAddrMin Or Addr > MBDtAddrMax) Then
+            MBDtAddrVar = MBDtAddrDef                       '''Device memory address
         Else
             MBDtAddrVar = Addr
         End If
 
-        If (wrd < 1 Or wrd > 123) Then
-            MBWordOfBlckVar = &H40                                ''''Word number of block
+        If (wrd < MBWordOfBlckMin Or wrd > MBWordOfBlckMax) Then
+            MBWordOfBlckVar = MBWordOfBlckDef                     ''''Word number of block
         Else
             MBWordOfBlckVar = wrd
         End If
 
-        If (blck < 1 Or blck > 255) Then
-            MBNumOfBlckVar = 1                                ''''Number of block
+        If (blck < MBNumOfBlckMin Or blck > MBNumOfBlckMax) Then
+            MBNumOfBlckVar = MBNumOfBlckDef                   ''''Number of block
         Else
             MBNumOfBlckVar = blck
         End If
