@@ -426,14 +426,14 @@ Public Class MDIParent1
 
         Dim SndByteCnt As Byte = 0
 
-        If RqstTyp = &H3 Then
+        If RqstTyp = RqstTypRdHldReg Then
 
             SndByteCnt = MBHandFunction.MBReadHoldingRegister(MBSlvAddrVar, _
                                                                 MBDtAddrVar, _
                                                                 MBWordOfBlckVar, _
                                                                 MBTxBuf)
 
-        ElseIf RqstTyp = &H10 Then
+        ElseIf RqstTyp = RqstTypWrMulReg Then
 
             SndByteCnt = MBHandFunction.MBWriteMultipleRegister(MBSlvAddrVar, _
                                                                   MBDtAddrVar, _
@@ -441,7 +441,7 @@ Public Class MDIParent1
                                                                   MBTxBuf, _
                                                                   MBWrRegBuf, _
                                                                   MBWrRegOffset)
-        ElseIf RqstTyp = &H6 Then
+        ElseIf RqstTyp = RqstTypWrSingReg Then
 
             SndByteCnt = MBHandFunction.MBWriteSingleRegister(MBSlvAddrVar, _
                                                                   MBDtAddrVar, _
@@ -503,7 +503,7 @@ Public Class MDIParent1
 
         If ConnectStatus = True Then
 
-            Dim SendStatus As Boolean = SendRequet(&H3)
+            Dim SendStatus As Boolean = SendRequet(RqstTypRdHldReg)
 
             If SendStatus = False Then
                 Return &HFF
@@ -585,7 +585,7 @@ Public Class MDIParent1
                 MBDtAddrVar = MBRegStaVal + (readRequest - 1) * MBWordOfBlckVar
 
                 ' One attempt in normal polling; three while probing a new device (readHold).
-                RtyCnt = 1                                      '''Retry number of reading request
+                RtyCnt = RqstTryVal                             '''Retry number of reading request
 
                 If readHold = True Then
 
@@ -722,7 +722,7 @@ Public Class MDIParent1
 
         If ConnectStatus = True Then
 
-            Dim SendStatus As Boolean = SendRequet(&H6)
+            Dim SendStatus As Boolean = SendRequet(RqstTypWrSingReg)
 
             If SendStatus = False Then
                 Return &HFF
@@ -779,7 +779,7 @@ Public Class MDIParent1
         Dim MBWriteSts2 As Byte = 0
         Dim errorMessage As String = ""
 
-        RtyCnt = 1
+        RtyCnt = RqstTryVal
 
         RqstTim = 0
         RqstCnt = 0
@@ -1426,7 +1426,7 @@ Public Class MDIParent1
                 MBSerPort.RtsEnable = True
                 ' DataReceived is raised as soon as one byte arrives, since the handler parses
                 ' byte by byte.
-                MBSerPort.ReceivedBytesThreshold = 1
+                MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
                 Tmr_Poll.Interval = MBPollTimeVar
 
@@ -2356,7 +2356,7 @@ Public Class MDIParent1
 
         MBSerPort.RtsEnable = True
 
-        MBSerPort.ReceivedBytesThreshold = 1
+        MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
 
     End Sub
