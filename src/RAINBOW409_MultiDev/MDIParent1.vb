@@ -59,8 +59,6 @@ Public Class MDIParent1
     ''' </summary>
     Public OneByteTime As UInt16 = 0.0
 
-    Dim x As Double = 0.0
-
 
     Public AllRcvByteTime As UInt32 = 0D
 
@@ -1253,11 +1251,9 @@ Public Class MDIParent1
     ''' Exceptions, such as the port closing during a read, are dropped.
     ''' </summary>
     Public Sub MBSerPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles MBSerPort.DataReceived
-        Dim x As Byte
         Try
             While MBSerPort.BytesToRead > 0
-                x = CType(MBSerPort.ReadByte, Byte)
-                MBDataStatus = MBHandFunction.ModBusReceiveDataHandle(x, MBRxBuf, MBSlvAddrVar)
+                MBDataStatus = MBHandFunction.ModBusReceiveDataHandle(CType(MBSerPort.ReadByte, Byte), MBRxBuf, MBSlvAddrVar)
             End While
             DataReceivedSts = True
         Catch exp As Exception
@@ -1309,10 +1305,7 @@ Public Class MDIParent1
                     ' therefore stops at the first blank line as well as at end of file, and
                     ' devices on later lines are not restored.
                     While Not line = Nothing
-                        Dim letters As String = New String(";")
-                        Dim delims() As Char = letters.ToCharArray()
-
-                        Dim pieces() As String = line.Trim().Split(delims)
+                        Dim pieces() As String = line.Trim().Split(";"c)
                         ' The count is raised before the device is added, so the *Load routines
                         ' index the new entry as m_ChildFormNumber - 1. The add path raises it
                         ' afterwards instead.
@@ -1491,8 +1484,7 @@ Public Class MDIParent1
             ' Character time in ms is data bits plus the StopBits and Parity values plus 1 start
             ' bit, over the baud rate. At 9600 8N1 this is 1000 * (8 + 1 + 0 + 1) / 9600 = 1.04,
             ' stored as 1. At 38400 it is 0.26, which Convert.ToUInt16 rounds to 0.
-            x = (1000D * CDbl(MBSerPort.DataBits + CInt(MBSerPort.StopBits) + CInt(MBSerPort.Parity) + 1)) / CDbl(MBSerPort.BaudRate)
-            OneByteTime = Convert.ToUInt16(x)
+            OneByteTime = Convert.ToUInt16((1000D * CDbl(MBSerPort.DataBits + CInt(MBSerPort.StopBits) + CInt(MBSerPort.Parity) + 1)) / CDbl(MBSerPort.BaudRate))
 
 
             ' m_ChildFormNumber is still the index of the device being added, so 0 means this is
@@ -1839,9 +1831,7 @@ Public Class MDIParent1
                         totalControlBoolean(currentDevCnt - 1) = False
                         ' This type decodes from the raw receive buffer (MBRxBuf from index 6),
                         ' not from MBRdByteBuf.
-                        Dim zz As Byte() = Init_AllData()
-
-                        device409.Deger_Ata_409(Oku_DKG409(zz), True)
+                        device409.Deger_Ata_409(Oku_DKG409(Init_AllData()), True)
                     Else
                         ' Once flagged, every further failure only repeats the warning and keeps
                         ' the counter at zero.
@@ -1858,9 +1848,7 @@ Public Class MDIParent1
                             If totalControlCounter(currentDevCnt - 1) = 10 Then
                                 toolRecordDeviceList(currentDevCnt - 1).Enabled = False
                                 totalControlBoolean(currentDevCnt - 1) = True
-                                Dim zz As Byte() = Init_AllData()
-
-                                device409.Deger_Ata_409(Oku_DKG409(zz), True)
+                                device409.Deger_Ata_409(Oku_DKG409(Init_AllData()), True)
 
                             End If
 
@@ -2055,10 +2043,7 @@ Public Class MDIParent1
 
                 ' As in the startup load, a blank line ends reading just like end of file.
                 While Not line = Nothing
-                    Dim letters As String = New String(";")
-                    Dim delims() As Char = letters.ToCharArray()
-
-                    Dim pieces() As String = line.Trim().Split(delims)
+                    Dim pieces() As String = line.Trim().Split(";"c)
                     m_ChildFormNumber = m_ChildFormNumber + 1
 
                     If Not arrayComPort.Contains(pieces(0)) Then
@@ -2318,7 +2303,6 @@ Public Class MDIParent1
     ''' </summary>
     Function DeviceIdentity() As Object
         Dim dizi(MBWordOfBlckVar - 1) As Integer
-        Dim tempIdent As Integer
         Dim yazi As String
         Dim dtIndex As Integer = 0
         Dim btIndex As Integer = 0
@@ -2330,8 +2314,7 @@ Public Class MDIParent1
 
         Next
 
-        tempIdent = deger
-        Return tempIdent
+        Return deger
 
     End Function
 
@@ -2367,11 +2350,10 @@ Public Class MDIParent1
     ''' </summary>
     Public Function Init_AllData() As Object
 
-        Dim tmpMBDataCnt As Integer = MBRxBuf.Length - 1
         Dim dtBufTemp(MBRxBuf.Length - 6) As Byte
 
 
-        For rcvDtCnt As Integer = 6 To tmpMBDataCnt
+        For rcvDtCnt As Integer = 6 To MBRxBuf.Length - 1
 
             dtBufTemp(rcvDtCnt - 6) = MBRxBuf(rcvDtCnt)
 
@@ -3066,12 +3048,11 @@ Public Class MDIParent1
     ''' words the first block fills bytes 0..239 and the second 240..479.
     ''' </summary>
     Private Sub Inıt_Data(ByRef databuf As Byte())
-        Dim i, X2 As Integer
+        Dim i As Integer
 
         Try
 
-            X2 = MBWordOfBlckVar * 2 - 1
-            For i = MBDtAddrVar * 2 To MBDtAddrVar * 2 + X2
+            For i = MBDtAddrVar * 2 To MBDtAddrVar * 2 + MBWordOfBlckVar * 2 - 1
 
                 databuf(MBRdByteBufIx) = MBRxBuf(6 + i - MBDtAddrVar * 2)
 
