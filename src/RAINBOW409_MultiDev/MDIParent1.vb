@@ -641,7 +641,7 @@ Public Class MDIParent1
                     Case &H0                            '''Device is not connected
                         TSSLbl.Text = "Device Not Connected"
                         MBReadSts = 0
-                        Return Convert.ToByte(0)
+                        Return 0
 
                     Case &H1                            '''Data is OK
 
@@ -668,7 +668,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(2)
+                        Return 2
 
                     Case &H3                            '''Time Out, No Response
 
@@ -677,7 +677,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(3)
+                        Return 3
 
                     Case &HFF                           '''Connection Error
 
@@ -686,7 +686,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(&HFF)
+                        Return &HFF
 
                     Case Else                           '''Invalid Data
 
@@ -695,7 +695,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(4)
+                        Return 4
 
                 End Select
 
