@@ -35,31 +35,29 @@ Public Class MDIParent1
 
     Public arrayScanInterval As New List(Of Integer)
 
-    Public MBSlvAddrVar As Byte = 1D
+    Public MBSlvAddrVar As Byte = MBSlvAddrDef
 
-    Public MBDtAddrVar As UInt16 = System.Convert.ToUInt16("0")
+    Public MBDtAddrVar As UInt16 = MBDtAddrDef
 
     Public MBWordOfBlckVar As Byte = System.Convert.ToByte("100")
 
-    Public MBNumOfBlckVar As Byte = System.Convert.ToByte("1")
+    Public MBNumOfBlckVar As Byte = MBNumOfBlckDef
 
-    Public MBPollTimeVar As UInt16 = 1000D
+    Public MBPollTimeVar As UInt16 = MBPollTimeDef
 
-    Public MBTimeOutVar As UInt16 = System.Convert.ToUInt16("1000")
+    Public MBTimeOutVar As UInt16 = MBTimeOutDef
 
     Public DataReceivedSts As Boolean = False
 
 
     Public MBDataStatus As Byte = 0D
 
-    Public MBRegisterDataVar As UInt16 = 0D
+    Public MBRegisterDataVar As UInt16 = MBRegisterDataDef
 
     ''' <summary>
     ''' Time for one serial character in ms, computed in AddDeviceWindow from the port settings.
     ''' </summary>
     Public OneByteTime As UInt16 = 0.0
-
-    Dim x As Double = 0.0
 
 
     Public AllRcvByteTime As UInt32 = 0D
@@ -426,14 +424,14 @@ Public Class MDIParent1
 
         Dim SndByteCnt As Byte = 0
 
-        If RqstTyp = &H3 Then
+        If RqstTyp = RqstTypRdHldReg Then
 
             SndByteCnt = MBHandFunction.MBReadHoldingRegister(MBSlvAddrVar, _
                                                                 MBDtAddrVar, _
                                                                 MBWordOfBlckVar, _
                                                                 MBTxBuf)
 
-        ElseIf RqstTyp = &H10 Then
+        ElseIf RqstTyp = RqstTypWrMulReg Then
 
             SndByteCnt = MBHandFunction.MBWriteMultipleRegister(MBSlvAddrVar, _
                                                                   MBDtAddrVar, _
@@ -441,7 +439,7 @@ Public Class MDIParent1
                                                                   MBTxBuf, _
                                                                   MBWrRegBuf, _
                                                                   MBWrRegOffset)
-        ElseIf RqstTyp = &H6 Then
+        ElseIf RqstTyp = RqstTypWrSingReg Then
 
             SndByteCnt = MBHandFunction.MBWriteSingleRegister(MBSlvAddrVar, _
                                                                   MBDtAddrVar, _
@@ -503,7 +501,7 @@ Public Class MDIParent1
 
         If ConnectStatus = True Then
 
-            Dim SendStatus As Boolean = SendRequet(&H3)
+            Dim SendStatus As Boolean = SendRequet(RqstTypRdHldReg)
 
             If SendStatus = False Then
                 Return &HFF
@@ -585,7 +583,7 @@ Public Class MDIParent1
                 MBDtAddrVar = MBRegStaVal + (readRequest - 1) * MBWordOfBlckVar
 
                 ' One attempt in normal polling; three while probing a new device (readHold).
-                RtyCnt = 1                                      '''Retry number of reading request
+                RtyCnt = RqstTryVal                             '''Retry number of reading request
 
                 If readHold = True Then
 
@@ -643,7 +641,7 @@ Public Class MDIParent1
                     Case &H0                            '''Device is not connected
                         TSSLbl.Text = "Device Not Connected"
                         MBReadSts = 0
-                        Return Convert.ToByte(0)
+                        Return 0
 
                     Case &H1                            '''Data is OK
 
@@ -670,7 +668,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(2)
+                        Return 2
 
                     Case &H3                            '''Time Out, No Response
 
@@ -679,7 +677,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(3)
+                        Return 3
 
                     Case &HFF                           '''Connection Error
 
@@ -688,7 +686,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(&HFF)
+                        Return &HFF
 
                     Case Else                           '''Invalid Data
 
@@ -697,7 +695,7 @@ Public Class MDIParent1
 
                         TSSLbl.Text = errorMessage
 
-                        Return Convert.ToByte(4)
+                        Return 4
 
                 End Select
 
@@ -722,7 +720,7 @@ Public Class MDIParent1
 
         If ConnectStatus = True Then
 
-            Dim SendStatus As Boolean = SendRequet(&H6)
+            Dim SendStatus As Boolean = SendRequet(RqstTypWrSingReg)
 
             If SendStatus = False Then
                 Return &HFF
@@ -779,7 +777,7 @@ Public Class MDIParent1
         Dim MBWriteSts2 As Byte = 0
         Dim errorMessage As String = ""
 
-        RtyCnt = 1
+        RtyCnt = RqstTryVal
 
         RqstTim = 0
         RqstCnt = 0
@@ -1253,11 +1251,9 @@ Public Class MDIParent1
     ''' Exceptions, such as the port closing during a read, are dropped.
     ''' </summary>
     Public Sub MBSerPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles MBSerPort.DataReceived
-        Dim x As Byte
         Try
             While MBSerPort.BytesToRead > 0
-                x = CType(MBSerPort.ReadByte, Byte)
-                MBDataStatus = MBHandFunction.ModBusReceiveDataHandle(x, MBRxBuf, MBSlvAddrVar)
+                MBDataStatus = MBHandFunction.ModBusReceiveDataHandle(CType(MBSerPort.ReadByte, Byte), MBRxBuf, MBSlvAddrVar)
             End While
             DataReceivedSts = True
         Catch exp As Exception
@@ -1309,10 +1305,7 @@ Public Class MDIParent1
                     ' therefore stops at the first blank line as well as at end of file, and
                     ' devices on later lines are not restored.
                     While Not line = Nothing
-                        Dim letters As String = New String(";")
-                        Dim delims() As Char = letters.ToCharArray()
-
-                        Dim pieces() As String = line.Trim().Split(delims)
+                        Dim pieces() As String = line.Trim().Split(";"c)
                         ' The count is raised before the device is added, so the *Load routines
                         ' index the new entry as m_ChildFormNumber - 1. The add path raises it
                         ' afterwards instead.
@@ -1426,7 +1419,7 @@ Public Class MDIParent1
                 MBSerPort.RtsEnable = True
                 ' DataReceived is raised as soon as one byte arrives, since the handler parses
                 ' byte by byte.
-                MBSerPort.ReceivedBytesThreshold = 1
+                MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
                 Tmr_Poll.Interval = MBPollTimeVar
 
@@ -1491,8 +1484,7 @@ Public Class MDIParent1
             ' Character time in ms is data bits plus the StopBits and Parity values plus 1 start
             ' bit, over the baud rate. At 9600 8N1 this is 1000 * (8 + 1 + 0 + 1) / 9600 = 1.04,
             ' stored as 1. At 38400 it is 0.26, which Convert.ToUInt16 rounds to 0.
-            x = (1000D * CDbl(MBSerPort.DataBits + CInt(MBSerPort.StopBits) + CInt(MBSerPort.Parity) + 1)) / CDbl(MBSerPort.BaudRate)
-            OneByteTime = Convert.ToUInt16(x)
+            OneByteTime = Convert.ToUInt16((1000D * CDbl(MBSerPort.DataBits + CInt(MBSerPort.StopBits) + CInt(MBSerPort.Parity) + 1)) / CDbl(MBSerPort.BaudRate))
 
 
             ' m_ChildFormNumber is still the index of the device being added, so 0 means this is
@@ -1839,9 +1831,7 @@ Public Class MDIParent1
                         totalControlBoolean(currentDevCnt - 1) = False
                         ' This type decodes from the raw receive buffer (MBRxBuf from index 6),
                         ' not from MBRdByteBuf.
-                        Dim zz As Byte() = Init_AllData()
-
-                        device409.Deger_Ata_409(Oku_DKG409(zz), True)
+                        device409.Deger_Ata_409(Oku_DKG409(Init_AllData()), True)
                     Else
                         ' Once flagged, every further failure only repeats the warning and keeps
                         ' the counter at zero.
@@ -1858,9 +1848,7 @@ Public Class MDIParent1
                             If totalControlCounter(currentDevCnt - 1) = 10 Then
                                 toolRecordDeviceList(currentDevCnt - 1).Enabled = False
                                 totalControlBoolean(currentDevCnt - 1) = True
-                                Dim zz As Byte() = Init_AllData()
-
-                                device409.Deger_Ata_409(Oku_DKG409(zz), True)
+                                device409.Deger_Ata_409(Oku_DKG409(Init_AllData()), True)
 
                             End If
 
@@ -2055,10 +2043,7 @@ Public Class MDIParent1
 
                 ' As in the startup load, a blank line ends reading just like end of file.
                 While Not line = Nothing
-                    Dim letters As String = New String(";")
-                    Dim delims() As Char = letters.ToCharArray()
-
-                    Dim pieces() As String = line.Trim().Split(delims)
+                    Dim pieces() As String = line.Trim().Split(";"c)
                     m_ChildFormNumber = m_ChildFormNumber + 1
 
                     If Not arrayComPort.Contains(pieces(0)) Then
@@ -2318,7 +2303,6 @@ Public Class MDIParent1
     ''' </summary>
     Function DeviceIdentity() As Object
         Dim dizi(MBWordOfBlckVar - 1) As Integer
-        Dim tempIdent As Integer
         Dim yazi As String
         Dim dtIndex As Integer = 0
         Dim btIndex As Integer = 0
@@ -2330,8 +2314,7 @@ Public Class MDIParent1
 
         Next
 
-        tempIdent = deger
-        Return tempIdent
+        Return deger
 
     End Function
 
@@ -2356,7 +2339,7 @@ Public Class MDIParent1
 
         MBSerPort.RtsEnable = True
 
-        MBSerPort.ReceivedBytesThreshold = 1
+        MBSerPort.ReceivedBytesThreshold = RcvBytesThr
 
 
     End Sub
@@ -2367,11 +2350,10 @@ Public Class MDIParent1
     ''' </summary>
     Public Function Init_AllData() As Object
 
-        Dim tmpMBDataCnt As Integer = MBRxBuf.Length - 1
         Dim dtBufTemp(MBRxBuf.Length - 6) As Byte
 
 
-        For rcvDtCnt As Integer = 6 To tmpMBDataCnt
+        For rcvDtCnt As Integer = 6 To MBRxBuf.Length - 1
 
             dtBufTemp(rcvDtCnt - 6) = MBRxBuf(rcvDtCnt)
 
@@ -3039,20 +3021,20 @@ Public Class MDIParent1
     Private Sub SetMBVars(ByVal Addr As UInt16, ByVal wrd As Byte, ByVal blck As Byte)
 
 
-        If (Addr < 0 Or Addr > 65535) Then
-            MBDtAddrVar = 0                                 '''Device memory address
+        If (Addr < MBDtAddrMin Or Addr > MBDtAddrMax) Then
+            MBDtAddrVar = MBDtAddrDef                       '''Device memory address
         Else
             MBDtAddrVar = Addr
         End If
 
-        If (wrd < 1 Or wrd > 123) Then
-            MBWordOfBlckVar = &H40                                ''''Word number of block
+        If (wrd < MBWordOfBlckMin Or wrd > MBWordOfBlckMax) Then
+            MBWordOfBlckVar = MBWordOfBlckDef                     ''''Word number of block
         Else
             MBWordOfBlckVar = wrd
         End If
 
-        If (blck < 1 Or blck > 255) Then
-            MBNumOfBlckVar = 1                                ''''Number of block
+        If (blck < MBNumOfBlckMin Or blck > MBNumOfBlckMax) Then
+            MBNumOfBlckVar = MBNumOfBlckDef                   ''''Number of block
         Else
             MBNumOfBlckVar = blck
         End If
@@ -3066,12 +3048,11 @@ Public Class MDIParent1
     ''' words the first block fills bytes 0..239 and the second 240..479.
     ''' </summary>
     Private Sub Inıt_Data(ByRef databuf As Byte())
-        Dim i, X2 As Integer
+        Dim i As Integer
 
         Try
 
-            X2 = MBWordOfBlckVar * 2 - 1
-            For i = MBDtAddrVar * 2 To MBDtAddrVar * 2 + X2
+            For i = MBDtAddrVar * 2 To MBDtAddrVar * 2 + MBWordOfBlckVar * 2 - 1
 
                 databuf(MBRdByteBufIx) = MBRxBuf(6 + i - MBDtAddrVar * 2)
 
