@@ -181,7 +181,6 @@ Partial Public Class MDIParent1
     ''' </summary>
     Private Sub Inıt_Data(ByRef databuf() As Byte)
         Dim i As Integer
-        Dim j As Integer
         Dim wrd As Integer
         Try
             wrd = MBWordOfBlckVar * 2 - 1
