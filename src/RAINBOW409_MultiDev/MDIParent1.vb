@@ -245,7 +245,7 @@ Public Class MDIParent1
                         FileMode.Create)
                         sw = New StreamWriter(fsNew, Encoding.UTF8)
 
-                        Dim cnt, cnt2, cnt3 As Integer
+                        Dim cnt, cnt3 As Integer
                         Dim deviceInterval, devModBus, devDeviceType As Integer
                         Dim devComport, devDeviceName As String
                         Dim iBaudRate As Integer
@@ -1083,7 +1083,6 @@ Public Class MDIParent1
     Public Function Oku_DKG509(ByVal dataArr As Byte()) As Double()
 
         Dim deger(63) As Double
-        Dim yazi As String
         Dim dtIndex As Integer = 0
         Dim btIndex As Integer = 0
 
@@ -1444,7 +1443,6 @@ Public Class MDIParent1
     Public Sub AddDeviceWindow()
 
         Dim form1 As Form1
-        Dim modbusDev As DisplayDK40
         Dim retunval As DialogResult = DialogResult.No
         form1 = New Form1
         retunval = form1.ShowDialog()
@@ -2174,7 +2172,7 @@ Public Class MDIParent1
                 FileMode.Create)
                 sw = New StreamWriter(fsNew, Encoding.UTF8)
 
-                Dim cnt, cnt2, cnt3 As Integer
+                Dim cnt, cnt3 As Integer
                 Dim deviceInterval, devModBus, devDeviceType As Integer
                 Dim devComport, devDeviceName As String
                 Dim iBaudRate As Integer
@@ -2303,7 +2301,6 @@ Public Class MDIParent1
     ''' </summary>
     Function DeviceIdentity() As Object
         Dim dizi(MBWordOfBlckVar - 1) As Integer
-        Dim yazi As String
         Dim dtIndex As Integer = 0
         Dim btIndex As Integer = 0
         Dim deger As Integer
@@ -3000,7 +2997,6 @@ Public Class MDIParent1
 
     Private Sub Inıt_DataTable()
         Dim dizi(MBWordOfBlckVar - 1) As Integer
-        Dim yazi As String
         Dim dtIndex As Integer = 0
         Dim btIndex As Integer = 0
         Dim deger As Integer
