@@ -168,7 +168,6 @@ Partial Public Class Display409
                         MDIParent1.arrayComPort.Remove(comDeg)
                     End If
 
-                    Dim tempName As String = MDIParent1.toolRecordDeviceList(index).Text
                     ' The record menu item is unchecked before it is removed from the menu.
                     MDIParent1.toolRecordDeviceList(index).Checked = False
                     MDIParent1.RecordDeviceToolStripMenuItem.DropDownItems.RemoveAt(index)
@@ -228,7 +227,6 @@ Partial Public Class Display409
                         End If
 
 
-                        Dim tempName As String = MDIParent1.toolRecordDeviceList(index).Text
                         MDIParent1.toolRecordDeviceList(index).Checked = False
                         MDIParent1.RecordDeviceToolStripMenuItem.DropDownItems.RemoveAt(index)
                         MDIParent1.toolRecordDeviceList.RemoveAt(index)

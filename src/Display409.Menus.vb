@@ -25,7 +25,6 @@ Partial Public Class Display409
             Dim index As Integer = recordFileName.LastIndexOf("_")
             Dim tempYear As Integer = Val(recordFileName.Substring(index + 1, 4))
             AppendBakFiles(Path.GetDirectoryName(recordFileName))
-            Dim dateStr As String = lastRecordTimeDKG409.ToString("ddMMyyyy")
             Dim insLstRecTime As String = lastRecordTimeDKG409.ToString("dd.MM.yyyy")
             Dim timeStr As String = lastRecordTimeDKG409.ToString("HH:mm:ss")
             ' On a year change, both names move to the current year, because tempYear plus the

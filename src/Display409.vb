@@ -23,7 +23,6 @@ Partial Public Class Display409
         ' The scaled value must be -1 or a valid item position in ComboBox1. Any other value makes
         ' SelectedIndex throw, and then none of the bars or text boxes below are updated.
         ComboBox1.SelectedIndex = cbi
-        Dim strn As String = ""
         Dim ondalik As String = ""
 
         ' Width tiers for every tiered field on this form. Up to 999.99 keeps two decimals (42.5
@@ -54,7 +53,6 @@ Partial Public Class Display409
             MyVerticalProgressBar1.Value =CInt( addArr(1))
         End If
 
-        strn = ""
         ' Clearing ondalik before each channel matters for NaN. A NaN reading fails all three tier
         ' tests, and without this reset the label would repeat the previous channel's text instead
         ' of showing just "%".
@@ -81,7 +79,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
         If addArr(3) <= 999.99 Then
@@ -103,7 +100,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
         If addArr(4) <= 999.99 Then
@@ -123,7 +119,6 @@ Partial Public Class Display409
             MyVerticalProgressBar4.Value =CInt( addArr(4))
         End If
 
-        strn = ""
         ondalik = ""
 
         If addArr(5) <= 999.99 Then
@@ -144,7 +139,6 @@ Partial Public Class Display409
             MyVerticalProgressBar5.Value =CInt( addArr(5))
         End If
 
-        strn = ""
         ondalik = ""
 
         If addArr(6) <= 999.99 Then
@@ -163,7 +157,6 @@ Partial Public Class Display409
         Else
             MyVerticalProgressBar6.Value =CInt( addArr(6))
         End If
-        strn = ""
         ondalik = ""
 
         If addArr(7) <= 999.99 Then
@@ -182,7 +175,6 @@ Partial Public Class Display409
         Else
             MyVerticalProgressBar7.Value =CInt( addArr(7))
         End If
-        strn = ""
         ondalik = ""
 
         If addArr(8) <= 999.99 Then
@@ -201,7 +193,6 @@ Partial Public Class Display409
         Else
             MyVerticalProgressBar8.Value =CInt( addArr(8))
         End If
-        strn = ""
         ondalik = ""
 
         If addArr(9) <= 999.99 Then
@@ -222,7 +213,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
         If addArr(10) <= 999.99 Then
@@ -244,7 +234,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
         If addArr(11) <= 999.99 Then
@@ -264,7 +253,6 @@ Partial Public Class Display409
             MyVerticalProgressBar11.Value =CInt( addArr(11))
         End If
 
-        strn = ""
         ondalik = ""
 
         If addArr(12) <= 999.99 Then
@@ -288,7 +276,6 @@ Partial Public Class Display409
             MyVerticalProgressBar12.Value =CInt( addArr(12))
         End If
 
-        strn = ""
         ondalik = ""
 
         If addArr(13) <= 999.99 Then
@@ -311,7 +298,6 @@ Partial Public Class Display409
             MyVerticalProgressBar13.Value =CInt( addArr(13))
         End If
 
-        strn = ""
         ondalik = ""
 
         If addArr(14) <= 999.99 Then
@@ -335,7 +321,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
         If addArr(15) <= 999.99 Then
@@ -359,7 +344,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
         If addArr(16) <= 999.99 Then
@@ -382,7 +366,6 @@ Partial Public Class Display409
         End If
 
 
-        strn = ""
         ondalik = ""
 
 

@@ -380,7 +380,6 @@ Partial Public Class DisplayDK30
         AppendBakFiles(Path.GetDirectoryName(recordFileName))
 
         ' Rows are stamped with lastRecordTimeDK30, not the current time.
-        Dim dateOfRecord As String = lastRecordTimeDK30.ToString("ddMMyyyy")
         Dim shortDateString As String = lastRecordTimeDK30.ToString("dd.MM.yyyy")
         Dim shortTimeString As String = lastRecordTimeDK30.ToString("HH:mm:ss")
 
