@@ -213,6 +213,11 @@ Partial Public Class MDIParent1
             Catch ee As Exception
                 MsgBox(ee.Message, MsgBoxStyle.Exclamation)
             End Try
+            ' Disposed inside a wait loop's DoEvents, the window's quit message is taken by that
+            ' DoEvents under Mono and Application.Run never ends; so the close is cancelled here and
+            ' the window is disposed at the first idle of the outer message loop.
+            e.Cancel = True
+            AddHandler Application.Idle, Sub() Dispose()
         End If
         ' This runs even when closing was cancelled.
         My.Settings.AppFirstOpen = False

@@ -103,6 +103,8 @@ Public Class MainWindowTests
         WithDialogs(Sub() m.Close(), Press(DialogResult.No))
         Assert.True(m.Visible)
         WithDialogs(Sub() m.Close(), Press(DialogResult.Yes))
+        ' The window goes at the next idle of the message loop.
+        Application.RaiseIdle(EventArgs.Empty)
         Assert.True(m.IsDisposed)
         Assert.False(RAINBOW_MultiDev.My.Settings.AppFirstOpen)
         ' A line that can't be read ends the layout with nothing of it left behind.
